@@ -103,9 +103,9 @@ Public Class Form11
             ATTA = ATTA + 1
             ARU(ATTA) = "C:\Denkiya\DENATU.xls"
         End If
-        If System.IO.File.Exists("C:\Denkiya\DENATU.kaz") = False Then
+        If System.IO.File.Exists("C:\Denkiya\DENATU.veltenor") = False Then
             ATTA = ATTA + 1
-            ARU(ATTA) = "C:\Denkiya\DENATU.kaz"
+            ARU(ATTA) = "C:\Denkiya\DENATU.veltenor"
         End If
         ' With n = 12, 0 missing gives OK, 1 to 11 gives SNG and 12 gives NG.
         If ATTA = 0 Then
@@ -166,9 +166,9 @@ Public Class Form11
             ATTAA = ATTAA + 1
             ARUA(ATTAA) = "D:\Denkiya\DENATU.xls"
         End If
-        If System.IO.File.Exists("D:\Denkiya\DENATU.kaz") = False Then
+        If System.IO.File.Exists("D:\Denkiya\DENATU.veltenor") = False Then
             ATTAA = ATTAA + 1
-            ARUA(ATTAA) = "D:\Denkiya\DENATU.kaz"
+            ARUA(ATTAA) = "D:\Denkiya\DENATU.veltenor"
         End If
         If ATTAA = 0 Then
             DWA = "OK"
