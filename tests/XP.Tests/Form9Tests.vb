@@ -88,6 +88,107 @@ Public Class Form9Tests
     End Sub
 
     <Fact>
+    Public Sub JoiningOptionsJoinTheTextsOfOneCell()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem15.PerformClick()
+            Load(form)
+            form.RadioButton1.Checked = True
+            Dim joined = Function(item As MenuItem) As String
+                             item.PerformClick()
+                             Return Output(Sub() form.MenuItem5.PerformClick()).Cells(3, 2).Value
+                         End Function
+            Assert.Equal("3 台", joined(form.MenuItem18))
+            AnswerInput("・")
+            Assert.Equal("3・台", joined(form.MenuItem23))
+            Assert.Equal("3" & vbCrLf & "台", joined(form.MenuItem36))
+            Assert.Equal("台", joined(form.MenuItem16))
+            Assert.Equal("3台", joined(form.MenuItem14))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaperSizeBoundsTheGrid()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem15.PerformClick()
+            Load(form)
+            form.RadioButton1.Checked = True
+            form.MenuItem27.PerformClick()
+            Dim sheet = Output(Sub() form.MenuItem5.PerformClick())
+            Assert.Equal({"倉庫|3台|", "||"}, Grid(sheet, 2, 3))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OutputLayoutsAndDroppingEqualTexts()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem15.PerformClick()
+            Load(form)
+            form.MenuItem84.PerformClick()
+            Assert.Equal({"室名|台数|事務室|'1/2|倉庫|3|台|倉庫|", "||||||||"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 2, 9))
+            AnswerInput("3")
+            form.MenuItem64.PerformClick()
+            form.MenuItem12.PerformClick()
+            Assert.Equal({"室名|台数|事務室", "'1/2|3|台", "倉庫||"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 3, 3))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SettingsShownHiddenAndReset()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem13.PerformClick()
+            Assert.True(form.TextBox1.Visible)
+            Assert.Equal(544, form.Height)
+            form.MenuItem15.PerformClick()
+            form.MenuItem84.PerformClick()
+            Assert.Contains("操作モード---------------------- 手動", form.TextBox1.Text)
+            Assert.Contains("文字の出力方法----------------- 横方向", form.TextBox1.Text)
+            form.MenuItem73.PerformClick()
+            Assert.Contains("操作モード---------------------- 自動", form.TextBox1.Text)
+            Assert.Contains("文字の出力方法----------------- 縦１列", form.TextBox1.Text)
+            Assert.False(form.TextBox1.Visible)
+            form.MenuItem75.PerformClick()
+            form.Button4.PerformClick()
+            Assert.False(form.TextBox1.Visible)
+            Assert.Equal(210, form.Height)
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClearedMemoryHasNothingToConvert()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem15.PerformClick()
+            Load(form)
+            Answer("Yes", "OK")
+            form.MenuItem63.PerformClick()
+            form.MenuItem5.PerformClick()
+            Assert.Equal({"メモリーを消去しますか？", "DXFデータをまだ読込んでいません。"}, Messages.Skip(Messages.Count - 2))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksFirst()
+        Dim form As New Form9()
+        form.Show()
+        Answer("No")
+        form.Button3.PerformClick()
+        Assert.True(form.Visible)
+        Answer("Yes")
+        form.MenuItem6.PerformClick()
+        Assert.True(form.IsDisposed)
+        Assert.Equal("お疲れ様でした、終了しますか？", Messages.Last())
+    End Sub
+
+    <Fact>
     Public Sub HelpWindowsOpen()
         Using form As New Form9()
             form.Show()
