@@ -441,7 +441,7 @@ Partial Public Class Form9
             ' Each pass carries a zero all the way to the end, so afterwards the nonzero values
             ' are packed at the front in their original order. Later loops stop at the first zero.
             For nn = 1 To LINEEND
-                For n = nn To LINEEND
+                For n = 1 To LINEEND
                     ZAHYOUX = LINEXY(5, n)
                     If ZAHYOUX = 0 Then
                         IDOUX = LINEXY(5, n + 1)
@@ -468,7 +468,7 @@ Partial Public Class Form9
                     End If
                 Next n
                 For nn = 1 To LINEEND
-                    For n = nn To LINEEND
+                    For n = 1 To LINEEND
                         ZAHYOUX = LINEXY(5, n)
                         If ZAHYOUX = 0 Then
                             IDOUX = LINEXY(5, n + 1)
@@ -505,7 +505,7 @@ Partial Public Class Form9
             'Ｙの空白をつめる
             StatusBar1.Panels(1).Text = "Ｙの空白をつめる"
             For nn = 1 To LINEEND
-                For n = nn To LINEEND
+                For n = 1 To LINEEND
                     ZAHYOUY = LINEXY(6, n)
                     If ZAHYOUY = 0 Then
                         IDOUY = LINEXY(6, n + 1)
@@ -532,7 +532,7 @@ Partial Public Class Form9
                     End If
                 Next n
                 For nn = 1 To LINEEND
-                    For n = nn To LINEEND
+                    For n = 1 To LINEEND
                         ZAHYOUY = LINEXY(6, n)
                         If ZAHYOUY = 0 Then
                             IDOUY = LINEXY(6, n + 1)

@@ -21,10 +21,32 @@ Public Class Form9Tests
         Return texts.ToArray()
     End Function
 
-    Private Shared Sub Load(form As Form9)
-        AnswerFile(Table)
+    Private Shared Sub Load(form As Form9, Optional dxf As String = Nothing)
+        AnswerFile(If(dxf, Table))
         form.Button1.PerformClick()
     End Sub
+
+    ''' <summary>A copy of the table DXF with one piece of it replaced.</summary>
+    Private Shared Function Changed(piece As String, replacement As String) As String
+        Dim cp932 = Text.Encoding.GetEncoding(932)
+        Dim copy = Path.GetFullPath("variant.dxf")
+        File.WriteAllText(copy, File.ReadAllText(Table, cp932).Replace(piece, replacement), cp932)
+        Return copy
+    End Function
+
+    ''' <summary>A copy of the table DXF with these entities added, each given as its lines parted by spaces.</summary>
+    Private Shared Function WithEntities(ParamArray entities As String()) As String
+        Dim ending = "ENDSEC" & vbCrLf & "  0" & vbCrLf & "EOF"
+        Return Changed(ending, String.Join(vbCrLf & "  0" & vbCrLf, entities.Select(Function(entity) entity.Replace(" ", vbCrLf))) & vbCrLf & "  0" & vbCrLf & ending)
+    End Function
+
+    Private Shared Function TableOf(form As Form9, dxf As String, rows As Integer, columns As Integer) As String()
+        form.Show()
+        If form.MenuItem15.Checked Then form.MenuItem15.PerformClick()
+        Load(form, dxf)
+        form.RadioButton1.Checked = True
+        Return Grid(Output(Sub() form.MenuItem5.PerformClick()), rows, columns)
+    End Function
 
     Private Shared Sub Close(form As Form9)
         Answer("Yes")
@@ -37,7 +59,8 @@ Public Class Form9Tests
         Using form As New Form9()
             form.Show()
             form.MenuItem15.PerformClick()
-            Load(form)
+            AnswerFile(Table)
+            form.MenuItem4.PerformClick()
             Assert.Equal("「編集開始」をクリック", form.StatusBar1.Panels(0).Text)
             Assert.Equal("検出サイズはA3 縮尺は1/100", form.StatusBar1.Panels(1).Text)
             Assert.Contains("読込みデータ数207 ", form.Label1.Text)
@@ -79,7 +102,8 @@ Public Class Form9Tests
         Using form As New Form9()
             form.Show()
             form.MenuItem15.PerformClick()
-            Load(form)
+            AnswerFile(Table)
+            form.MenuItem55.PerformClick()
             form.RadioButton3.Checked = True
             Dim sheet = Output(Sub() form.MenuItem56.PerformClick())
             Assert.Equal({"事務室", "倉庫", "倉庫"}, ColumnA(sheet))
@@ -186,6 +210,55 @@ Public Class Form9Tests
         form.MenuItem6.PerformClick()
         Assert.True(form.IsDisposed)
         Assert.Equal("お疲れ様でした、終了しますか？", Messages.Last())
+    End Sub
+
+    <Fact>
+    Public Sub CirclesDoubleLinesAndPolylinesInTheTable()
+        Dim drawing = WithEntities("CIRCLE 8 0 10 6000.0 20 19000.0 40 300.0", "CIRCLE 8 0 10 7000.0 20 19000.0 40 300.0", "CIRCLE 8 0 10 6000.0 20 23000.0 40 2000.0",
+                                   "CIRCLE 8 0 10 11000.0 20 21000.0 40 50.0", "LINE 8 0 10 10200.0 20 18000.0 11 10200.0 21 24000.0",
+                                   "LWPOLYLINE 8 0 90 4 70 1 10 15000.0 20 18000.0 10 20000.0 20 18000.0 10 20000.0 20 24000.0 10 15000.0 20 24000.0",
+                                   "POLYLINE 8 0 66 1 70 1", "VERTEX 8 0 10 20000.0 20 18000.0", "VERTEX 8 0 10 25000.0 20 18000.0", "VERTEX 8 0 10 25000.0 20 24000.0",
+                                   "VERTEX 8 0 10 20000.0 20 24000.0", "SEQEND 8 0", "TEXT 8 0 10 15500.0 20 22500.0 1 備考", "TEXT 8 0 10 20500.0 20 22500.0 1 予備",
+                                   "TEXT 8 0 10 15500.0 20 20500.0 1 (5)")
+        Using form As New Form9()
+            Assert.Equal({"室名|台数|備考|予備|", "事務室|'1/2|'(5)||", "倉庫◎|3台|||", "||||"}, TableOf(form, drawing, 4, 5))
+            form.MenuItem47.PerformClick()
+            Assert.Equal("室名○", Output(Sub() form.MenuItem5.PerformClick()).Cells(1, 1).Value)
+            form.MenuItem17.PerformClick()
+            Assert.Equal({"室名", "事務室", "倉庫"}, ColumnA(Output(Sub() form.MenuItem5.PerformClick())))
+            form.MenuItem44.PerformClick()
+            Assert.Equal({"室名||台数|備考|予備", "事務室||'1/2|'(5)|", "倉庫||3台||"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 3, 5))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NegativeCoordinatesAskToGoOn()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem15.PerformClick()
+            Load(form, WithEntities("LINE 8 0 10 -1000.0 20 100.0 11 -1000.0 21 24000.0"))
+            form.RadioButton1.Checked = True
+            Answer("No")
+            form.MenuItem5.PerformClick()
+            Assert.Equal("2個マイナス座標を検出しました作業を続けますか？", Messages.Last())
+            Assert.Equal("始めからやり直してください。DXF読込みをクリック", form.Label1.Text)
+            Answer("Yes")
+            Assert.Equal({"室名|台数|", "事務室|'1/2|", "倉庫|3台|"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 3, 3))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZeroScaleFailsTheLoad()
+        Using form As New Form9()
+            form.Show()
+            AnswerFile(Changed("$DIMSCALE" & vbCrLf & " 40" & vbCrLf & "100.0", "$DIMSCALE" & vbCrLf & " 40" & vbCrLf & "0.0"))
+            Answer("OK")
+            form.Button1.PerformClick()
+            Assert.StartsWith("DXFファイルを指定して開くでエラー", Messages.Last())
+            Close(form)
+        End Using
     End Sub
 
     <Fact>
