@@ -21,6 +21,11 @@ Partial Public Class Form3
 
     End Structure
 
+    Const SQRT3 As Single = 1.7320508
+    Dim STATO, OWARI, KAA, KARIB As Integer
+    Dim KKP, KA, KARI, KFA, ZZ, II, SINS, PASENT, eKAN, eKANA, PASENTKAN, PASENTKANA, KOUKALITU, KOUKALITUV, HENKOUE As Single
+    Dim KEISANMOOD, ZZA As String
+
     Private Sub KEISAN()
         On Error GoTo L1
 
@@ -216,8 +221,8 @@ Partial Public Class Form3
             For ny = STATO To OWARI
 
                 ' Truncated, not rounded, to three decimals, so 0.12345 becomes 0.123. Column 7 is
-                ' read here for both frequencies.
-                KARIB = Int(Val(DD(ny, 7)) * 1000)
+                ' the 50 Hz impedance, column 10 the 60 Hz one.
+                KARIB = Int(Val(DD(ny, IIf(Trim(DD(51, 2)) = "60", 10, 7))) * 1000)
                 KARI = KARIB / 1000
 
 

@@ -389,5 +389,57 @@ L0:
 
     End Sub
 
+    ''' <summary>
+    ''' Brings the window into line with the settings read into DD.
+    ''' </summary>
+    Private Sub SHOKISETTEI()
+        '電源方式
+        If DD(2, 2) = DD(3, 2) Then MenuItem18_Click(Nothing, Nothing)
+        If DD(2, 2) = DD(3, 3) Then MenuItem19_Click(Nothing, Nothing)
+        If DD(2, 2) = DD(3, 4) Then MenuItem20_Click(Nothing, Nothing)
+        If DD(2, 2) = DD(3, 5) Then MenuItem22_Click(Nothing, Nothing)
+        If DD(2, 2) = DD(3, 6) Then MenuItem21_Click(Nothing, Nothing)
+        '周波数
+        MenuItem91.Checked = DD(51, 2) = "50"
+        MenuItem92.Checked = DD(51, 2) = "60"
+        Label22.Text = DD(51, 2) + "Hz"
+        '保護
+        MenuItem121.Checked = DD(57, 2) <> "露出保護"
+        MenuItem121_Click(Nothing, Nothing)
+        '一般・耐火
+        If DD(52, 2) = "耐火" Then MenuItem94_Click(Nothing, Nothing) Else MenuItem93_Click(Nothing, Nothing)
+        '自家用・東電
+        MenuItem44.Checked = DD(60, 2) = "自家用"
+        MenuItem45.Checked = DD(60, 2) = "東電"
+        'ラック・配管
+        If DD(65, 2) = "RACK" Then RACK()
+        If DD(65, 2) = "PIPE" Then PIPE()
+        '画面のリセット、表示
+        MenuItem57.Checked = DD(66, 2) = "する"
+        MenuItem128.Checked = DD(69, 2) = "表示"
+        MenuItem103.Checked = DD(70, 2) = "表示"
+        MenuItem127.Checked = DD(71, 2) = "表示"
+        MenuItem104.Checked = DD(72, 2) <> "表示"
+        MenuItem104_Click(Nothing, Nothing)
+        '負荷単位
+        MenuItem89.Checked = DD(73, 2) = "KW"
+        MenuItem90.Checked = DD(73, 2) = "KVA"
+        MenuItem38.Checked = DD(73, 2) = "A"
+        Label9.Text = "負荷(" + DD(73, 2) + ")"
+        Label10.Visible = DD(73, 2) = "KW"
+        ComboBox12.Visible = DD(73, 2) = "KW"
+        '入力履歴
+        For nn = 81 To 95
+            ComboBox10.Items.Add(DD(nn, 1))
+            ComboBox3.Items.Add(DD(nn, 2))
+            ComboBox11.Items.Add(DD(nn, 3))
+            ComboBox8.Items.Add(DD(nn, 4))
+        Next
+        'ペン
+        MenuItem7.Checked = True
+        MenuItem12.Checked = True
+        TextBox1.Text = "1"
+    End Sub
+
 
 End Class

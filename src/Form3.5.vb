@@ -50,6 +50,31 @@ Partial Public Class Form3
 		Button12.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(192, Byte))
 		Button12.Text = "H I V"
 	End Sub
+	''' <summary>
+	''' The general-cable twin of KIIRO: all ten type buttons light blue with the general labels.
+	''' </summary>
+	Private Sub MIZUIRO()
+		Button3.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button3.Text = "CVD"
+		Button4.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button4.Text = "CVT"
+		Button5.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button5.Text = "CVQ"
+		Button6.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button6.Text = "CVF"
+		Button7.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button7.Text = "6KV"
+		Button8.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button8.Text = "CV-1C"
+		Button9.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button9.Text = "CV-2C"
+		Button10.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button10.Text = "CV-3C"
+		Button11.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button11.Text = "CV-4C"
+		Button12.BackColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(255, Byte), CType(255, Byte))
+		Button12.Text = "IV"
+	End Sub
 	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 		CVDFPD()
 	End Sub

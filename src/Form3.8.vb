@@ -174,6 +174,30 @@ Partial Public Class Form3
         End If
     End Sub
 
+    Private Sub TAIKA()
+        TextBox2.Text = "耐火ケーブルの種類を選択して下さい。"
+        StatusBar1.Panels(0).Text = "耐火ケーブルの種類を選択して下さい。"
+        Button19.BackColor = Color.FromArgb(255, 128, 128)
+        Button20.BackColor = Color.FromArgb(244, 244, 244)
+        KIIRO()
+    End Sub
+
+    Private Sub IPPAN()
+        TextBox2.Text = "一般ケーブルの種類を選択して下さい。"
+        StatusBar1.Panels(0).Text = "一般ケーブルの種類を選択して下さい。"
+        Button20.BackColor = Color.FromArgb(255, 128, 128)
+        Button19.BackColor = Color.FromArgb(244, 244, 244)
+        MIZUIRO()
+    End Sub
+
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
+        If MenuItem94.Checked = False Then MenuItem94_Click(sender, e)
+    End Sub
+
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        If MenuItem93.Checked = False Then MenuItem93_Click(sender, e)
+    End Sub
+
     ''' <summary>
     ''' This only flips the check mark and the stored flag in DD(70, 2). Nothing on this form
     ''' changes.
@@ -270,12 +294,12 @@ Partial Public Class Form3
         StatusBar1.Panels(1).Text = "  エクセルへデータ出力中"
         ' Val reads only a leading number. An empty or non-numeric count gives 0, and then only
         ' the header row is written.
-        For DATANO = 1 To Val(DD(53, 2))
+        For ROWNO As Integer = 1 To Val(DD(53, 2))
             For YOKONO = 1 To 40
                 ' Record n of EE goes to sheet row n + 2, below the header on row 2. For example,
                 ' record 1 lands on row 3. All 40 columns are copied, including columns 34 to 40,
                 ' which have blank headers.
-                xlSheet.Cells(DATANO + 2, YOKONO) = Trim(EE(DATANO, YOKONO))
+                xlSheet.Cells(ROWNO + 2, YOKONO) = Trim(EE(ROWNO, YOKONO))
             Next
         Next
         ' The workbook is never saved here. Excel is made visible so the user can save it or close
@@ -436,13 +460,12 @@ ERR_EX:
     End Sub
 
     ''' <summary>
-    ''' Same history scheme, for ComboBox8 in column 4. The early exit checks ComboBox4 for empty
-    ''' text, not ComboBox8.
+    ''' Same history scheme, for ComboBox8 in column 4.
     ''' </summary>
     Private Sub GAKUSHUD()
         'コンボボックス記憶
         For nn = 81 To 95
-            If Trim(DD(nn, 4)) = ComboBox8.Text Or ComboBox4.Text = "" Then
+            If Trim(DD(nn, 4)) = ComboBox8.Text Or ComboBox8.Text = "" Then
                 Exit Sub
             End If
         Next

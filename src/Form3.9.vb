@@ -510,6 +510,13 @@ Partial Public Class Form3
 
     End Sub
 
+    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+        ret = MsgBox("取扱い説明書を開きますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "取扱い説明書を開く")
+        If ret = vbYes Then
+            TORISETU()
+        End If
+    End Sub
+
     Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label6.Click
         ret = MsgBox("取扱い説明書を開きますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "取扱い説明書を開く")
         If ret = vbYes Then
