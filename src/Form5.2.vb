@@ -62,7 +62,7 @@ Partial Public Class Form5
 	Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
 	Friend WithEvents PictureBox8 As System.Windows.Forms.PictureBox
 	Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-	Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 		
 		PictureBox1.Refresh()
 		
@@ -105,7 +105,7 @@ Partial Public Class Form5
 		MenuItem29.Checked = True
 		MenuItem41.Checked = True
 	End Sub
-	Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
 		SEN()
 		MenuItem29.Checked = True
 		MenuItem41.Checked = True
@@ -147,7 +147,7 @@ Partial Public Class Form5
 		MenuItem48.Checked = False
 		MenuItem49.Checked = False
 	End Sub
-	Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem38.Click
 		IRO()
 		MenuItem38.Checked = True
 		MenuItem45.Checked = True
@@ -192,7 +192,7 @@ Partial Public Class Form5
 		MenuItem37.Checked = True
 		MenuItem49.Checked = True
 	End Sub
-	Private Sub MenuItem49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub MenuItem49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
 		IRO()
 		MenuItem37.Checked = True
 		MenuItem49.Checked = True
@@ -218,11 +218,11 @@ Partial Public Class Form5
 		StatusBar1.Panels.Item(1).AutoSize = StatusBarPanelAutoSize.Spring
 		StatusBar1.Panels.Item(1).Text = "データベースを読込み開始"
 		' The C drive is checked first, and D is read only when C has no file.
-		If File.Exists("C:\Denkiya\PBOX.veltenor") = True Then
+		If File.Exists("C:\Denkiya\PBOX.kaz") = True Then
 			' A random-access file with a record length of Len(PBOX). Records 1 to 100 are read
 			' into DBASE columns 1 to 5, so DBASE must already hold at least 100 rows by then.
 			' Otherwise the assignment raises and the handler below reports it.
-			FileOpen(1, "C:\Denkiya\PBOX.veltenor", OpenMode.Random, , , Len(PBOX))
+			FileOpen(1, "C:\Denkiya\PBOX.kaz", OpenMode.Random, , , Len(PBOX))
 			For pos = 1 To 100
 				FileGet(1, PBOX, pos)
 				DBASE(pos, 1) = Trim(PBOX.NAICHI)
@@ -233,8 +233,8 @@ Partial Public Class Form5
 			Next 
 			FileClose(1)
 			StatusBar1.Panels.Item(1).Text = "データベースを読込み完了(C)"
-		ElseIf File.Exists("D:\Denkiya\PBOX.veltenor") = True Then 
-			FileOpen(1, "D:\Denkiya\PBOX.veltenor", OpenMode.Random, , , Len(PBOX))
+		ElseIf File.Exists("D:\Denkiya\PBOX.kaz") = True Then 
+			FileOpen(1, "D:\Denkiya\PBOX.kaz", OpenMode.Random, , , Len(PBOX))
 			For pos = 1 To 100
 				FileGet(1, PBOX, pos)
 				DBASE(pos, 1) = Trim(PBOX.NAICHI)
@@ -245,7 +245,7 @@ Partial Public Class Form5
 			Next 
 			FileClose(1)
 			StatusBar1.Panels.Item(1).Text = "データベースを読込み完了(D)"
-		ElseIf File.Exists("C:\Denkiya\PBOX.veltenor") = False And File.Exists("D:\Denkiya\PBOX.veltenor") = False Then 
+		ElseIf File.Exists("C:\Denkiya\PBOX.kaz") = False And File.Exists("D:\Denkiya\PBOX.kaz") = False Then 
 			' Style 48 is the warning icon. Without a file, DBASE keeps its current contents.
 			MsgBox("データベースファイルが見つかりません。", 48, Nothing)
 		End If

@@ -33,7 +33,7 @@ Partial Public Class Form5
         ' column wins.
         For n = 1 To 100
 
-            If EXC(23L, n) >= EXC(23L, HENSU) Then
+            If Val(EXC(23L, n)) >= Val(EXC(23L, HENSU)) Then
 
                 MAXDAN = EXC(23L, n)
                 HENSU = n
@@ -449,11 +449,12 @@ AAA:
 
                 HON1 = n
 
-                For nn = HON1 To 1 Step -1
+                For nn = HON1 - 1 To 1 Step -1
 
                     DBASE(nn + 1L, 5I) = DBASE(nn, 5I)
 
                 Next
+                DBASE(1I, 5I) = Trim(ComboBox1.Text)
 
                 With ComboBox1
                     .Items.Clear()
@@ -510,7 +511,7 @@ AAA:
     ''' Both menu items toggle the same settings group and are always set together, so their check
     ''' marks stay in step.
     ''' </summary>
-    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
 
         Dim CHECK As Boolean = True
 
@@ -558,7 +559,7 @@ AAA:
     End Sub
 
 
-    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         GroupBox2.Visible = False
         SHOKIHIHYOUJI()
         IROMODOSU()
@@ -664,7 +665,7 @@ AAA:
 
     End Sub
 
-    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
 
         ' Narrow converts full-width characters, such as full-width digits, to half-width before
         ' the values are stored.
@@ -751,7 +752,7 @@ AAA:
     End Sub
 
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
 
         MODOSU()
 

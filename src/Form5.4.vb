@@ -153,13 +153,13 @@ Partial Public Class Form5
         TOUROKUHYOUJI()
         GENJO()
     End Sub
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         HON(DAN) = HON(DAN) + 1
         PAIPE(HON(DAN), DAN) = 92
         TOUROKUHYOUJI()
         GENJO()
     End Sub
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         HON(DAN) = HON(DAN) + 1
         PAIPE(HON(DAN), DAN) = 104
         TOUROKUHYOUJI()

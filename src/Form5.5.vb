@@ -47,7 +47,7 @@ Partial Public Class Form5
             '**************************UDH****************************
             For nn = 1 To DAN
                 HENSU = 1
-                For n = 1 To HON(DAN)
+                For n = 1 To HON(nn)
                     If KEISANYOU(n, nn) >= KEISANYOU(HENSU, nn) Then
                         OKII(nn) = KEISANYOU(n, nn)
                         HENSU = n
@@ -184,7 +184,7 @@ Partial Public Class Form5
             '**************************UDH****************************
             For nn = 1 To DAN
                 HENSU = 1
-                For n = 1 To HON(DAN)
+                For n = 1 To HON(nn)
                     If KEISANYOU(n, nn) >= KEISANYOU(HENSU, nn) Then
                         OKII(nn) = KEISANYOU(n, nn)
                         HENSU = n
@@ -279,7 +279,7 @@ Partial Public Class Form5
             '**************************D****************************
             HENSU = 1
             For nn = 1 To DAN
-                For n = 1 To HON(DAN)
+                For n = 1 To HON(nn)
                     If KEISANYOU(n, nn) >= KEISANYOU(HENSU, nn) Then
                         OKII(nn) = KEISANYOU(n, nn)
                         HENSU = n
@@ -290,9 +290,9 @@ Partial Public Class Form5
                 For ii = 1 To DAN
                     WAIDO(nn) = 0
                     For n = ii To DAN
-                        WAIDO(nn) = WAIDO(nn) + OKII(nn) + Val(DBASE(11, MOOD))
+                        WAIDO(nn) = WAIDO(nn) + OKII(n) + Val(DBASE(11, MOOD))
                     Next n
-                    WAIDOT(ii) = CInt(WAIDO(nn) + OKII(nn) * Val(DBASE(3, MOOD)) + Val(DBASE(10, MOOD)) - Val(DBASE(11, MOOD)))
+                    WAIDOT(ii) = CInt(WAIDO(nn) + OKII(ii) * Val(DBASE(3, MOOD)) + Val(DBASE(10, MOOD)) - Val(DBASE(11, MOOD)))
                 Next ii
             Next nn
             HENSU = 1
@@ -381,7 +381,7 @@ Partial Public Class Form5
         StatusBar1.Panels(0).Text = "配管を変更して再計算出来ます。"
         StatusBar1.Panels(1).Text = "計算結果保存完了"
     End Sub
-    Private Sub MenuItem56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem56.Click
         KAISETUZU()
     End Sub
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
@@ -429,13 +429,13 @@ Partial Public Class Form5
             PIC = "ONN"
         End If
     End Sub
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         SETTEI = "標準"
         Button25.BackColor = Color.FromArgb(192, 255, 255) : Button26.BackColor = Color.FromArgb(192, 255, 255)
         ' A red colour marks the active setting; the other two buttons go back to cyan.
         Button24.BackColor = Color.FromArgb(255, 128, 128) : LISTBOXHYOUJI()
     End Sub
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         SETTEI = "節約"
         ComboBox2.Text = "入力禁止" : ComboBox3.Text = "入力禁止" : ComboBox17.Text = "入力禁止"
         Button24.BackColor = Color.FromArgb(192, 255, 255)

@@ -4,7 +4,7 @@ Partial Public Class Form5
 #Region " Windows フォーム デザイナで生成されたコード "
 
 
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         SETTEI = "ユーザー"
         ComboBox2.Text = "入力禁止"
         ComboBox3.Text = "入力禁止"
@@ -20,7 +20,7 @@ Partial Public Class Form5
     End Sub
 
 
-    Private Sub MenuItem55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
         On Error GoTo ERRH
         StatusBar1.Panels(1).Text = "エクセルを開きます。"
         Dim fileName As String
@@ -290,7 +290,7 @@ ERRH:
     End Sub
 
 
-    Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
         DBASEHOZON()
     End Sub
 
@@ -396,7 +396,7 @@ ERRH:
         MONITA()
     End Sub
 
-    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
 
 
         ' The stored mode is read from DBASE(1, 1). A value other than the three mode names leaves
@@ -447,7 +447,7 @@ ERRH:
         MONITA()
     End Sub
 
-    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         DBASE(4, 1) = "全てなし"
 
         ANGLU = "全てなし"
@@ -457,7 +457,7 @@ ERRH:
         MONITA()
     End Sub
 
-    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         DBASE(2, 1) = "強電"
 
         DENGEN = "強電"
@@ -466,7 +466,7 @@ ERRH:
         MONITA()
     End Sub
 
-    Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
         DBASE(2, 1) = "弱電"
 
         DENGEN = "弱電"
@@ -502,23 +502,23 @@ ERRH:
 
     End Sub
 
-    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
         IROMODOSU() '他項目の色を戻す
         Label21.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
     End Sub
 
-    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
         IROMODOSU()
         Label22.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
 
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         IROMODOSU()
         Label15.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
     End Sub
 
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         IROMODOSU()
         Label23.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
     End Sub
@@ -527,7 +527,7 @@ ERRH:
     ''' Highlights Label16 to Label20 together, the labels whose click texts cover the angle
     ''' settings.
     ''' </summary>
-    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
         IROMODOSU()
 
         Label16.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
@@ -552,7 +552,7 @@ ERRH:
     ''' MenuItem69 and MenuItem19 are kept in the same checked state. An unchecked item switches to
     ''' the taller 544 height and a checked one back to 416, with the width staying 552.
     ''' </summary>
-    Private Sub MenuItem69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem69.Click
         Dim TRUEFALSE As Boolean
         TRUEFALSE = True
         '選択された時
@@ -586,7 +586,7 @@ ERRH:
         Me.Height = 416
     End Sub
 
-    Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
         Dim TRUEFALSE As Boolean
         TRUEFALSE = True
         '選択された時
@@ -714,14 +714,14 @@ ERRH:
 
     End Sub
 
-    Private Sub Label27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label27.Click
         TextBox2.Text = "ボックスの長さ弱電時(配管の倍数)の説明" & vbCrLf & _
         "配管ルートがストレートの時に適用します。" & vbCrLf & _
         "標準で弱電時は6倍程度に設定します。"
 
     End Sub
 
-    Private Sub Label28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label28.Click
         TextBox2.Text = "計算結果をエクセルへ出力の説明" & vbCrLf & _
         "ソフト終了時にエクセルへ出力する,しないの問いかけを" & vbCrLf & _
         "するか、しないかの設定をします。"
@@ -754,7 +754,7 @@ ERRH:
     ''' MenuItem42 and MenuItem59 select the same route and check both items. When the item is
     ''' already checked, the reset and HIDALIMAGARI are skipped, but HAIKANROOT is still set.
     ''' </summary>
-    Private Sub MenuItem42_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem42_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem42.Click
         If MenuItem42.Checked = False Then
             ZENBUCLR()
             MenuItem42.Checked = True '水平抜き方(左折)
@@ -764,7 +764,7 @@ ERRH:
         HAIKANROOT = "水平左曲り"
     End Sub
 
-    Private Sub MenuItem59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem59.Click
         If MenuItem59.Checked = False Then
             ZENBUCLR()
 

@@ -57,7 +57,7 @@ Partial Public Class Form5
             Call MIGIMAGARI()
         End If
     End Sub
-    Private Sub MenuItem60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem60.Click
 
         If MenuItem60.Checked = False Then
             Call ZENBUCLR()
@@ -140,7 +140,7 @@ Partial Public Class Form5
             Call TACHIAGE()
         End If
     End Sub
-    Private Sub MenuItem64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem64.Click
 
         If MenuItem64.Checked = False Then
             Call ZENBUCLR()
@@ -170,7 +170,7 @@ Partial Public Class Form5
     ''' <summary>
     ''' MenuItem46 and MenuItem65 select the drop bend and are kept checked as a pair.
     ''' </summary>
-    Private Sub MenuItem46_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem46_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem46.Click
 
         If MenuItem46.Checked = False Then
             Call ZENBUCLR()
@@ -179,7 +179,7 @@ Partial Public Class Form5
             Call TACHISAGE()
         End If
     End Sub
-    Private Sub MenuItem65_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem65_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem65.Click
 
         If MenuItem65.Checked = False Then
             Call ZENBUCLR()
@@ -257,7 +257,7 @@ Partial Public Class Form5
             Call NEMIGI()
         End If
     End Sub
-    Private Sub MenuItem68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem68.Click
 
         If MenuItem68.Checked = False Then
             Call ZENBUCLR()
@@ -285,7 +285,7 @@ Partial Public Class Form5
         StatusBar1.Panels(0).Text = "ねじり右曲り計算"
     End Sub
 
-    Private Sub MenuItem71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem71.Click
 
         Dim tradoc As Word.Document
         Dim trawrd As Word.Application
@@ -369,7 +369,7 @@ Partial Public Class Form5
     ''' shows. Unchecking it shrinks the form to 416 and calls GENJO. The width stays 552 in both
     ''' cases.
     ''' </summary>
-    Private Sub MenuItem75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem75.Click
 
         If MenuItem75.Checked = False Then
             MenuItem75.Checked = True
@@ -392,7 +392,7 @@ Partial Public Class Form5
                         "   (82)= 88mm" + vbCrLf + "(92)= 101mm" + "  (104)= 113"
 
     End Sub
-    Private Sub MenuItem77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem77.Click
 
 
         Me.Opacity = (0.7)
@@ -415,7 +415,7 @@ Partial Public Class Form5
     ''' Every Enter handler opens its list as soon as the combo box gets focus, so tabbing into a
     ''' field shows the choices right away.
     ''' </summary>
-    Private Sub ComboBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.Enter
         ComboBox1.DroppedDown = True
     End Sub
     Private Sub ComboBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
@@ -466,16 +466,16 @@ Partial Public Class Form5
       ComboBox13.Enter
         ComboBox13.DroppedDown = True
     End Sub
-    Private Sub ComboBox14_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox14_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox14.Enter
         ComboBox14.DroppedDown = True
     End Sub
-    Private Sub ComboBox15_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox15_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox15.Enter
         ComboBox15.DroppedDown = True
     End Sub
-    Private Sub ComboBox16_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox16_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox16.Enter
         ComboBox16.DroppedDown = True
     End Sub
-    Private Sub ComboBox17_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox17_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox17.Enter
         ComboBox17.DroppedDown = True
     End Sub
 

@@ -34,10 +34,11 @@ Partial Public Class Form5
     Dim OKII(10) As Integer
     Dim PAIPE(20, 10) As Integer
     Dim WAIDO(10) As Integer
-    Dim WAIDOT(10) As Integer
+    Dim WAIDOT(20) As Integer
     Dim WAIDOTT(20) As Integer
+    Dim SKELMAX, PICHI, WX, DX, HX As Integer
 
-    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
         Dim kk As Boolean = True
 
         ' The brush starts black, so if no colour item is checked, the dots are still drawn in
@@ -134,7 +135,7 @@ Partial Public Class Form5
         End If
     End Sub
 
-    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
 
         ' The test is equality, so a move with the left button held together with another button
         ' is not recorded.
