@@ -114,6 +114,10 @@ Public Class Form3Tests
         Assert.Equal("15", form.ComboBox8.Text)
         Assert.Equal("1.96", form.TextBox6.Text)
         Assert.StartsWith("FPT", form.ComboBox4.Text)
+        form.ComboBox8.Text = "12"
+        Calc(form, "10", "50")
+        Assert.Equal("1.77", form.TextBox6.Text)
+        Assert.Contains("12", form.ComboBox8.Items.Cast(Of String)())
         Shut(form)
     End Sub
 
@@ -173,6 +177,211 @@ Public Class Form3Tests
         Calc(form, "500", "200")
         Assert.StartsWith("負荷が大きい為", Messages.Last())
         Shut(form)
+    End Sub
+
+    ''' <summary>The newest workbook the Excel stand-in wrote, read with NPOI.</summary>
+    Private Shared Function NewestBook() As HSSFWorkbook
+        Dim name = Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).ThenBy(Function(f) f.Length).Last()
+        Using stream = File.OpenRead(name)
+            Return New HSSFWorkbook(stream)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub NextCalculationAndBrowse()
+        Dim form = Open()
+        Calc(form, "10", "50")
+        form.Button2.PerformClick()
+        Assert.Equal({"2", ""}, {form.TextBox1.Text, form.TextBox11.Text})
+        Calc(form, "20", "50")
+        form.MenuItem80.PerformClick()
+        Assert.True(form.GroupBox4.Visible And form.MenuItem79.Checked)
+        form.Button22.PerformClick()
+        Assert.Equal({"1", "10", "CVT14", "4.338"}, {form.TextBox1.Text, form.ComboBox11.Text, form.ComboBox4.Text, form.ComboBox6.Text})
+        form.Button21.PerformClick()
+        Assert.Equal({"2", "20"}, {form.TextBox1.Text, form.ComboBox11.Text})
+        form.ComboBox11.Text = ""
+        form.Button18.PerformClick()
+        Assert.Equal("20", form.ComboBox11.Text)
+        form.MenuItem79.PerformClick()
+        Assert.False(form.GroupBox4.Visible)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub ExportsAndReadsBack()
+        Dim form = Open()
+        form.ComboBox10.Text = "P-1"
+        Calc(form, "10", "50")
+        Answer("Yes")
+        form.MenuItem27.PerformClick()
+        Dim sheet = NewestBook().GetSheet("Sheet1")
+        Assert.Equal("データNO", sheet.GetRow(1).GetCell(0).StringCellValue)
+        Assert.Equal({"P-1", "CVT14", "36.08"}, {sheet.GetRow(2).GetCell(1).StringCellValue, sheet.GetRow(2).GetCell(8).StringCellValue, sheet.GetRow(2).GetCell(12).StringCellValue})
+        form.MenuItem48.PerformClick()
+        Dim saved = Path.GetFullPath("saved.xls")
+        File.Copy(Directory.GetFiles(".", "Book*.xls").Last(), saved, True)
+        Answer("Yes")
+        form.Close()
+        form.Dispose()
+        form = Open()
+        AnswerInput("Sheet9")
+        AnswerFile(saved)
+        Answer("OK")
+        form.MenuItem136.PerformClick()
+        Assert.Equal("エクセルファイル(計算結果)読込みでエラーが発生しました。", Messages.Last())
+        AnswerFile(saved)
+        Answer("OK")
+        form.MenuItem133.PerformClick()
+        Assert.Equal("エクセル計算結果データ読込み完了しました。", Messages.Last())
+        form.Button18.PerformClick()
+        Assert.Equal({"10", "CVT14"}, {form.ComboBox11.Text, form.ComboBox4.Text})
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub ExportRowsAndTheNextCalculationAfterAnExport()
+        Dim form = Open()
+        form.MenuItem112.PerformClick()
+        Assert.True(form.Button13.Visible And form.Button16.Visible)
+        form.TextBox2.Text = "x"
+        form.Button13.PerformClick()
+        Assert.Equal("ここには数値のみを入力して下さい。", form.TextBox2.Text)
+        form.TextBox2.Text = "1"
+        form.Button13.PerformClick()
+        Assert.False(form.Button13.Visible)
+        Calc(form, "10", "50")
+        form.MenuItem48.PerformClick()
+        Assert.Null(NewestBook().GetSheet("Sheet1").GetRow(3))
+        Answer("OK")
+        form.Button1.PerformClick()
+        If Not Answered Then form.MenuItem31.PerformClick()
+        Assert.NotEqual("降下電圧と降下率を同時に変更できません。", Messages.Last())
+        Assert.Equal("", form.TextBox2.Text)
+        form.MenuItem112.PerformClick()
+        Assert.StartsWith("現在1行", form.TextBox2.Text)
+        form.Button16.PerformClick()
+        Assert.False(form.Button16.Visible)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub ImportsTheTableFromAWorkbook()
+        LayDenkiya()
+        Dim book As HSSFWorkbook
+        Using stream = File.OpenRead("C:\Denkiya\DENATU.xls")
+            book = New HSSFWorkbook(stream)
+        End Using
+        book.GetSheet("Sheet1").GetRow(3).GetCell(1).SetCellValue(400)
+        Using stream = File.Create("import.xls")
+            book.Write(stream)
+        End Using
+        Dim form = Open(False)
+        Answer("OK")
+        AnswerFile(Path.GetFullPath("import.xls"))
+        Answer("OK")
+        form.MenuItem33.PerformClick()
+        Assert.StartsWith("エクセルデータベースの読込み完了しました。", Messages.Last())
+        form.MenuItem18.PerformClick()
+        Assert.Equal("400", form.ComboBox1.Text)
+        form.MenuItem60.PerformClick()
+        Assert.Equal("このデータベースは電圧降下計算データベース", form.TextBox2.Text)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub SavesSettingsAndHistoriesOnClose()
+        Dim form = Open()
+        form.MenuItem92.PerformClick()
+        form.MenuItem45.PerformClick()
+        form.MenuItem1.PerformClick()
+        form.MenuItem57.PerformClick()
+        form.ComboBox10.Text = "P-1"
+        Calc(form, "10", "50")
+        form.MenuItem90.PerformClick()
+        Shut(form)
+        form = Open(False)
+        Assert.Equal({"60Hz", "負荷(KVA)"}, {form.Label22.Text, form.Label9.Text})
+        Assert.True(form.MenuItem45.Checked And form.MenuItem52.Checked And form.MenuItem57.Checked)
+        Assert.Contains("P-1", form.ComboBox10.Items.Cast(Of String)())
+        Assert.Contains("50", form.ComboBox3.Items.Cast(Of String)())
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub ReferencePicturesAndBack()
+        Dim form = Open()
+        Dim views = {(form.MenuItem41, form.PictureBox5), (form.MenuItem40, form.PictureBox8), (form.MenuItem37, form.PictureBox6),
+                     (form.MenuItem113, form.PictureBox7), (form.MenuItem125, form.PictureBox9), (form.MenuItem130, form.PictureBox10), (form.MenuItem131, form.PictureBox11)}
+        For Each view In views
+            If view.Item1 IsNot form.MenuItem130 And view.Item1 IsNot form.MenuItem131 Then Answer("OK")
+            view.Item1.PerformClick()
+            Assert.True(Answered)
+            Assert.Same(view.Item2.Image, form.PictureBox1.Image)
+            Assert.False(form.ComboBox1.Visible)
+        Next
+        Assert.Equal("閉じる", form.Button14.Text)
+        form.Button14.PerformClick()
+        Assert.Same(form.PictureBox3.Image, form.PictureBox1.Image)
+        Assert.True(form.ComboBox1.Visible)
+        form.MenuItem83.PerformClick()
+        Assert.Equal("クリアー", form.Button14.Text)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub SketchesPrintsAndClears()
+        Dim form = Open()
+        form.MenuItem8.PerformClick()
+        form.MenuItem11.PerformClick()
+        GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 0, 20, 20, 0)})
+        Dim shot = Function()
+                       Dim bitmap As New System.Drawing.Bitmap(form.PictureBox1.Width, form.PictureBox1.Height)
+                       form.PictureBox1.DrawToBitmap(bitmap, New System.Drawing.Rectangle(0, 0, bitmap.Width, bitmap.Height))
+                       Return bitmap.GetPixel(23, 23).ToArgb()
+                   End Function
+        Assert.Equal(System.Drawing.Color.Red.ToArgb(), shot())
+        form.MenuItem16.PerformClick()
+        Assert.NotEqual(System.Drawing.Color.Red.ToArgb(), shot())
+        Answer("Cancel")
+        form.MenuItem139.PerformClick()
+        Assert.True(Answered)
+        Dim page As New System.Drawing.Bitmap(400, 400)
+        Dim area As New System.Drawing.Rectangle(0, 0, 400, 400)
+        GetType(System.Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.PrintDocument1,
+            {New System.Drawing.Printing.PrintPageEventArgs(System.Drawing.Graphics.FromImage(page), area, area, Nothing)})
+        Assert.Equal(System.Drawing.Color.White.ToArgb(), page.GetPixel(60, 60).ToArgb())
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub ManualInformationSettingAndExit()
+        Dim form = Open()
+        form.MenuItem35.PerformClick()
+        Assert.Equal("取扱い説明書を開きます。(C)", form.StatusBar1.Panels(1).Text)
+        For Each target As Control In {form.Label25, form.PictureBox4, form.Label4}
+            form.StatusBar1.Panels(1).Text = ""
+            Answer("Yes")
+            Tap(target)
+            Assert.Equal("取扱い説明書を開きますか？", Messages.Last())
+            Assert.Equal("取扱い説明書を開きます。(C)", form.StatusBar1.Panels(1).Text)
+        Next
+        Answer("OK")
+        form.MenuItem31.PerformClick()
+        Assert.StartsWith("電気屋のソフトＸＰ", Messages.Last())
+        form.MenuItem124.PerformClick()
+        Assert.Equal(15, form.ComboBox13.Items.Count)
+        form.ComboBox13.Text = "30"
+        form.Button15.PerformClick()
+        Assert.False(form.ComboBox13.Visible)
+        form.MenuItem124.PerformClick()
+        Assert.Equal("30", form.ComboBox13.Text)
+        Answer("Cancel")
+        form.MenuItem28.PerformClick()
+        Assert.False(form.IsDisposed)
+        Answer("No")
+        form.MenuItem28.PerformClick()
+        Assert.True(form.IsDisposed)
     End Sub
 
 End Class
