@@ -289,7 +289,7 @@ Public Class Form6
             ' The cover image is loaded before the data file is opened. If FIGHT.jpg is missing
             ' beside GAZOU.kaz, the error jumps to L0 and no rows are read.
             PictureBox1.Image = Image.FromFile("C:\Denkiya\FIGHT.jpg")
-            FileOpen(2, "C:\Denkiya\GAZOU.kaz", OpenMode.Binary, , , Len(GAZOU))
+            FileOpen(2, "C:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             ' FileGet reads positions 1 to 1000 into rows 1 to 1000, and the save loops write back
             ' with the same positions, so these loops must stay identical. Trim strips the space
             ' padding of the fixed strings; without it the plain "END" comparisons below would
@@ -299,7 +299,7 @@ Public Class Form6
             FileClose(2) : StatusBar1.Panels(1).Text = ("データベースの読込完了(C)")
         ElseIf Dir("D:\Denkiya\GAZOU.kaz") <> Nothing Then
             PictureBox1.Image = Image.FromFile("D:\Denkiya\FIGHT.jpg")
-            FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Binary, , , Len(GAZOU))
+            FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : FileGet(2, GAZOU, pos)
                 DD(pos, 1) = Trim(GAZOU.ROOM) : DD(pos, 2) = Trim(GAZOU.DATAA) : DD(pos, 3) = Trim(GAZOU.DATAB) : pos += 1 : Loop While pos <= 1000
             FileClose(2) : StatusBar1.Panels(1).Text = ("データベースの読込完了(D)")
@@ -688,11 +688,11 @@ L0:
         ' データ追加保存, so this is what makes those changes permanent. C: is tried before D:, the same
         ' order the load uses.
         If Dir("C:\Denkiya\GAZOU.kaz") <> Nothing Then
-            FileOpen(2, "C:\Denkiya\GAZOU.kaz", OpenMode.Binary, , , Len(GAZOU))
+            FileOpen(2, "C:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : GAZOU.ROOM = DD(pos, 1) : GAZOU.DATAA = DD(pos, 2) : GAZOU.DATAB = DD(pos, 3)
                 FilePut(2, GAZOU, pos) : pos += 1 : Loop While pos <= 1000 : FileClose(2) : StatusBar1.Panels(1).Text = "データベースの変更保存完了(C)"
         ElseIf Dir("D:\Denkiya\GAZOU.kaz") <> Nothing Then
-            FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Binary, , , Len(GAZOU))
+            FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : GAZOU.ROOM = DD(pos, 1) : GAZOU.DATAA = DD(pos, 2) : GAZOU.DATAB = DD(pos, 3)
                 FilePut(2, GAZOU, pos) : pos += 1 : Loop While pos <= 1000 : FileClose(2) : StatusBar1.Panels(1).Text = "データベースの変更保存完了(D)"
         Else : MsgBox("データベースファイルが見つかりません。", 48) : Exit Sub : End If
@@ -706,7 +706,7 @@ L0:
         If HYOUJI = "ALL" Then
             StatusBar1.Panels(0).Text = "分類を指定して下さい。"
             MsgBox("メニューより登録する分類を指定して下さい。", 0) : Exit Sub : End If
-        KAUNT = 0 : Label1.Text = "" : Label2.Text = "" : StatusBar1.Panels(1).Text = "データ末尾検索中" : ComboBox1.Text = ""
+        KAUNT = 0 : Label1.Text = "" : Label2.Text = "" : StatusBar1.Panels(1).Text = "データ末尾検索中"
         ' The first row whose code is exactly 20 characters long becomes the slot for the new
         ' entry. If no row matches, OWARI keeps its previous value, which is 0 on first use.
         For n = 1 To 1000
@@ -753,7 +753,7 @@ L0:
         End If
         ' The new row exists only in DD; nothing reaches GAZOU.kaz until データ変更保存 writes the whole
         ' table. The note is cut to 50 characters here, against 100 in データ変更保存.
-        DD(OWARI, 2) = ComboBox1.Text() : DD(OWARI, 3) = (Microsoft.VisualBasic.Left(TextBox1.Text, 50)) : StatusBar1.Panels(1).Text = "データ末尾検索終了"
+        DD(OWARI, 2) = ComboBox1.Text() : DD(OWARI, 3) = (Microsoft.VisualBasic.Left(TextBox1.Text, 50)) : DADD = OWARI : StatusBar1.Panels(1).Text = "データ末尾検索終了"
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("データ追加保存でエラーが発生しました。", 16) : Me.Opacity = 1
