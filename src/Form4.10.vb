@@ -226,7 +226,7 @@ Partial Public Class Form4
         Call Shell("calc.exe", vbNormalFocus)
     End Sub
 
-    Private Sub Form4_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Form4_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim result As Integer
 
         ' Set before the autosave, so row 11 is always saved as "しない".
@@ -386,7 +386,7 @@ Partial Public Class Form4
     ''' <summary>
     ''' Loads a .kaz record file into DD rows 1 to 110. Rows above 110 keep their current values.
     ''' </summary>
-    Private Sub MenuItem12_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem12_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         '選択文字列・ディレクトリが無関係・・保存
         With Me.OpenFileDialog1
             .CheckFileExists = True
@@ -463,7 +463,7 @@ Partial Public Class Form4
     ''' Same as the collapse branch of MenuItem24_Click, so the check mark stays in step with the
     ''' layout.
     ''' </summary>
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         'Support閉じる
         GroupBox4.Visible = False
         MenuItem24.Checked = False
@@ -731,7 +731,7 @@ Partial Public Class Form4
     ''' <summary>
     ''' Jumps to the row typed in TextBox8.
     ''' </summary>
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         '出力選択肢消去
         ComboBox1.Items.Clear()
         ComboBox6.Items.Clear()
@@ -750,7 +750,7 @@ Partial Public Class Form4
         LABELU()
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
 
         '出力選択肢消去
         COMBOCLIA()
@@ -770,7 +770,7 @@ Partial Public Class Form4
         LABELU()
     End Sub
     '連番設定 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         '出力選択肢消去
         COMBOCLIA()
 
@@ -785,7 +785,7 @@ Partial Public Class Form4
         DD(nn, 5) = ComboBox8.Text
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
 
         '出力選択肢消去
         COMBOCLIA()
@@ -807,7 +807,7 @@ Partial Public Class Form4
         LABELU()
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         'サポート消去
         KURIA()
     End Sub

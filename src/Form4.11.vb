@@ -122,20 +122,20 @@ OpenError:
     Private Sub ComboBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.Enter
         ComboBox2.DroppedDown = True
     End Sub
-    Private Sub ComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.Enter
         ComboBox3.DroppedDown = True
     End Sub
-    Private Sub ComboBox4_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox4.Enter
         ComboBox4.DroppedDown = True
     End Sub
     Private Sub ComboBox5_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox5.Enter
         ComboBox5.DroppedDown = True
     End Sub
-    Private Sub ComboBox6_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox6_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox6.Enter
         ComboBox6.DroppedDown = True
     End Sub
 
-    Private Sub ComboBox7_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox7_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox7.Enter
         ComboBox7.DroppedDown = True
     End Sub
     Private Sub ComboBox8_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox8.Enter
@@ -159,7 +159,7 @@ OpenError:
         KANCHI = "特種"
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         KANCHI = "1種"
     End Sub
 
@@ -167,7 +167,7 @@ OpenError:
         KANCHI = "2種"
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         KANCHI = "3種"
     End Sub
 #End Region

@@ -236,7 +236,7 @@ Partial Public Class Form4
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim ABC As Boolean
         ABC = True
         ' The local ABC hides the field of the same name. The lists are rebuilt only while the
@@ -320,7 +320,7 @@ Partial Public Class Form4
         End If
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim ABC As Boolean
         ABC = True
         If Button6.Visible = ABC Then
@@ -333,7 +333,7 @@ Partial Public Class Form4
         KANCHIKI = "差動スポット"
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim ABC As Boolean
         ABC = True
         If Button7.Visible = ABC Then
@@ -345,7 +345,7 @@ Partial Public Class Form4
         KANCHIKI = "定温スポット"
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim ABC As Boolean
         ABC = True
         If Button8.Visible = ABC Then
@@ -399,7 +399,7 @@ Partial Public Class Form4
     ''' <summary>
     ''' Recalculates for the current mode without repeating the table lookup.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Call MAGUCHIHOZON()
         If KEISANMOOD = "A" Then
             Call KEISANKAISHIA()
@@ -408,6 +408,30 @@ Partial Public Class Form4
         ElseIf KEISANMOOD = "C" Then
             Call KEISANKAISHIC()
         End If
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Call KENSAKUKAISHI()
+    End Sub
+
+    ''' <summary>
+    ''' Height and beam lists for the heat types, as COMBOHYOUJI, but keeping the text the table
+    ''' lookup put in.
+    ''' </summary>
+    Private Sub LISTHYOUJI()
+        With ComboBox2
+            .Items.Clear()
+            .Items.Add("4m未満")
+            .Items.Add("4m-8m未満")
+            .Items.Add("8m以上")
+        End With
+        With ComboBox3
+            .Items.Clear()
+            .Items.Add("梁なし")
+            .Items.Add("0.4m未満")
+            .Items.Add("0.4m-1m未満")
+            .Items.Add("1m以上")
+        End With
     End Sub
 
 End Class

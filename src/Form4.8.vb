@@ -358,7 +358,7 @@ LABEL1:
 
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ComboBox5.Text = ""
         ' CDbl raises an error for empty or non-numeric TextBox1 text, and this handler has no
         ' error trap.
@@ -401,7 +401,7 @@ LABEL1:
         TextBox7.Text = ""
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         StatusBar1.Text = ""
         TextBox3.Text = ""
         TextBox6.Text = ""
