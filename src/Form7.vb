@@ -303,6 +303,8 @@ ERROR_Renamed:
                 Me.StatusBar1.Panels(0).Text = " データを表示"
                 StatusBar1.Panels(1).Text = n & "検索中"
                 Me.Label1.Text = n - 1
+                ' The save writes the boxes back into the entry shown, not into the free row.
+                n = n - 1
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -482,6 +484,8 @@ ERROR_Renamed:
         Me.TextBox2.Text = ""
         TextBox3.Text = ""
         Me.Label1.Text = ""
+        ' Nothing is shown, so the save writes the empty boxes into row 0, which is never stored.
+        n = 0
     End Sub
 
 
