@@ -72,7 +72,7 @@ Public Class Form10
         ' Each entry looks like C:\, the same form as the root text that GetPath relies on.
         strAllDrive = IO.Directory.GetLogicalDrives
 
-        ComboBox1.Text = "C:\"
+        ComboBox1.Text = If(IO.Directory.Exists("C:\"), "C:\", strAllDrive(0))
 
         'ドライブを列挙
         For Each strDrive In strAllDrive
@@ -261,13 +261,10 @@ Err_Renamed:
 
         ListBox1.Items.Clear()
 
-        THEPATH = TreeView1.SelectedNode.FullPath
+        THEPATH = GetPath(TreeView1.SelectedNode)
 
         JIKAZU = Len(THEPATH)
 
-        ' FullPath joins the root text C:\ and a child with another backslash, giving C:\\Work.
-        ' Dropping the fourth character gives "C:" & "\Work" = C:\Work. The root alone (C:\) is
-        ' left as is.
         If Mid(THEPATH, 3, 2) = "\\" Then
             s1 = Strings.Left(THEPATH, 2)
             s2 = Strings.Right(THEPATH, JIKAZU - 3)
@@ -300,9 +297,9 @@ Err_Renamed:
             KAUNT = KAUNT + 1
             JIKAZU = Len(Trim(THEPATH))
             JIKAZUB = Len(strFile)
-            ' Drops the first three characters, the drive root. E.g. C:\Work\a.dwg (13 chars)
+            ' Drops the drive root, e.g. its three characters C:\. E.g. C:\Work\a.dwg (13 chars)
             ' becomes Work\a.dwg, and C:\a.dwg in the root becomes a.dwg.
-            strFile = Strings.Right(strFile, JIKAZUB - 3)
+            strFile = Strings.Right(strFile, JIKAZUB - Len(TreeView1.Nodes(0).Text))
             MOTO(KAUNT) = strFile
 
             ListBox1.Items.Add(strFile)
@@ -357,6 +354,8 @@ Err_Renamed:
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
 
         FNAMEONLY()
+        If CheckBox2.Checked Then KAKUCHO()
+        LISTHYOUJI()
 
     End Sub
     Private Sub FNAMEONLY()
@@ -377,7 +376,7 @@ Err_Renamed:
             JIKAZU = Len(MOTO(nn))
             nx = JIKAZU
             Do While nx >= 1
-                If Mid$(MOTO(nn), nx, 1) = "\" Then
+                If Mid$(MOTO(nn), nx, 1) = IO.Path.DirectorySeparatorChar Then
                     MIGI = nx
                     Exit Do
                 Else
@@ -394,6 +393,8 @@ Err_Renamed:
 
         If RadioButton2.Checked = tr Then
             FULLPASS()
+            If CheckBox2.Checked Then KAKUCHO()
+            LISTHYOUJI()
         End If
 
     End Sub
@@ -487,7 +488,7 @@ Err_Renamed:
         Me.Opacity = 1
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, MenuItem9.Click
 
         Me.Close()
     End Sub
