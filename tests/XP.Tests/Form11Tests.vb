@@ -1,5 +1,15 @@
 Public Class Form11Tests
     <Fact>
+    Public Sub CheckFindsTheCFolderComplete()
+        LayDenkiya()
+        Dim form As New Form11()
+        form.Show()
+        form.Button2.PerformClick()
+        Assert.Equal("Cドライブのフォルダは全て正常です。", form.TextBox1.Text)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub CheckListsTheMissingFileAndCloseCloses()
         LayDenkiya()
         File.Delete("C:\Denkiya\DENATU.veltenor")
