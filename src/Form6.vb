@@ -679,7 +679,7 @@ L0:
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         '変更保存
         On Error GoTo L0
-        ' DADD is the row last shown by 表示, 戻る or 次へ, and it is 0 until one of them has run. The
+        ' DADD is the row last shown by 表示, 戻る or 次へ, or filled by データ追加保存, and 0 before. The
         ' combo text and the first 100 characters of the note replace that row before the whole
         ' table is written.
         DD(DADD, 2) = ComboBox1.Text() : DD(DADD, 3) = (Microsoft.VisualBasic.Left(TextBox1.Text, 100))
