@@ -2,14 +2,14 @@ Public Class Form9Tests
 
     Private Shared ReadOnly Table As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", "table.dxf"))
 
-    ''' <summary>Runs the action, which must show one new workbook, and gives its first sheet.</summary>
+    ''' <summary>Runs the action, which must show one new workbook, and gives its first sheet (the file is removed).</summary>
     Private Shared Function Output(action As Action) As Object
-        Dim before = Directory.GetFiles(".", "Book*.xls").Length
+        Dim before = Directory.GetFiles(".", "Book*.xls")
         action()
-        Dim books = Directory.GetFiles(".", "Book*.xls")
-        Assert.Equal(before + 1, books.Length)
-        Dim newest = books.OrderBy(Function(f) Val(Mid(Path.GetFileName(f), 5))).Last()
-        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Path.GetFullPath(newest)).Worksheets(1)
+        Dim book = Directory.GetFiles(".", "Book*.xls").Except(before).Single()
+        Dim sheet = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Path.GetFullPath(book)).Worksheets(1)
+        File.Delete(book)
+        Return sheet
     End Function
 
     ''' <summary>The first column of the sheet, down to its first empty cell.</summary>
