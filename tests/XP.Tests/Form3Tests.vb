@@ -48,7 +48,9 @@ Public Class Form3Tests
     <Fact>
     Public Sub CalculatesASize()
         Dim form = Open()
-        Calc(form, "10", "50")
+        form.ComboBox11.Text = "10"
+        form.ComboBox3.Text = "50"
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.Button1, {New KeyPressEventArgs(Chr(13))})
         Assert.Equal("36.08", form.TextBox11.Text)
         Assert.Equal("CVT14", form.ComboBox4.Text)
         Assert.Equal("86", form.TextBox10.Text)
@@ -101,6 +103,21 @@ Public Class Form3Tests
         Assert.True(form.ComboBox9.Visible And form.PictureBox4.Visible)
         form.Button20.PerformClick()
         Assert.Equal("CV-2C", form.Button9.Text)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub CurrentAndDropFollowTheSystemAndUnit()
+        Dim form = Open()
+        form.MenuItem90.PerformClick()
+        Calc(form, "10", "50")
+        Assert.Equal("28.86", form.TextBox11.Text)
+        form.MenuItem20.PerformClick()
+        form.MenuItem89.PerformClick()
+        form.Button9.PerformClick()
+        Calc(form, "1", "20")
+        Assert.Equal({"11.11", "CV3.5-2C", "26.6"}, {form.TextBox11.Text, form.ComboBox4.Text, form.TextBox10.Text})
+        Assert.Equal({"2.669", "2.66", "2.26", "2.26"}, {form.ComboBox6.Text, form.ComboBox7.Text, form.TextBox13.Text, form.TextBox14.Text})
         Shut(form)
     End Sub
 
