@@ -196,10 +196,13 @@ Public Class Form3Tests
         Shut(form)
     End Sub
 
+    Private Shared Function NewestBookName() As String
+        Return Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
+    End Function
+
     ''' <summary>The newest workbook the Excel stand-in wrote, read with NPOI.</summary>
     Private Shared Function NewestBook() As HSSFWorkbook
-        Dim name = Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).ThenBy(Function(f) f.Length).Last()
-        Using stream = File.OpenRead(name)
+        Using stream = File.OpenRead(NewestBookName())
             Return New HSSFWorkbook(stream)
         End Using
     End Function
@@ -237,7 +240,7 @@ Public Class Form3Tests
         Assert.Equal({"P-1", "CVT14", "36.08"}, {sheet.GetRow(2).GetCell(1).StringCellValue, sheet.GetRow(2).GetCell(8).StringCellValue, sheet.GetRow(2).GetCell(12).StringCellValue})
         form.MenuItem48.PerformClick()
         Dim saved = Path.GetFullPath("saved.xls")
-        File.Copy(Directory.GetFiles(".", "Book*.xls").Last(), saved, True)
+        File.Copy(NewestBookName(), saved, True)
         Answer("Yes")
         form.Close()
         form.Dispose()
