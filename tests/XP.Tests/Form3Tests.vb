@@ -197,7 +197,7 @@ Public Class Form3Tests
     End Sub
 
     Private Shared Function NewestBookName() As String
-        Return Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
+        Return Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) Val(Path.GetFileName(f).Substring(4))).Last()
     End Function
 
     ''' <summary>The newest workbook the Excel stand-in wrote, read with NPOI.</summary>
