@@ -262,6 +262,38 @@ Public Class Form9Tests
     End Sub
 
     <Fact>
+    Public Sub ShortLinesAndTextsOnTopOfEachOther()
+        Using form As New Form9()
+            Dim drawing = WithEntities("LINE 8 0 10 7500.0 20 20000.0 11 7500.0 21 24000.0", "TEXT 8 0 10 5500.0 20 18500.0 1 倉庫")
+            Assert.Equal({"室名||台数|", "事務室||'1/2|", "倉庫||3台|"}, TableOf(form, drawing, 3, 4))
+            AnswerInput("50mm")
+            form.MenuItem19.PerformClick()
+            AnswerInput("")
+            form.MenuItem19.PerformClick()
+            form.MenuItem77.PerformClick()
+            Assert.Equal({"室名|台数|", "事務室|'1/2|", "倉庫倉庫|3台|"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 3, 3))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoomNameRules()
+        Using form As New Form9()
+            form.Show()
+            form.MenuItem15.PerformClick()
+            Load(form, WithEntities("TEXT 8 0 10 30000.0 20 10000.0 1 1階", "TEXT 8 0 10 30000.0 20 9000.0 1 ＥＶホール", "TEXT 8 0 10 30000.0 20 8000.0 1 室外機",
+                                    "TEXT 8 0 10 30000.0 20 7000.0 1 あいうえおかきくけこさしすせ室"))
+            form.RadioButton3.Checked = True
+            Assert.Equal({"事務室", "倉庫", "倉庫", "ＥＶホール"}, ColumnA(Output(Sub() form.MenuItem5.PerformClick())))
+            form.MenuItem50.PerformClick()
+            AnswerInput("20")
+            form.MenuItem67.PerformClick()
+            Assert.Equal({"事務室", "倉庫", "倉庫", "1階", "ＥＶホール", "あいうえおかきくけこさしすせ室"}, ColumnA(Output(Sub() form.MenuItem5.PerformClick())))
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HelpWindowsOpen()
         Using form As New Form9()
             form.Show()
