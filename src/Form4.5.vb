@@ -157,7 +157,7 @@ ENN:
             TENJOU = 6
         ElseIf "8m以上" = ComboBox2.Text Then
             TENJOU = 10
-        ElseIf "4m-8m未満" = ComboBox2.Text Then
+        ElseIf "4m-15m未満" = ComboBox2.Text Then
             TENJOU = 6
         ElseIf "8m-15m未満" = ComboBox2.Text Then
             TENJOU = 10
