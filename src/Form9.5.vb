@@ -233,9 +233,9 @@ Err1:   '**** エラー処理 ****
             End If
 
             If Trim(MOJI(n)) = "$LIMMAX" Then
-                ' The four lines after $LIMMAX are code 10, X, code 20, Y, so this takes the Y
+                ' The four lines after $LIMMAX are code 10, X, code 20, Y, so this takes the X
                 ' limit.
-                LIMMAX = Val(MOJI(n + 4))
+                LIMMAX = Val(MOJI(n + 2))
 
             ElseIf Trim(MOJI(n)) = "$DIMSCALE" Or Trim(MOJI(n)) = "$LTSCALE" Then
 
@@ -275,7 +275,7 @@ Err1:   '**** エラー処理 ****
 
             End If
         Loop
-        ' The sheet height in millimetres is the Y limit divided by the scale. For example, 59400
+        ' The sheet width in millimetres is the X limit divided by the scale. For example, 59400
         ' / 100 = 594, which falls in the A2 band. A zero scale makes this conversion fail, and
         ' the error reaches Err1 in DXF_OPEN.
         YOUSHIH = LIMMAX / DIMSCALE
@@ -284,7 +284,7 @@ Err1:   '**** エラー処理 ****
         ' h is always True, so sizes are detected only when MenuItem38 is checked.
         If MenuItem38.Checked = h Then
 
-            ' A height above 1189 matches no band, so the previous size and limits are kept.
+            ' A width above 1189 matches no band, so the previous size and limits are kept.
             If YOUSHIH > 841 And YOUSHIH <= 1189 Then
                 YOUSHISB = "A0"
                 XLLMAX = 1189

@@ -217,17 +217,17 @@ Public Class Form9Tests
         Dim drawing = WithEntities("CIRCLE 8 0 10 6000.0 20 19000.0 40 300.0", "CIRCLE 8 0 10 7000.0 20 19000.0 40 300.0", "CIRCLE 8 0 10 6000.0 20 23000.0 40 2000.0",
                                    "CIRCLE 8 0 10 11000.0 20 21000.0 40 50.0", "LINE 8 0 10 10200.0 20 18000.0 11 10200.0 21 24000.0",
                                    "LWPOLYLINE 8 0 90 4 70 1 10 15000.0 20 18000.0 10 20000.0 20 18000.0 10 20000.0 20 24000.0 10 15000.0 20 24000.0",
-                                   "POLYLINE 8 0 66 1 70 1", "VERTEX 8 0 10 20000.0 20 18000.0", "VERTEX 8 0 10 25000.0 20 18000.0", "VERTEX 8 0 10 25000.0 20 24000.0",
-                                   "VERTEX 8 0 10 20000.0 20 24000.0", "SEQEND 8 0", "TEXT 8 0 10 15500.0 20 22500.0 1 備考", "TEXT 8 0 10 20500.0 20 22500.0 1 予備",
+                                   "POLYLINE 8 0 66 1 70 1", "VERTEX 8 0 10 30000.0 20 18000.0", "VERTEX 8 0 10 35000.0 20 18000.0", "VERTEX 8 0 10 35000.0 20 24000.0",
+                                   "VERTEX 8 0 10 30000.0 20 24000.0", "SEQEND 8 0", "TEXT 8 0 10 15500.0 20 22500.0 1 備考", "TEXT 8 0 10 30500.0 20 22500.0 1 予備",
                                    "TEXT 8 0 10 15500.0 20 20500.0 1 (5)")
         Using form As New Form9()
-            Assert.Equal({"室名|台数|備考|予備|", "事務室|'1/2|'(5)||", "倉庫◎|3台|||", "||||"}, TableOf(form, drawing, 4, 5))
+            Assert.Equal({"室名|台数|備考||予備", "事務室|'1/2|'(5)||", "倉庫◎|3台|||", "||||"}, TableOf(form, drawing, 4, 5))
             form.MenuItem47.PerformClick()
             Assert.Equal("室名○", Output(Sub() form.MenuItem5.PerformClick()).Cells(1, 1).Value)
             form.MenuItem17.PerformClick()
             Assert.Equal({"室名", "事務室", "倉庫"}, ColumnA(Output(Sub() form.MenuItem5.PerformClick())))
             form.MenuItem44.PerformClick()
-            Assert.Equal({"室名||台数|備考|予備", "事務室||'1/2|'(5)|", "倉庫||3台||"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 3, 5))
+            Assert.Equal({"室名||台数|備考||予備", "事務室||'1/2|'(5)||", "倉庫||3台|||"}, Grid(Output(Sub() form.MenuItem5.PerformClick()), 3, 6))
             Close(form)
         End Using
     End Sub
