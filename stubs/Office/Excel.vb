@@ -50,10 +50,8 @@ Namespace Microsoft.Office.Interop.Excel
 
         Friend Sub ShowAdded()
             For Each book In _added
-                Dim n = 1
-                Do While File.Exists("Book" & n & ".xls")
-                    n += 1
-                Loop
+                ' One past the highest number written so far, so the newest workbook has the highest.
+                Dim n = 1 + Directory.GetFiles(".", "Book*.xls").Select(Function(f) CInt(Val(System.IO.Path.GetFileName(f).Substring(4)))).DefaultIfEmpty(0).Max()
                 Dim path = System.IO.Path.GetFullPath("Book" & n & ".xls")
                 Using stream As New FileStream(path, FileMode.Create)
                     book.Data.Write(stream)
