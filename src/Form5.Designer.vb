@@ -316,15 +316,15 @@ Partial Class Form5
         '
         'Button31
         '
-        Me.Button31.Location = New System.Drawing.Point(4, 320)
+        Me.Button31.Location = New System.Drawing.Point(4, 310)
         Me.Button31.Name = "Button31"
         Me.Button31.Size = New System.Drawing.Size(50, 22)
         Me.Button31.TabIndex = 8
-        Me.Button31.Text = "水平間隔"
+        Me.Button31.Text = "水平"
         '
         'Button32
         '
-        Me.Button32.Location = New System.Drawing.Point(56, 320)
+        Me.Button32.Location = New System.Drawing.Point(56, 310)
         Me.Button32.Name = "Button32"
         Me.Button32.Size = New System.Drawing.Size(50, 22)
         Me.Button32.TabIndex = 9
@@ -332,31 +332,31 @@ Partial Class Form5
         '
         'Button33
         '
-        Me.Button33.Location = New System.Drawing.Point(108, 320)
+        Me.Button33.Location = New System.Drawing.Point(108, 310)
         Me.Button33.Name = "Button33"
         Me.Button33.Size = New System.Drawing.Size(50, 22)
         Me.Button33.TabIndex = 10
-        Me.Button33.Text = "ノーマル"
+        Me.Button33.Text = "倍率"
         '
         'Button34
         '
-        Me.Button34.Location = New System.Drawing.Point(160, 320)
+        Me.Button34.Location = New System.Drawing.Point(160, 310)
         Me.Button34.Name = "Button34"
         Me.Button34.Size = New System.Drawing.Size(50, 22)
         Me.Button34.TabIndex = 11
-        Me.Button34.Text = "垂直間隔"
+        Me.Button34.Text = "垂直"
         '
         'Button35
         '
-        Me.Button35.Location = New System.Drawing.Point(212, 320)
+        Me.Button35.Location = New System.Drawing.Point(212, 310)
         Me.Button35.Name = "Button35"
         Me.Button35.Size = New System.Drawing.Size(50, 22)
         Me.Button35.TabIndex = 12
-        Me.Button35.Text = "アングル"
+        Me.Button35.Text = "ｱﾝｸﾞﾙ"
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(264, 320)
+        Me.Button4.Location = New System.Drawing.Point(264, 310)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(50, 22)
         Me.Button4.TabIndex = 13
@@ -364,7 +364,7 @@ Partial Class Form5
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(316, 320)
+        Me.Button5.Location = New System.Drawing.Point(316, 310)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(50, 22)
         Me.Button5.TabIndex = 14
@@ -377,7 +377,7 @@ Partial Class Form5
         Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.PictureBox1.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(376, 344)
+        Me.PictureBox1.Size = New System.Drawing.Size(376, 336)
         Me.PictureBox1.TabIndex = 15
         '
         'PictureBox2
@@ -1357,9 +1357,8 @@ Partial Class Form5
         '
         'Form5
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.ClientSize = New System.Drawing.Size(896, 482)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.Label10, Me.Label5, Me.Label6, Me.Label7, Me.Label8, Me.Label9, Me.Button31, Me.Button32, Me.Button33, Me.Button34, Me.Button35, Me.Button4, Me.Button5, Me.PictureBox1, Me.PictureBox2, Me.PictureBox3, Me.PictureBox4, Me.PictureBox5, Me.PictureBox6, Me.PictureBox7, Me.PictureBox8, Me.PictureBox9, Me.Label11, Me.TextBox1, Me.Label12, Me.ComboBox1, Me.Label3, Me.Button6, Me.Button7, Me.Button8, Me.Button9, Me.Button10, Me.Button11, Me.Button12, Me.Label4, Me.Button13, Me.Button14, Me.Button15, Me.Button16, Me.Button17, Me.Button18, Me.Button19, Me.Button20, Me.Button21, Me.Button22, Me.TextBox3, Me.TextBox4, Me.Button3, Me.Button23, Me.Button1, Me.Button2, Me.TextBox2, Me.GroupBox2, Me.StatusBar1})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.StatusBar1, Me.Label2, Me.Label10, Me.Label5, Me.Label6, Me.Label7, Me.Label8, Me.Label9, Me.Button31, Me.Button32, Me.Button33, Me.Button34, Me.Button35, Me.Button4, Me.Button5, Me.PictureBox1, Me.PictureBox2, Me.PictureBox3, Me.PictureBox4, Me.PictureBox5, Me.PictureBox6, Me.PictureBox7, Me.PictureBox8, Me.PictureBox9, Me.Label11, Me.TextBox1, Me.Label12, Me.ComboBox1, Me.Label3, Me.Button6, Me.Button7, Me.Button8, Me.Button9, Me.Button10, Me.Button11, Me.Button12, Me.Label4, Me.Button13, Me.Button14, Me.Button15, Me.Button16, Me.Button17, Me.Button18, Me.Button19, Me.Button20, Me.Button21, Me.Button22, Me.TextBox3, Me.TextBox4, Me.Button3, Me.Button23, Me.Button1, Me.Button2, Me.TextBox2, Me.GroupBox2})
         Me.Menu = Me.MainMenu1
         Me.Name = "Form5"
         Me.Text = "プルボックス計算"
