@@ -637,7 +637,7 @@ Partial Public Class Form9
             ITTEI = rty
             Exit Sub
         End If
-        StatusBar1.Panels(1).Text = CStr(ITTEI) + "列に設定しました。"
+        StatusBar1.Panels(1).Text = CStr(ITTEI) + "文字に設定しました。"
 
         SHOKI()
 

@@ -288,6 +288,7 @@ Public Class Form9Tests
             form.MenuItem50.PerformClick()
             AnswerInput("20")
             form.MenuItem67.PerformClick()
+            Assert.Equal("20文字に設定しました。", form.StatusBar1.Panels(1).Text)
             Assert.Equal({"事務室", "倉庫", "倉庫", "1階", "ＥＶホール", "あいうえおかきくけこさしすせ室"}, ColumnA(Output(Sub() form.MenuItem5.PerformClick())))
             Close(form)
         End Using
