@@ -196,15 +196,17 @@ Public Class Form3Tests
         Shut(form)
     End Sub
 
-    Private Shared Function NewestBookName() As String
-        Return Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) Val(Path.GetFileName(f).Substring(4))).Last()
-    End Function
-
-    ''' <summary>The newest workbook the Excel stand-in wrote, read with NPOI.</summary>
-    Private Shared Function NewestBook() As HSSFWorkbook
-        Using stream = File.OpenRead(NewestBookName())
-            Return New HSSFWorkbook(stream)
+    ''' <summary>Runs an export and takes the workbook the Excel stand-in wrote for it out of the folder.</summary>
+    Private Shared Function Exported(export As Action, Optional keepAs As String = Nothing) As HSSFWorkbook
+        Dim before = Directory.GetFiles(".", "Book*.xls")
+        export()
+        Dim name = Directory.GetFiles(".", "Book*.xls").Except(before).Single()
+        Dim book As HSSFWorkbook
+        Using stream = File.OpenRead(name)
+            book = New HSSFWorkbook(stream)
         End Using
+        If keepAs Is Nothing Then File.Delete(name) Else File.Copy(name, keepAs, True) : File.Delete(name)
+        Return book
     End Function
 
     <Fact>
@@ -234,15 +236,13 @@ Public Class Form3Tests
         form.ComboBox10.Text = "P-1"
         Calc(form, "10", "50")
         Answer("Yes")
-        form.MenuItem27.PerformClick()
-        Dim sheet = NewestBook().GetSheet("Sheet1")
+        Dim sheet = Exported(AddressOf form.MenuItem27.PerformClick).GetSheet("Sheet1")
         Assert.Equal("データNO", sheet.GetRow(1).GetCell(0).StringCellValue)
         Assert.Equal({"P-1", "CVT14", "36.08"}, {sheet.GetRow(2).GetCell(1).StringCellValue, sheet.GetRow(2).GetCell(8).StringCellValue, sheet.GetRow(2).GetCell(12).StringCellValue})
-        form.MenuItem48.PerformClick()
         Dim saved = Path.GetFullPath("saved.xls")
-        File.Copy(NewestBookName(), saved, True)
+        Exported(AddressOf form.MenuItem48.PerformClick, saved)
         Answer("Yes")
-        form.Close()
+        Exported(AddressOf form.Close)
         form.Dispose()
         form = Open()
         AnswerInput("Sheet9")
@@ -271,8 +271,7 @@ Public Class Form3Tests
         form.Button13.PerformClick()
         Assert.False(form.Button13.Visible)
         Calc(form, "10", "50")
-        form.MenuItem48.PerformClick()
-        Assert.Null(NewestBook().GetSheet("Sheet1").GetRow(3))
+        Assert.Null(Exported(AddressOf form.MenuItem48.PerformClick).GetSheet("Sheet1").GetRow(3))
         Answer("OK")
         form.Button1.PerformClick()
         If Not Answered Then form.MenuItem31.PerformClick()
