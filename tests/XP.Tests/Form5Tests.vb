@@ -95,6 +95,10 @@ Public Class Form5Tests
             Assert.True(Item(form, route.Item2).Checked)
             Assert.Equal(2, {42, 43, 44, 45, 46, 47, 48, 59, 60, 62, 64, 65, 67, 68}.Count(Function(i) Item(form, "MenuItem" & i).Checked))
         Next
+        For Each route In routes
+            Click(form, route.Item2)
+            Assert.Same(route.Item3.Image, form.PictureBox1.Image)
+        Next
         ' A route item is not also a marking colour: red stays the colour.
         Assert.True(form.MenuItem34.Checked)
         Assert.False(form.MenuItem38.Checked)
@@ -151,6 +155,9 @@ Public Class Form5Tests
         Assert.Equal("W=300 D=300 H=150 補強ｱﾝｸﾞﾙ=30", Result(form))
         Click(form, "MenuItem12 Button1")
         Assert.Equal("W=250 D=250 H=100 補強ｱﾝｸﾞﾙ=0", Result(form))
+        Assert.EndsWith("アングル全てなし", form.Label29.Text)
+        Click(form, "MenuItem10")
+        Assert.EndsWith("アングル自動設定", form.Label29.Text)
         Shut(form)
     End Sub
 
@@ -201,7 +208,7 @@ Public Class Form5Tests
     <Fact>
     Public Sub ParametersRegisteredAndSavedAreFoundAgain()
         Dim form = Open()
-        Click(form, "MenuItem28")
+        Click(form, "MenuItem21")
         Assert.True(form.GroupBox2.Visible)
         Assert.Equal(904, form.Width)
         form.Label28.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.Label28, {EventArgs.Empty})
@@ -326,10 +333,10 @@ Public Class Form5Tests
                         End Using
                     End Function
         Assert.Equal(Color.Red.ToArgb(), pixel(22))
-        Click(form, "MenuItem32 MenuItem35")
-        Assert.Equal(Color.Blue.ToArgb(), pixel(26))
+        Click(form, "MenuItem32 MenuItem49")
+        Assert.Equal(Color.Yellow.ToArgb(), pixel(26))
         Click(form, "MenuItem40")
-        Assert.NotEqual(Color.Blue.ToArgb(), pixel(22))
+        Assert.NotEqual(Color.Yellow.ToArgb(), pixel(22))
         Shut(form)
     End Sub
 
