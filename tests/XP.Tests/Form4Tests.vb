@@ -106,6 +106,9 @@ Public Class Form4Tests
                      Assert.False(f.RadioButton1.Visible OrElse f.RadioButton4.Visible)
                      Assert.Equal({"4m未満", "4m-8m未満", "8m以上"}, Texts(f.ComboBox2))
                      Assert.Equal("100/70/2", Result(f))
+                     f.ComboBox10.Focus()
+                     GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.ComboBox10, {New KeyPressEventArgs(ChrW(13))})
+                     Assert.True(f.Button3.Focused)
                      ' An empty room name takes row 23, the first template.
                      Fill(f, "", "10", "20")
                      f.Button3.PerformClick()
