@@ -69,12 +69,7 @@ Public Class Form10Tests
     <Fact>
     Public Sub ExportWritesColumnA()
         Dim form = Opened(MakeTree())
-        Dim before = Directory.GetFiles(".", "Book*.xls").Length
-        form.Button2.PerformClick()
-        Dim books = Directory.GetFiles(".", "Book*.xls")
-        Assert.Equal(before + 1, books.Length)
-        Dim newest = books.OrderBy(Function(f) Val(Mid(Path.GetFileName(f), 5))).Last()
-        Dim sheet = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Path.GetFullPath(newest)).Worksheets(1)
+        Dim sheet = FirstSheet(BookShownBy(Sub() form.Button2.PerformClick()))
         Assert.Equal(Listed(form), {sheet.Cells(1, 1).Value, sheet.Cells(2, 1).Value}.Cast(Of String)().OrderBy(Function(s) s).ToArray())
         Assert.Null(sheet.Cells(3, 1).Value)
         CloseWithYes(form)

@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-
 Public Class Form1Tests
 
     Private Shared Function Start() As Form1
@@ -86,15 +84,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub StartsTheCalculator()
         Dim main = Start()
-        Dim calculators = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xcalc")).ToList()
-        Dim before = calculators().Select(Function(p) p.Id).ToList()
-        main.MenuItem8.PerformClick()
-        Dim calculator As Process = Nothing
-        For tries = 1 To 50
-            calculator = calculators().FirstOrDefault(Function(p) Not before.Contains(p.Id))
-            If calculator IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        Dim calculator = CalculatorStartedBy(Sub() main.MenuItem8.PerformClick())
         Assert.NotNull(calculator)
         calculator.Kill()
         Quit(main)

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class Form4Tests
 
     ''' <summary>Lays the data out, opens the form and hands it to the test; closes it answering the Excel question.</summary>
@@ -41,13 +39,8 @@ Public Class Form4Tests
 
     Private Shared ReadOnly Chosen As Drawing.Color = Drawing.Color.FromArgb(255, 128, 128)
 
-    ''' <summary>The Book*.xls files the Excel stand-in wrote into the working folder.</summary>
-    Private Shared Function Books() As String()
-        Return Directory.GetFiles(".", "Book*.xls")
-    End Function
-
     Private Shared Function Cell(book As String, row As Integer, column As Integer) As Object
-        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Path.GetFullPath(book)).Worksheets(1).Cells(row, column).Value
+        Return FirstSheet(book).Cells(row, column).Value
     End Function
 
     Private Shared Sub ClickLabel(label As Label)
@@ -269,10 +262,8 @@ Public Class Form4Tests
         WithForm(Sub(f)
                      Fill(f, "倉庫", "10", "10")
                      f.Button3.PerformClick()
-                     Dim before = Books()
                      Answer("Yes")
-                     f.MenuItem10.PerformClick()
-                     Dim book = Books().Except(before).Single()
+                     Dim book = BookShownBy(Sub() f.MenuItem10.PerformClick())
                      Assert.Equal("計算コード", Cell(book, 2, 1))
                      Assert.Equal("倉庫", Cell(book, 3, 3))
                      Assert.Equal("2", Cell(book, 3, 12))
@@ -289,14 +280,12 @@ Public Class Form4Tests
 
     <Fact>
     Public Sub ClosingOffersTheExport()
-        Dim before As String() = Nothing
-        WithForm(Sub(f)
-                     Fill(f, "倉庫", "10", "10")
-                     f.Button3.PerformClick()
-                     before = Books()
-                 End Sub, closing:="Yes")
+        Dim book = BookShownBy(Sub() WithForm(Sub(f)
+                                                  Fill(f, "倉庫", "10", "10")
+                                                  f.Button3.PerformClick()
+                                              End Sub, closing:="Yes"))
         Assert.Equal("計算結果をエクセルに出力しますか？", Messages.Last())
-        Assert.Equal("倉庫", Cell(Books().Except(before).Single(), 3, 3))
+        Assert.Equal("倉庫", Cell(book, 3, 3))
     End Sub
 
     <Fact>
@@ -424,15 +413,7 @@ Public Class Form4Tests
     <Fact>
     Public Sub StartsTheCalculatorAndExits()
         WithForm(Sub(f)
-                     Dim calculators = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xcalc")).ToList()
-                     Dim before = calculators().Select(Function(p) p.Id).ToList()
-                     f.MenuItem48.PerformClick()
-                     Dim calculator As Process = Nothing
-                     For n = 1 To 50
-                         calculator = calculators().FirstOrDefault(Function(p) Not before.Contains(p.Id))
-                         If calculator IsNot Nothing Then Exit For
-                         Threading.Thread.Sleep(100)
-                     Next
+                     Dim calculator = CalculatorStartedBy(Sub() f.MenuItem48.PerformClick())
                      Assert.NotNull(calculator)
                      calculator.Kill()
                      Answer("No")

@@ -1,7 +1,3 @@
-Imports System.Drawing
-Imports System.Reflection
-Imports Microsoft.Office.Interop
-
 Public Class Form5Tests
 
     ''' <summary>Opens the form on the shipped PBOX.kaz, as the program does.</summary>
@@ -34,11 +30,6 @@ Public Class Form5Tests
 
     Private Function Result(form As Form5) As String
         Return form.Label5.Text & " " & form.Label6.Text & " " & form.Label7.Text & " " & form.Label8.Text
-    End Function
-
-    Private Function NewestBook() As Excel.Worksheet
-        Dim path = Directory.GetFiles(".", "Book*.xls").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
-        Return New Excel.Application().Workbooks.Open(IO.Path.GetFullPath(path)).Worksheets(1)
     End Function
 
     <Fact>
@@ -242,8 +233,7 @@ Public Class Form5Tests
         Assert.Equal("B", form.ComboBox1.Items(0))
         Assert.Equal("", form.ComboBox1.Items(1))
         Answer("Yes")
-        Click(form, "MenuItem77")
-        Dim sheet = NewestBook()
+        Dim sheet = FirstSheet(BookShownBy(Sub() Click(form, "MenuItem77")))
         Assert.Equal({"A", "B", "A"}, {2, 3, 4}.Select(Function(c) sheet.Cells(2, c).Value))
         Shut(form)
         form = Open(False)
@@ -283,8 +273,7 @@ Public Class Form5Tests
         Next
         Click(form, "Button1 Button2 Button7 Button3 Button8 Button1")
         Answer("Yes")
-        Click(form, "MenuItem77")
-        Dim sheet = NewestBook()
+        Dim sheet = FirstSheet(BookShownBy(Sub() Click(form, "MenuItem77")))
         Assert.Equal("10 段目　1本目", sheet.Cells(206, 1).Value)
         Assert.Equal("19", sheet.Cells(206, 2).Value)
         Assert.Equal("2", sheet.Cells(23, 3).Value)
@@ -362,17 +351,9 @@ Public Class Form5Tests
         Click(form, "MenuItem71")
         Assert.Equal("取扱い説明書を開きます。(C)", form.StatusBar1.Panels(1).Text)
         If made Then File.Delete("C:\Denkiya\MANUAL.doc")
-        Dim calculators = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xcalc")).ToList()
-        Dim before = calculators().Select(Function(p) p.Id).ToList()
-        Click(form, "MenuItem25")
-        Dim started As List(Of Process) = Nothing
-        For i = 1 To 50
-            started = calculators().Where(Function(p) Not before.Contains(p.Id)).ToList()
-            If started.Count > 0 Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.NotEmpty(started)
-        started.ForEach(Sub(p) p.Kill())
+        Dim calculator = CalculatorStartedBy(Sub() Click(form, "MenuItem25"))
+        Assert.NotNull(calculator)
+        calculator.Kill()
         Answer("OK", "OK", "OK")
         Click(form, "MenuItem52 MenuItem53 MenuItem54")
         Assert.Contains("バージョン　Ver2.0", Messages(Messages.Count - 2))

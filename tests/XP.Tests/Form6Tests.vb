@@ -243,10 +243,6 @@ Public Class Form6Tests
         Close(form)
     End Sub
 
-    Private Function Calculators() As IEnumerable(Of Process)
-        Return Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xcalc"))
-    End Function
-
     <Fact>
     Public Sub OpensDictionaryCalculatorManualAndBoxes()
         Dim form = Open()
@@ -255,12 +251,9 @@ Public Class Form6Tests
         Assert.Equal("ＤＢ読込完了(C:)", dictionary.StatusBar1.Panels(0).Text)
         Answer("Yes")
         dictionary.Close()
-        Dim before = Calculators().Select(Function(p) p.Id).ToList()
-        form.MenuItem17.PerformClick()
-        Threading.Thread.Sleep(500)
-        Dim started = Calculators().Where(Function(p) Not before.Contains(p.Id)).ToList()
-        Assert.Single(started)
-        started(0).Kill()
+        Dim calculator = CalculatorStartedBy(Sub() form.MenuItem17.PerformClick())
+        Assert.NotNull(calculator)
+        calculator.Kill()
         Dim printed As New StringWriter()
         Dim output = Console.Out
         Console.SetOut(printed)

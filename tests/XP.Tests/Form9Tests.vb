@@ -4,10 +4,8 @@ Public Class Form9Tests
 
     ''' <summary>Runs the action, which must show one new workbook, and gives its first sheet (the file is removed).</summary>
     Private Shared Function Output(action As Action) As Object
-        Dim before = Directory.GetFiles(".", "Book*.xls")
-        action()
-        Dim book = Directory.GetFiles(".", "Book*.xls").Except(before).Single()
-        Dim sheet = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Path.GetFullPath(book)).Worksheets(1)
+        Dim book = BookShownBy(action)
+        Dim sheet = FirstSheet(book)
         File.Delete(book)
         Return sheet
     End Function

@@ -21,6 +21,31 @@ Public Module Support
         Next
     End Sub
 
+    ''' <summary>Runs the action, which shows one new workbook through the Excel stand-in, and gives the workbook's path.</summary>
+    Public Function BookShownBy(action As Action) As String
+        Dim before = Directory.GetFiles(".", "Book*.xls")
+        action()
+        Return Path.GetFullPath(Directory.GetFiles(".", "Book*.xls").Except(before).Single())
+    End Function
+
+    ''' <summary>The first sheet of a workbook, read through the Excel stand-in.</summary>
+    Public Function FirstSheet(book As String) As Object
+        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(book).Worksheets(1)
+    End Function
+
+    ''' <summary>Runs the action, which starts the calculator, and gives its process (Nothing when none started).</summary>
+    Public Function CalculatorStartedBy(action As Action) As Process
+        Dim running = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xcalc")).ToList()
+        Dim before = running().Select(Function(p) p.Id).ToList()
+        action()
+        For tries = 1 To 50
+            Dim started = running().FirstOrDefault(Function(p) Not before.Contains(p.Id))
+            If started IsNot Nothing Then Return started
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
+    End Function
+
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private WithEvents Watcher As Timer
 
