@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports NPOI.HSSF.UserModel
-
 Public Class Form3Tests
 
     ''' <summary>Opens the form, on the shipped table unless told to keep the one in place.</summary>
@@ -198,9 +195,7 @@ Public Class Form3Tests
 
     ''' <summary>Runs an export and takes the workbook the Excel stand-in wrote for it out of the folder.</summary>
     Private Shared Function Exported(export As Action, Optional keepAs As String = Nothing) As HSSFWorkbook
-        Dim before = Directory.GetFiles(".", "Book*.xls")
-        export()
-        Dim name = Directory.GetFiles(".", "Book*.xls").Except(before).Single()
+        Dim name = BookShownBy(export)
         Dim book As HSSFWorkbook
         Using stream = File.OpenRead(name)
             book = New HSSFWorkbook(stream)
