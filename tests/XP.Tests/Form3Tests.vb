@@ -360,6 +360,8 @@ Public Class Form3Tests
         Answer("Cancel")
         form.MenuItem139.PerformClick()
         Assert.True(Answered)
+        Answer("OK")
+        Assert.NotNull(PrintedBy(Sub() form.MenuItem138.PerformClick()))
         Dim page As New System.Drawing.Bitmap(400, 400)
         Dim area As New System.Drawing.Rectangle(0, 0, 400, 400)
         GetType(System.Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.PrintDocument1,

@@ -226,9 +226,8 @@ Public Class Form6Tests
         Answer("Cancel")
         form.MenuItem54.PerformClick()
         Assert.True(Answered)
-        ' With OK the document prints; this machine has no printer, which Mono reports.
         Answer("OK")
-        Assert.Throws(Of Drawing.Printing.InvalidPrinterException)(Sub() form.MenuItem52.PerformClick())
+        Assert.NotNull(PrintedBy(Sub() form.MenuItem52.PerformClick()))
         Assert.True(Answered)
         ' The page gets the picture at (50, 50).
         Dim print = GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

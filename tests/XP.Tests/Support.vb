@@ -46,6 +46,20 @@ Public Module Support
         Return Nothing
     End Function
 
+    ''' <summary>Runs the action, which prints, and gives the PDF the CUPS-PDF printer writes into ~/PDF (Nothing when none comes).</summary>
+    Public Function PrintedBy(action As Action) As String
+        Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim printed = Function() If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), New String() {})
+        Dim before = printed()
+        action()
+        For tries = 1 To 150
+            Dim made = printed().Except(before).FirstOrDefault()
+            If made IsNot Nothing Then Return made
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
+    End Function
+
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private WithEvents Watcher As Timer
 
