@@ -418,13 +418,13 @@ Partial Public Class Form4
                     Do
                         FileGet(1, KAHOU, pos)  '台帳ファイルから読み込む　　人レコード/読み込む
                         '２次元配列にした場合
-                        DD(pos, 1) = Trim(KAHOU.ROOM) '部屋名称
-                        ' Trim strips the padding of the fixed-length record fields before they
-                        ' are stored.
-                        DD(pos, 2) = Trim(KAHOU.DATAA) '小区画登録状況
-                        DD(pos, 3) = Trim(KAHOU.DATAB) '小区画面積状況
-                        DD(pos, 4) = Trim(KAHOU.DATAC) '小区画天井高さ
-                        DD(pos, 5) = Trim(KAHOU.DATAD) '小区画梁状況
+                        DD(pos, 1) = Trim(Replace(KAHOU.ROOM, vbNullChar, "")) '部屋名称
+                        ' Trim strips the space padding of the fixed-length record fields, and
+                        ' Replace the NUL padding Mono's FilePut writes, before they are stored.
+                        DD(pos, 2) = Trim(Replace(KAHOU.DATAA, vbNullChar, "")) '小区画登録状況
+                        DD(pos, 3) = Trim(Replace(KAHOU.DATAB, vbNullChar, "")) '小区画面積状況
+                        DD(pos, 4) = Trim(Replace(KAHOU.DATAC, vbNullChar, "")) '小区画天井高さ
+                        DD(pos, 5) = Trim(Replace(KAHOU.DATAD, vbNullChar, "")) '小区画梁状況
                         pos = pos + 1
                     Loop Until pos > 110
                     FileClose(1)

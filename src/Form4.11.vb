@@ -52,12 +52,12 @@ Partial Public Class Form4
                     StatusBar1.Panels(1).Text = "エクセルデータを読込み中"
                     ' Copies a fixed block of Sheet1, rows 1 to 300 and columns 1 to 20, into
                     ' DD(row, column) using the same 1-based indices as Cells. An empty cell gives
-                    ' Nothing rather than an empty string.
+                    ' Nothing, which Trim stores as an empty string, as the .kaz loader does.
                     For nn = 1 To 300
                         For n = 1 To 20
                             objCell = objBook.Worksheets("Sheet1").Cells(nn, n)
                             st = objCell.Value
-                            DD(nn, n) = st
+                            DD(nn, n) = Trim(st)
                         Next
                     Next
                 End If

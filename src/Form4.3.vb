@@ -26,6 +26,7 @@ Partial Public Class Form4
         Dim f As Boolean = True
         If Val(TextBox1.Text) < 1 Or Val(TextBox1.Text) > 100 Then
             MsgBox("1以上100以下の数値にして下さい。")
+            Exit Sub
         End If
         ' A check that cancelled the last run can leave SYORI at "ON". It is cleared here so that
         ' this run's count is not skipped by KEISANSYORIA.

@@ -205,6 +205,18 @@ Public Class Form4Tests
     End Sub
 
     <Fact>
+    Public Sub DataNumberOver100StopsTheRun()
+        WithForm(Sub(f)
+                     f.TextBox1.Text = "101"
+                     Fill(f, "倉庫", "10", "10")
+                     Answer("OK")
+                     f.Button3.PerformClick()
+                     Assert.Equal("1以上100以下の数値にして下さい。", Messages.Last())
+                     Assert.Equal("//", Result(f))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NextCalculationAndTheClears()
         WithForm(Sub(f)
                      Fill(f, "倉庫", "10", "10")
@@ -310,6 +322,31 @@ Public Class Form4Tests
                      Assert.Equal("事務所", f.TextBox9.Text)
                      Assert.Equal("事務所", f.ComboBox5.Items(0))
                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SearchesWithANewWidthAfterTheTableIsImported()
+        WithForm(Sub(f)
+                     File.Copy("C:\Denkiya\KAHOU.xls", "table.xls", True)
+                     AnswerFile(Path.GetFullPath("table.xls"))
+                     f.MenuItem12.PerformClick()
+                     Fill(f, "倉庫", "13", "10")
+                     f.Button3.PerformClick()
+                     Assert.Equal("130/70/2", Result(f))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpeningTheAutosavedDatabaseListsOnlyTheSites()
+        ' Closing the form autosaves KAHOU.kaz.
+        WithForm(Sub(f)
+                 End Sub)
+        WithForm(Sub(f)
+                     File.Copy("C:\Denkiya\KAHOU.kaz", "table.kaz", True)
+                     AnswerFile(Path.GetFullPath("table.kaz"))
+                     f.MenuItem13.PerformClick()
+                     Assert.Equal({"サンプルビル"}, Texts(f.ComboBox4))
+                 End Sub, lay:=False)
     End Sub
 
     <Fact>
