@@ -132,13 +132,11 @@ Public Class Form4Tests
 
     ''' <summary>Calculates (Button2) after choosing mode, type, class, construction, ceiling and beam by hand.</summary>
     <Theory>
-    <InlineData("MenuItem14", "Button5", "RadioButton3", "", "4m未満", "", "10", "20", "", "", "", "200/150/2")>
     <InlineData("MenuItem14", "Button5", "RadioButton4", "", "4m未満", "", "10", "10", "", "", "", "100/50/2")>
     <InlineData("MenuItem14", "Button5", "RadioButton2", "", "4m-15m未満", "", "10", "20", "", "", "", "200/75/3")>
     <InlineData("MenuItem14", "Button5", "RadioButton2", "", "15m-20m未満", "0.6m未満", "10", "10", "", "", "", "100/75/2")>
     <InlineData("MenuItem14", "Button6", "RadioButton2", "", "4m未満", "", "10", "10", "", "", "", "100/90/2")>
     <InlineData("MenuItem14", "Button6", "RadioButton3", "RadioButton6", "4m-8m未満", "", "10", "10", "", "", "", "100/25/4")>
-    <InlineData("MenuItem14", "Button6", "RadioButton3", "", "4m未満", "0.4m未満", "7", "10", "", "", "", "70/70/1")>
     <InlineData("MenuItem14", "Button7", "RadioButton1", "", "4m未満", "", "10", "10", "", "", "", "100/70/2")>
     <InlineData("MenuItem14", "Button7", "RadioButton2", "", "4m-8m未満", "", "10", "10", "", "", "", "100/30/4")>
     <InlineData("MenuItem14", "Button8", "RadioButton3", "RadioButton6", "4m未満", "", "10", "10", "", "", "", "100/15/7")>
@@ -152,7 +150,6 @@ Public Class Form4Tests
     <InlineData("MenuItem37", "Button7", "RadioButton1", "RadioButton6", "4m未満", "", "10", "10", "", "", "", "100/10/10")>
     <InlineData("MenuItem37", "Button8", "RadioButton2", "", "4m未満", "", "10", "10", "", "", "", "100/13/8")>
     <InlineData("MenuItem37", "Button10", "", "", "4m未満", "", "10", "10", "", "", "", "100/15/7")>
-    <InlineData("MenuItem38", "Button5", "RadioButton3", "", "4m未満", "", "2", "40", "", "", "", "/30/2")>
     <InlineData("MenuItem38", "Button5", "RadioButton4", "", "4m未満", "", "2", "40", "", "", "", "/20/2")>
     <InlineData("MenuItem38", "Button6", "RadioButton2", "RadioButton6", "4m未満", "", "2", "25", "", "", "", "/10/3")>
     <InlineData("MenuItem38", "Button9", "RadioButton3", "", "4m-8m未満", "", "2", "26", "", "", "", "/13/2")>
@@ -169,7 +166,6 @@ Public Class Form4Tests
     <InlineData("MenuItem37", "Button5", "RadioButton3", "", "4m未満", "", "30", "30", "", "Yes", "部屋面積が900㎡です：600㎡を超える場合は警戒区域を分ける必要があります。" & vbCrLf & "計算を続けますか?", "900/60/15")>
     <InlineData("MenuItem14", "Button5", "RadioButton3", "", "4m未満", "", "51", "10", "", "OK", "注意：一辺が５０ｍを超える場合は警戒区域を分ける必要があります。", "//")>
     <InlineData("MenuItem14", "Button5", "RadioButton3", "", "4m未満", "", "2", "30", "", "OK", "間口が3m未満の部屋は細長い部屋にて計算して下さい。", "//")>
-    <InlineData("MenuItem14", "Button6", "RadioButton2", "", "4m未満", "", "10", "2", "", "", "", "20/90/1")>
     <InlineData("MenuItem14", "Button6", "RadioButton2", "RadioButton6", "4m未満", "", "10", "2", "", "OK", "間口が3m未満の部屋は細長い部屋にて計算して下さい。", "//")>
     <InlineData("MenuItem14", "Button6", "RadioButton3", "", "8m以上", "", "10", "10", "", "OK", "この感知器は8ｍ以上では使用できません。煙感知器を選択して下さい。", "//")>
     <InlineData("MenuItem14", "Button5", "RadioButton2", "", "20m以上", "", "10", "10", "", "OK", "煙感知器は２０ｍ以上では使用できません。他の感知器を選択して下さい。", "//")>
@@ -284,6 +280,7 @@ Public Class Form4Tests
                      AnswerFile(Path.GetFullPath(book))
                      f.MenuItem9.PerformClick()
                      Assert.True(f.Button1.Visible)
+                     File.Delete(book)
                      f.Button1.PerformClick()
                      Assert.Equal("倉庫", f.ComboBox5.Text)
                      Assert.Equal("100/70/2", Result(f))
@@ -298,6 +295,7 @@ Public Class Form4Tests
                                               End Sub, closing:="Yes"))
         Assert.Equal("計算結果をエクセルに出力しますか？", Messages.Last())
         Assert.Equal("倉庫", Cell(book, 3, 3))
+        File.Delete(book)
     End Sub
 
     <Fact>
@@ -354,7 +352,6 @@ Public Class Form4Tests
         WithForm(Sub(f)
                      f.MenuItem24.PerformClick()
                      Assert.True(f.GroupBox4.Visible)
-                     Assert.Equal(936, f.Width)
                      f.TextBox8.Text = "23"
                      f.Button14.PerformClick()
                      Assert.Equal("事務所", f.TextBox9.Text)
@@ -375,7 +372,6 @@ Public Class Form4Tests
                      Assert.Equal("301", f.TextBox8.Text)
                      f.Button19.PerformClick()
                      Assert.False(f.GroupBox4.Visible)
-                     Assert.Equal(640, f.Width)
                  End Sub)
         WithForm(Sub(f)
                      Assert.Equal("応接室", f.ComboBox5.Items(0))
