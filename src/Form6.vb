@@ -713,12 +713,12 @@ L0:
             JIKAZU = Len(DD(n, 1))
             If 20 = JIKAZU Then : OWARI = n : Label2.Text = OWARI : Exit For : End If
         Next n
-        ' Str adds a leading space to a positive number. Here the count of "1" rows is raised by
-        ' two: with 4 rows starting with "1", the new key is "1- 6".
+        ' Str adds a leading space to a positive number. The count of "1" rows is raised by one:
+        ' with 6 rows starting with "1", the new key is "1- 7".
         If HYOUJI = "JUSHIN" Then
             For n = 1 To 1000
                 If "1" = Microsoft.VisualBasic.Left(DD(n, 1), 1) Then KAUNT = KAUNT + 1
-            Next n : KAUNT = KAUNT + 1
+            Next n
             Label1.Text = "1-" & Str(KAUNT + 1) : Label2.Text = OWARI : DD(OWARI, 1) = "1-" & Str(KAUNT + 1)
         End If
         ' The other categories use the plain count, so 4 rows starting with "2" give "2- 4". With

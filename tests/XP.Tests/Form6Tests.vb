@@ -200,6 +200,16 @@ Public Class Form6Tests
     End Sub
 
     <Fact>
+    Public Sub AddedReceiverTakesNextNumber()
+        Dim form = Open()
+        form.MenuItem3.PerformClick() ' 受信機・発信機・他: 6 items
+        form.ComboBox1.Text = "R型受信機"
+        form.MenuItem19.PerformClick()
+        Assert.Equal("1- 7", form.Label1.Text)
+        Close(form)
+    End Sub
+
+    <Fact>
     Public Sub ImportsTableFromExcel()
         LayDenkiya()
         File.WriteAllBytes("C:\Denkiya\GAZOU.kaz", Enumerable.Repeat(CByte(32), 454000).ToArray())
