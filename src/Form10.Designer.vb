@@ -333,7 +333,6 @@ Partial Class Form10
         '
         'Form10
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(568, 359)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.CheckBox3, Me.StatusBar1, Me.RadioButton2, Me.RadioButton1, Me.CheckBox2, Me.Label1, Me.ListBox1, Me.Button3, Me.Button2, Me.ComboBox1, Me.CheckBox1, Me.TreeView1})

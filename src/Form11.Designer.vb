@@ -69,7 +69,6 @@ Partial Class Form11
         '
         'Form11
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(192, Byte))
         Me.ClientSize = New System.Drawing.Size(328, 204)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.TextBox1, Me.StatusBar1, Me.Button2, Me.Button1})

@@ -607,7 +607,6 @@ Partial Class Form6
         '
         'Form6
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.BackColor = System.Drawing.Color.FromArgb(192, 255, 192)
         Me.ClientSize = New System.Drawing.Size(576, 519)
         Me.ContextMenu = Me.ContextMenu1

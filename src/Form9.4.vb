@@ -674,7 +674,6 @@ Partial Public Class Form9
         '
         'Form9
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(416, 495)
         Me.ContextMenu = Me.ContextMenu1
