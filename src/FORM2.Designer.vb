@@ -192,7 +192,7 @@ Partial Class Form2
         Me.Button16.Name = "Button16"
         Me.Button16.Size = New System.Drawing.Size(64, 24)
         Me.Button16.TabIndex = 3
-        Me.Button16.Text = "Button16"
+        Me.Button16.Text = ""
         '
         'Button17
         '
@@ -209,7 +209,7 @@ Partial Class Form2
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(168, 136)
         Me.GroupBox1.TabIndex = 5
-        Me.GroupBox1.Text = "GroupBox1"
+        Me.GroupBox1.Text = ""
         '
         'Label1
         '
@@ -217,7 +217,7 @@ Partial Class Form2
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(56, 20)
         Me.Label1.TabIndex = 6
-        Me.Label1.Text = "Label1"
+        Me.Label1.Text = ""
         '
         'ComboBox1
         '
@@ -232,7 +232,7 @@ Partial Class Form2
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(56, 20)
         Me.Label2.TabIndex = 8
-        Me.Label2.Text = "Label2"
+        Me.Label2.Text = ""
         '
         'ComboBox2
         '
@@ -247,7 +247,7 @@ Partial Class Form2
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(56, 20)
         Me.Label3.TabIndex = 10
-        Me.Label3.Text = "Label3"
+        Me.Label3.Text = ""
         '
         'ComboBox3
         '
@@ -262,7 +262,7 @@ Partial Class Form2
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(56, 20)
         Me.Label4.TabIndex = 12
-        Me.Label4.Text = "Label4"
+        Me.Label4.Text = ""
         '
         'ComboBox4
         '
@@ -278,7 +278,7 @@ Partial Class Form2
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(168, 136)
         Me.GroupBox2.TabIndex = 14
-        Me.GroupBox2.Text = "GroupBox2"
+        Me.GroupBox2.Text = ""
         '
         'Label5
         '
@@ -286,7 +286,7 @@ Partial Class Form2
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(56, 20)
         Me.Label5.TabIndex = 15
-        Me.Label5.Text = "Label5"
+        Me.Label5.Text = ""
         '
         'ComboBox6
         '
@@ -301,7 +301,7 @@ Partial Class Form2
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(56, 20)
         Me.Label6.TabIndex = 17
-        Me.Label6.Text = "Label6"
+        Me.Label6.Text = ""
         '
         'ComboBox7
         '
@@ -316,7 +316,7 @@ Partial Class Form2
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(56, 20)
         Me.Label7.TabIndex = 19
-        Me.Label7.Text = "Label7"
+        Me.Label7.Text = ""
         '
         'TextBox1
         '
@@ -332,7 +332,7 @@ Partial Class Form2
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(56, 20)
         Me.Label8.TabIndex = 21
-        Me.Label8.Text = "Label8"
+        Me.Label8.Text = ""
         '
         'TextBox2
         '
@@ -348,7 +348,7 @@ Partial Class Form2
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(56, 20)
         Me.Label9.TabIndex = 23
-        Me.Label9.Text = "Label9"
+        Me.Label9.Text = ""
         '
         'Label10
         '
@@ -356,7 +356,7 @@ Partial Class Form2
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(56, 20)
         Me.Label10.TabIndex = 24
-        Me.Label10.Text = "Label10"
+        Me.Label10.Text = ""
         '
         'Label11
         '
@@ -364,7 +364,7 @@ Partial Class Form2
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(56, 20)
         Me.Label11.TabIndex = 25
-        Me.Label11.Text = "Label11"
+        Me.Label11.Text = ""
         '
         'Label12
         '
@@ -372,7 +372,7 @@ Partial Class Form2
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(56, 20)
         Me.Label12.TabIndex = 26
-        Me.Label12.Text = "Label12"
+        Me.Label12.Text = ""
         '
         'Label13
         '
@@ -380,7 +380,7 @@ Partial Class Form2
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(56, 20)
         Me.Label13.TabIndex = 27
-        Me.Label13.Text = "Label13"
+        Me.Label13.Text = ""
         '
         'Label14
         '
@@ -388,7 +388,7 @@ Partial Class Form2
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(56, 20)
         Me.Label14.TabIndex = 28
-        Me.Label14.Text = "Label14"
+        Me.Label14.Text = ""
         '
         'Label15
         '
@@ -396,7 +396,7 @@ Partial Class Form2
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(56, 20)
         Me.Label15.TabIndex = 29
-        Me.Label15.Text = "Label15"
+        Me.Label15.Text = ""
         '
         'Label16
         '
@@ -404,7 +404,7 @@ Partial Class Form2
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(56, 20)
         Me.Label16.TabIndex = 30
-        Me.Label16.Text = "Label16"
+        Me.Label16.Text = ""
         '
         'Label17
         '
@@ -412,7 +412,7 @@ Partial Class Form2
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(56, 20)
         Me.Label17.TabIndex = 31
-        Me.Label17.Text = "Label17"
+        Me.Label17.Text = ""
         '
         'Button1
         '
@@ -420,7 +420,7 @@ Partial Class Form2
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(70, 24)
         Me.Button1.TabIndex = 32
-        Me.Button1.Text = "Button1"
+        Me.Button1.Text = ""
         '
         'Button2
         '
@@ -428,7 +428,7 @@ Partial Class Form2
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(70, 24)
         Me.Button2.TabIndex = 33
-        Me.Button2.Text = "Button2"
+        Me.Button2.Text = ""
         '
         'Button3
         '
@@ -436,7 +436,7 @@ Partial Class Form2
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(70, 24)
         Me.Button3.TabIndex = 34
-        Me.Button3.Text = "Button3"
+        Me.Button3.Text = ""
         '
         'Button4
         '
@@ -444,7 +444,7 @@ Partial Class Form2
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(70, 24)
         Me.Button4.TabIndex = 35
-        Me.Button4.Text = "Button4"
+        Me.Button4.Text = ""
         '
         'Button5
         '
@@ -452,7 +452,7 @@ Partial Class Form2
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(70, 24)
         Me.Button5.TabIndex = 36
-        Me.Button5.Text = "Button5"
+        Me.Button5.Text = ""
         '
         'Button6
         '
@@ -460,7 +460,7 @@ Partial Class Form2
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(70, 24)
         Me.Button6.TabIndex = 37
-        Me.Button6.Text = "Button6"
+        Me.Button6.Text = ""
         '
         'Button7
         '
@@ -468,7 +468,7 @@ Partial Class Form2
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(70, 24)
         Me.Button7.TabIndex = 38
-        Me.Button7.Text = "Button7"
+        Me.Button7.Text = ""
         '
         'Button8
         '
@@ -476,7 +476,7 @@ Partial Class Form2
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(70, 24)
         Me.Button8.TabIndex = 39
-        Me.Button8.Text = "Button8"
+        Me.Button8.Text = ""
         '
         'Button9
         '
@@ -484,7 +484,7 @@ Partial Class Form2
         Me.Button9.Name = "Button9"
         Me.Button9.Size = New System.Drawing.Size(70, 24)
         Me.Button9.TabIndex = 40
-        Me.Button9.Text = "Button9"
+        Me.Button9.Text = ""
         '
         'Button10
         '
@@ -492,7 +492,7 @@ Partial Class Form2
         Me.Button10.Name = "Button10"
         Me.Button10.Size = New System.Drawing.Size(70, 24)
         Me.Button10.TabIndex = 41
-        Me.Button10.Text = "Button10"
+        Me.Button10.Text = ""
         '
         'Button11
         '
@@ -500,7 +500,7 @@ Partial Class Form2
         Me.Button11.Name = "Button11"
         Me.Button11.Size = New System.Drawing.Size(70, 24)
         Me.Button11.TabIndex = 42
-        Me.Button11.Text = "Button11"
+        Me.Button11.Text = ""
         '
         'Button12
         '
@@ -508,7 +508,7 @@ Partial Class Form2
         Me.Button12.Name = "Button12"
         Me.Button12.Size = New System.Drawing.Size(70, 24)
         Me.Button12.TabIndex = 43
-        Me.Button12.Text = "Button12"
+        Me.Button12.Text = ""
         '
         'Button13
         '
@@ -516,7 +516,7 @@ Partial Class Form2
         Me.Button13.Name = "Button13"
         Me.Button13.Size = New System.Drawing.Size(70, 24)
         Me.Button13.TabIndex = 44
-        Me.Button13.Text = "Button13"
+        Me.Button13.Text = ""
         '
         'Button14
         '
@@ -524,7 +524,7 @@ Partial Class Form2
         Me.Button14.Name = "Button14"
         Me.Button14.Size = New System.Drawing.Size(70, 24)
         Me.Button14.TabIndex = 45
-        Me.Button14.Text = "Button14"
+        Me.Button14.Text = ""
         '
         'Button15
         '
@@ -532,7 +532,7 @@ Partial Class Form2
         Me.Button15.Name = "Button15"
         Me.Button15.Size = New System.Drawing.Size(70, 24)
         Me.Button15.TabIndex = 46
-        Me.Button15.Text = "Button15"
+        Me.Button15.Text = ""
         '
         'Button18
         '
@@ -540,7 +540,7 @@ Partial Class Form2
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(70, 24)
         Me.Button18.TabIndex = 47
-        Me.Button18.Text = "Button18"
+        Me.Button18.Text = ""
         '
         'StatusBar1
         '
