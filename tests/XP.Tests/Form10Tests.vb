@@ -69,7 +69,9 @@ Public Class Form10Tests
     <Fact>
     Public Sub ExportWritesColumnA()
         Dim form = Opened(MakeTree())
-        Dim sheet = FirstSheet(BookShownBy(Sub() form.Button2.PerformClick()))
+        Dim book = BookShownBy(Sub() form.Button2.PerformClick())
+        Dim sheet = FirstSheet(book)
+        File.Delete(book)
         Assert.Equal(Listed(form), {sheet.Cells(1, 1).Value, sheet.Cells(2, 1).Value}.Cast(Of String)().OrderBy(Function(s) s).ToArray())
         Assert.Null(sheet.Cells(3, 1).Value)
         CloseWithYes(form)

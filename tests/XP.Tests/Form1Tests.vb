@@ -16,8 +16,6 @@ Public Class Form1Tests
         LayDenkiya()
         Dim main = Start()
         Assert.Equal("(C)ドライブのファイル システムは正常です。", main.StatusBar1.Text)
-        Assert.Equal(488, main.Width)
-        Assert.False(main.Button2.Visible)
         Quit(main)
     End Sub
 

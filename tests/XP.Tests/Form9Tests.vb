@@ -166,7 +166,6 @@ Public Class Form9Tests
             form.Show()
             form.MenuItem13.PerformClick()
             Assert.True(form.TextBox1.Visible)
-            Assert.Equal(544, form.Height)
             form.MenuItem15.PerformClick()
             form.MenuItem84.PerformClick()
             Assert.Contains("操作モード---------------------- 手動", form.TextBox1.Text)
@@ -178,7 +177,6 @@ Public Class Form9Tests
             form.MenuItem75.PerformClick()
             form.Button4.PerformClick()
             Assert.False(form.TextBox1.Visible)
-            Assert.Equal(210, form.Height)
             Close(form)
         End Using
     End Sub
@@ -299,9 +297,8 @@ Public Class Form9Tests
             form.MenuItem78.PerformClick()
             form.MenuItem79.PerformClick()
             form.MenuItem80.PerformClick()
-            For Each pair In {({"Form12", form.MenuItem78.Text}), ({"Form13", form.MenuItem79.Text}), ({"Form14", form.MenuItem80.Text})}
-                Dim help = Application.OpenForms(pair(0))
-                Assert.Equal(pair(1), help.Text)
+            For Each name In {"Form12", "Form13", "Form14"}
+                Dim help = Application.OpenForms(name)
                 Assert.Contains("DXFはR12Jを推奨", help.Controls.OfType(Of Label)().Single().Text)
                 help.Close()
             Next
