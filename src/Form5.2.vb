@@ -89,16 +89,14 @@ Partial Public Class Form5
 		
 	End Sub
 	''' <summary>
-	''' The line options exist as two mirrored menus: 29/41, 31/42 and 32/43. This clears all six so
-	''' that each handler can check exactly one pair.
+	''' The dot sizes are 29, 31 and 32, and 29 has the twin 41 in the picture's menu; 42 and 43 are
+	''' route items. This clears the four so that each handler can check exactly one size.
 	''' </summary>
 	Private Sub SEN()
 		MenuItem29.Checked = False
 		MenuItem31.Checked = False
 		MenuItem32.Checked = False
 		MenuItem41.Checked = False
-		MenuItem42.Checked = False
-		MenuItem43.Checked = False
 	End Sub
 	Private Sub MenuItem29_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
 		SEN()
@@ -113,7 +111,6 @@ Partial Public Class Form5
 	Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
 		SEN()
 		MenuItem31.Checked = True
-		MenuItem42.Checked = True
 	End Sub
 	Private Sub MenuItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		SEN()
@@ -123,7 +120,6 @@ Partial Public Class Form5
 	Private Sub MenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem32.Click
 		SEN()
 		MenuItem32.Checked = True
-		MenuItem43.Checked = True
 	End Sub
 	Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		SEN()
@@ -131,8 +127,8 @@ Partial Public Class Form5
 		MenuItem43.Checked = True
 	End Sub
 	''' <summary>
-	''' The colour options are mirrored in the same way: 34/46, 35/47, 36/48, 37/49 and 38/45.
-	''' Clearing all ten first keeps only one pair checked.
+	''' The colours are 34, 35, 36, 37 and 38, and only 37 has a twin, 49, in the picture's menu;
+	''' 45 to 48 are route items. Clearing all six first keeps only one colour checked.
 	''' </summary>
 	Private Sub IRO()
 		MenuItem34.Checked = False
@@ -141,16 +137,11 @@ Partial Public Class Form5
 		MenuItem37.Checked = False
 		MenuItem38.Checked = False
 		
-		MenuItem45.Checked = False
-		MenuItem46.Checked = False
-		MenuItem47.Checked = False
-		MenuItem48.Checked = False
 		MenuItem49.Checked = False
 	End Sub
 	Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem38.Click
 		IRO()
 		MenuItem38.Checked = True
-		MenuItem45.Checked = True
 	End Sub
 	Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		IRO()
@@ -160,7 +151,6 @@ Partial Public Class Form5
 	Private Sub MenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
 		IRO()
 		MenuItem34.Checked = True
-		MenuItem46.Checked = True
 	End Sub
 	Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		IRO()
@@ -170,7 +160,6 @@ Partial Public Class Form5
 	Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
 		IRO()
 		MenuItem35.Checked = True
-		MenuItem47.Checked = True
 	End Sub
 	Private Sub MenuItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		IRO()
@@ -180,7 +169,6 @@ Partial Public Class Form5
 	Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
 		IRO()
 		MenuItem36.Checked = True
-		MenuItem48.Checked = True
 	End Sub
 	Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		IRO()
@@ -225,11 +213,11 @@ Partial Public Class Form5
 			FileOpen(1, "C:\Denkiya\PBOX.kaz", OpenMode.Random, , , Len(PBOX))
 			For pos = 1 To 100
 				FileGet(1, PBOX, pos)
-				DBASE(pos, 1) = Trim(PBOX.NAICHI)
-				DBASE(pos, 2) = Trim(PBOX.NANI)
-				DBASE(pos, 3) = Trim(PBOX.NASAN)
-				DBASE(pos, 4) = Trim(PBOX.NASHI)
-				DBASE(pos, 5) = Trim(PBOX.NAGO)
+				DBASE(pos, 1) = Trim(VB.Replace(PBOX.NAICHI, vbNullChar, ""))
+				DBASE(pos, 2) = Trim(VB.Replace(PBOX.NANI, vbNullChar, ""))
+				DBASE(pos, 3) = Trim(VB.Replace(PBOX.NASAN, vbNullChar, ""))
+				DBASE(pos, 4) = Trim(VB.Replace(PBOX.NASHI, vbNullChar, ""))
+				DBASE(pos, 5) = Trim(VB.Replace(PBOX.NAGO, vbNullChar, ""))
 			Next 
 			FileClose(1)
 			StatusBar1.Panels.Item(1).Text = "データベースを読込み完了(C)"
@@ -237,11 +225,11 @@ Partial Public Class Form5
 			FileOpen(1, "D:\Denkiya\PBOX.kaz", OpenMode.Random, , , Len(PBOX))
 			For pos = 1 To 100
 				FileGet(1, PBOX, pos)
-				DBASE(pos, 1) = Trim(PBOX.NAICHI)
-				DBASE(pos, 2) = Trim(PBOX.NANI)
-				DBASE(pos, 3) = Trim(PBOX.NASAN)
-				DBASE(pos, 4) = Trim(PBOX.NASHI)
-				DBASE(pos, 5) = Trim(PBOX.NAGO)
+				DBASE(pos, 1) = Trim(VB.Replace(PBOX.NAICHI, vbNullChar, ""))
+				DBASE(pos, 2) = Trim(VB.Replace(PBOX.NANI, vbNullChar, ""))
+				DBASE(pos, 3) = Trim(VB.Replace(PBOX.NASAN, vbNullChar, ""))
+				DBASE(pos, 4) = Trim(VB.Replace(PBOX.NASHI, vbNullChar, ""))
+				DBASE(pos, 5) = Trim(VB.Replace(PBOX.NAGO, vbNullChar, ""))
 			Next 
 			FileClose(1)
 			StatusBar1.Panels.Item(1).Text = "データベースを読込み完了(D)"

@@ -58,7 +58,7 @@ Partial Public Class Form5
                         ' ユーザー columns that LISTBOXHYOUJI shows.
                         For C = 2 To 6
                             ObjRange = ObjSht.Worksheets("Sheet1").Cells(r, C)
-                            MATI = CStr(ObjRange.Value)
+                            MATI = CStr(ObjRange.Value) & ""
                             ' Cell (r, C) lands in DBASE(r - 2, C - 1), so spreadsheet rows 3 to
                             ' 100 fill table rows 1 to 98 and columns B to F fill table columns 1
                             ' to 5. For example, B3 goes to DBASE(1, 1) and F100 to DBASE(98, 5),
@@ -427,9 +427,9 @@ ERRH:
             LISTBOXHYOUJI()
             MONITA()
         End If
-        ' The angle setting is written into column 1, the 標準 column, whatever mode is active;
-        ' MenuItem11, 12, 14 and 15 do the same for rows 4 and 2.
-        DBASE(4, 1) = "自動設定"
+        ' The angle setting is written into the active mode's column, as MenuItem11 and 12 do;
+        ' MenuItem14 and 15 write row 2 into column 1, the 標準 column, which MONITA reads.
+        DBASE(4, MOOD) = "自動設定"
         ANGLU = "自動設定"
         MenuItem10.Checked = True
         MenuItem11.Checked = False
@@ -438,7 +438,7 @@ ERRH:
     End Sub
 
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
-        DBASE(4, 1) = "全て取付"
+        DBASE(4, MOOD) = "全て取付"
 
         ANGLU = "全て取付"
         MenuItem11.Checked = True
@@ -448,7 +448,7 @@ ERRH:
     End Sub
 
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
-        DBASE(4, 1) = "全てなし"
+        DBASE(4, MOOD) = "全てなし"
 
         ANGLU = "全てなし"
         MenuItem12.Checked = True

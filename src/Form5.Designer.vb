@@ -278,7 +278,7 @@ Partial Class Form5
         '
         Me.Label5.Location = New System.Drawing.Point(112, 73)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(100, 16)
+        Me.Label5.Size = New System.Drawing.Size(64, 16)
         Me.Label5.TabIndex = 3
         Me.Label5.Text = ""
         '
@@ -286,7 +286,7 @@ Partial Class Form5
         '
         Me.Label6.Location = New System.Drawing.Point(296, 91)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(100, 16)
+        Me.Label6.Size = New System.Drawing.Size(64, 16)
         Me.Label6.TabIndex = 4
         Me.Label6.Text = ""
         '
@@ -294,7 +294,7 @@ Partial Class Form5
         '
         Me.Label7.Location = New System.Drawing.Point(16, 245)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(100, 16)
+        Me.Label7.Size = New System.Drawing.Size(64, 16)
         Me.Label7.TabIndex = 5
         Me.Label7.Text = ""
         '

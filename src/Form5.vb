@@ -46,22 +46,23 @@ Partial Public Class Form5
         Dim b As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
         Dim f As Long
 
-        ' Each test is true when either item of the pair is checked, because = binds tighter than
-        ' Or. The sizes are tried small, medium, then large, and the first checked one wins. If no
-        ' size item is checked, nothing is drawn at all.
+        ' The small and yellow tests are true when either item of their pair is checked, because =
+        ' binds tighter than Or; 42, 43 and 45 to 48 are route items and are not read. The sizes are
+        ' tried small, medium, then large, and the first checked one wins. If no size item is
+        ' checked, nothing is drawn at all.
         If MenuItem29.Checked Or MenuItem41.Checked = kk Then
             ' The colours are tried in order black, red, blue, green, yellow, so black wins if
             ' more than one is checked.
-            If MenuItem38.Checked Or MenuItem45.Checked = kk Then
+            If MenuItem38.Checked = kk Then
                 b.Color = Color.Black
             Else
-                If MenuItem34.Checked Or MenuItem46.Checked = kk Then
+                If MenuItem34.Checked = kk Then
                     b.Color = Color.Red
                 Else
-                    If MenuItem35.Checked Or MenuItem47.Checked = kk Then
+                    If MenuItem35.Checked = kk Then
                         b.Color = Color.Blue
                     Else
-                        If MenuItem36.Checked Or MenuItem48.Checked = kk Then
+                        If MenuItem36.Checked = kk Then
                             b.Color = Color.Green
                         Else
                             If MenuItem37.Checked Or MenuItem49.Checked = kk Then
@@ -82,17 +83,17 @@ Partial Public Class Form5
             Next f
 
 
-        ElseIf MenuItem31.Checked Or MenuItem42.Checked = kk Then
-            If MenuItem38.Checked Or MenuItem45.Checked = kk Then
+        ElseIf MenuItem31.Checked = kk Then
+            If MenuItem38.Checked = kk Then
                 b.Color = Color.Black
             Else
-                If MenuItem34.Checked Or MenuItem46.Checked = kk Then
+                If MenuItem34.Checked = kk Then
                     b.Color = Color.Red
                 Else
-                    If MenuItem35.Checked Or MenuItem47.Checked = kk Then
+                    If MenuItem35.Checked = kk Then
                         b.Color = Color.Blue
                     Else
-                        If MenuItem36.Checked Or MenuItem48.Checked = kk Then
+                        If MenuItem36.Checked = kk Then
                             b.Color = Color.Green
                         Else
                             If MenuItem37.Checked Or MenuItem49.Checked = kk Then
@@ -108,17 +109,17 @@ Partial Public Class Form5
             Next f
 
 
-        ElseIf MenuItem32.Checked Or MenuItem43.Checked = kk Then
-            If MenuItem38.Checked Or MenuItem45.Checked = kk Then
+        ElseIf MenuItem32.Checked = kk Then
+            If MenuItem38.Checked = kk Then
                 b.Color = Color.Black
             Else
-                If MenuItem34.Checked Or MenuItem46.Checked = kk Then
+                If MenuItem34.Checked = kk Then
                     b.Color = Color.Red
                 Else
-                    If MenuItem35.Checked Or MenuItem47.Checked = kk Then
+                    If MenuItem35.Checked = kk Then
                         b.Color = Color.Blue
                     Else
-                        If MenuItem36.Checked Or MenuItem48.Checked = kk Then
+                        If MenuItem36.Checked = kk Then
                             b.Color = Color.Green
                         Else
                             If MenuItem37.Checked Or MenuItem49.Checked = kk Then

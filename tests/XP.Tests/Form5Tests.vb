@@ -36,6 +36,20 @@ Public Class Form5Tests
         Return sheet
     End Function
 
+    ''' <summary>Marks a dot at (20, 20), as a move with the left button held over the picture does.</summary>
+    Private Sub Mark(form As Form5)
+        Dim move = GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance)
+        move.Invoke(form.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 0, 20, 20, 0)})
+    End Sub
+
+    ''' <summary>The colour the picture shows now at (x, 22).</summary>
+    Private Function Pixel(form As Form5, x As Integer) As Integer
+        Using shot As New Bitmap(form.PictureBox1.Width, form.PictureBox1.Height)
+            form.PictureBox1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
+            Return shot.GetPixel(x, 22).ToArgb()
+        End Using
+    End Function
+
     Private Function Result(form As Form5) As String
         Return form.Label5.Text & " " & form.Label6.Text & " " & form.Label7.Text & " " & form.Label8.Text
     End Function
@@ -160,6 +174,27 @@ Public Class Form5Tests
     End Sub
 
     <Fact>
+    Public Sub AngleRuleFollowsTheMenuInTheActiveMode()
+        Dim form = Open()
+        Click(form, "MenuItem7 MenuItem11 Button8 Button8 Button8 Button1")
+        Assert.Equal("W=370 D=370 H=130 補強ｱﾝｸﾞﾙ=25", Result(form))
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub MarkingColourLeavesTheRouteAlone()
+        Dim form = Open()
+        Click(form, "MenuItem64 MenuItem35")
+        Assert.True(form.MenuItem45.Checked)
+        Assert.False(form.MenuItem47.Checked)
+        Mark(form)
+        Assert.Equal(Color.Blue.ToArgb(), Pixel(form, 22))
+        Click(form, "MenuItem47")
+        Assert.Equal("ねじり左曲り計算 by jaldavex(有)", form.Text)
+        Shut(form)
+    End Sub
+
+    <Fact>
     Public Sub CalculateRefusesAWrongDataNumberAndAnEmptyBox()
         Dim form = Open()
         Answer("OK")
@@ -247,6 +282,27 @@ Public Class Form5Tests
     End Sub
 
     <Fact>
+    Public Sub BlankNamesSavedStayOutOfTheHistory()
+        Dim form = Open()
+        Click(form, "MenuItem18")
+        Shut(form)
+        form = Open(False)
+        Assert.Empty(form.ComboBox1.Items)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub CalculatesWithANewNameAfterImportingTheShippedTable()
+        Dim form = Open()
+        AnswerFile(Path.GetFullPath("C:\Denkiya\PBOX.xls"))
+        Click(form, "MenuItem55")
+        form.ComboBox1.Text = "新規"
+        Click(form, "Button6 Button1")
+        Assert.Equal("新規", form.ComboBox1.Items(0))
+        Shut(form)
+    End Sub
+
+    <Fact>
     Public Sub ImportsTheTableFromExcel()
         Dim form = Open()
         Dim book As NPOI.HSSF.UserModel.HSSFWorkbook
@@ -316,19 +372,12 @@ Public Class Form5Tests
     <Fact>
     Public Sub SketchesOnThePicture()
         Dim form = Open()
-        Dim move = GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance)
-        move.Invoke(form.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 0, 20, 20, 0)})
-        Dim pixel = Function(x As Integer)
-                        Using shot As New Bitmap(form.PictureBox1.Width, form.PictureBox1.Height)
-                            form.PictureBox1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
-                            Return shot.GetPixel(x, 22).ToArgb()
-                        End Using
-                    End Function
-        Assert.Equal(Color.Red.ToArgb(), pixel(22))
+        Mark(form)
+        Assert.Equal(Color.Red.ToArgb(), Pixel(form, 22))
         Click(form, "MenuItem32 MenuItem49")
-        Assert.Equal(Color.Yellow.ToArgb(), pixel(26))
+        Assert.Equal(Color.Yellow.ToArgb(), Pixel(form, 26))
         Click(form, "MenuItem40")
-        Assert.NotEqual(Color.Yellow.ToArgb(), pixel(22))
+        Assert.NotEqual(Color.Yellow.ToArgb(), Pixel(form, 22))
         Shut(form)
     End Sub
 
