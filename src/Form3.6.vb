@@ -222,19 +222,6 @@ Partial Public Class Form3
 	Private Sub KURIA()
 		PictureBox1.Image = Nothing
 
-		If DD(65, 2) = "RACK" Then
-			Me.Text = "電圧降下計算・ラック by jaldavex(有)"
-			PictureBox1.Image = Nothing
-			PictureBox1.Image = PictureBox3.Image
-			Button14.Text = "クリアー"
-
-		ElseIf DD(65, 2) = "PIPE" Then
-			Me.Text = "電圧降下計算・配管 by jaldavex(有)"
-			PictureBox1.Image = Nothing
-			PictureBox1.Image = PictureBox2.Image
-			Button14.Text = "クリアー"
-		End If
-
 		ComboBox1.Visible = True
 		ComboBox3.Visible = True
 		ComboBox4.Visible = True
@@ -249,7 +236,8 @@ Partial Public Class Form3
 		Label10.Visible = True
 		Label27.Visible = True
 
-		' The clear branch empties only the inputs. It leaves the result boxes to TUGINOKEISAN.
+		' Tested before the RACK and PIPE branch below sets 「クリアー」. The clear branch empties only
+		' the inputs. It leaves the result boxes to TUGINOKEISAN, whose own KURIA then clears.
 		If Button14.Text = "クリアー" Then
 			ComboBox3.Text = ""
 			ComboBox4.Text = ""
@@ -257,12 +245,26 @@ Partial Public Class Form3
 			ComboBox9.Text = ""
 			ComboBox11.Text = ""
 		ElseIf Button14.Text = "閉じる" Then
+			Button14.Text = "クリアー"
 			Call TUGINOKEISAN()
 			Label36.Visible = True
 			Label37.Visible = True
 			Label34.Visible = True
 			Label35.Visible = True
 			Label5.Visible = True
+		End If
+
+		If DD(65, 2) = "RACK" Then
+			Me.Text = "電圧降下計算・ラック by jaldavex(有)"
+			PictureBox1.Image = Nothing
+			PictureBox1.Image = PictureBox3.Image
+			Button14.Text = "クリアー"
+
+		ElseIf DD(65, 2) = "PIPE" Then
+			Me.Text = "電圧降下計算・配管 by jaldavex(有)"
+			PictureBox1.Image = Nothing
+			PictureBox1.Image = PictureBox2.Image
+			Button14.Text = "クリアー"
 		End If
 
 		' The fire-resistant inputs appear only when the cable is "耐火" and DD(57, 2) is "保護なし".

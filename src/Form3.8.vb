@@ -175,6 +175,10 @@ Partial Public Class Form3
     End Sub
 
     Private Sub TAIKA()
+        MenuItem94.Checked = True
+        MenuItem93.Checked = False
+        DD(52, 2) = "耐火"
+        ComboBox4.Text = ""
         TextBox2.Text = "耐火ケーブルの種類を選択して下さい。"
         StatusBar1.Panels(0).Text = "耐火ケーブルの種類を選択して下さい。"
         Button19.BackColor = Color.FromArgb(255, 128, 128)
@@ -183,6 +187,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub IPPAN()
+        If MenuItem121.Checked = False Then MenuItem121_Click(Nothing, Nothing)
         TextBox2.Text = "一般ケーブルの種類を選択して下さい。"
         StatusBar1.Panels(0).Text = "一般ケーブルの種類を選択して下さい。"
         Button20.BackColor = Color.FromArgb(255, 128, 128)

@@ -136,6 +136,30 @@ Public Class Form3Tests
     End Sub
 
     <Fact>
+    Public Sub UnprotectedWhileGeneralCalculatesFireResistant()
+        Dim form = Open()
+        form.MenuItem122.PerformClick()
+        form.ComboBox9.Text = "840"
+        Calc(form, "10", "50")
+        Assert.Equal({"FPT14", "1.96"}, {form.ComboBox4.Text, form.TextBox6.Text})
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub BackToGeneralExportsNoFireInputs()
+        Dim form = Open()
+        form.MenuItem122.PerformClick()
+        form.ComboBox8.Text = "16"
+        form.ComboBox9.Text = "840"
+        form.Button20.PerformClick()
+        Assert.False(form.ComboBox9.Visible)
+        Calc(form, "10", "50")
+        Dim row = Exported(AddressOf form.MenuItem48.PerformClick).GetSheet("Sheet1").GetRow(2)
+        Assert.Equal({"CVT14", "0", "0"}, {row.GetCell(8).StringCellValue, row.GetCell(19).StringCellValue, row.GetCell(20).StringCellValue})
+        Shut(form)
+    End Sub
+
+    <Fact>
     Public Sub SixtyHertzReadsItsOwnColumns()
         Dim form = Open()
         form.MenuItem38.PerformClick()
@@ -267,11 +291,8 @@ Public Class Form3Tests
         Assert.False(form.Button13.Visible)
         Calc(form, "10", "50")
         Assert.Null(Exported(AddressOf form.MenuItem48.PerformClick).GetSheet("Sheet1").GetRow(3))
-        Answer("OK")
-        form.Button1.PerformClick()
-        If Not Answered Then form.MenuItem31.PerformClick()
-        Assert.NotEqual("降下電圧と降下率を同時に変更できません。", Messages.Last())
-        Assert.Equal("", form.TextBox2.Text)
+        Calc(form, "20", "50")
+        Assert.Equal({"72.16", ""}, {form.TextBox11.Text, form.TextBox2.Text})
         form.MenuItem112.PerformClick()
         Assert.StartsWith("現在1行", form.TextBox2.Text)
         form.Button16.PerformClick()
@@ -340,6 +361,17 @@ Public Class Form3Tests
         Assert.True(form.ComboBox1.Visible)
         form.MenuItem83.PerformClick()
         Assert.Equal("クリアー", form.Button14.Text)
+        Shut(form)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAPictureKeepsTheInputs()
+        Dim form = Open()
+        Calc(form, "10", "50")
+        form.MenuItem130.PerformClick()
+        form.Button14.PerformClick()
+        Assert.Equal({"10", "50", "CVT14"}, {form.ComboBox11.Text, form.ComboBox3.Text, form.ComboBox4.Text})
+        Assert.True(form.Label36.Visible And form.Label34.Visible And form.Label35.Visible)
         Shut(form)
     End Sub
 
