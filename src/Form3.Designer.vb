@@ -1071,9 +1071,9 @@ Partial Public Class Form3
         '
         'Label23
         '
-        Me.Label23.Location = New System.Drawing.Point(200, 80)
+        Me.Label23.Location = New System.Drawing.Point(192, 80)
         Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(100, 20)
+        Me.Label23.Size = New System.Drawing.Size(118, 20)
         Me.Label23.TabIndex = 26
         Me.Label23.Text = "炎に曝される長さ(m)"
         '
@@ -1113,7 +1113,7 @@ Partial Public Class Form3
         '
         Me.Label32.Location = New System.Drawing.Point(244, 172)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(56, 20)
+        Me.Label32.Size = New System.Drawing.Size(56, 36)
         Me.Label32.TabIndex = 31
         Me.Label32.Text = "導体抵抗補正係数"
         '
@@ -1568,6 +1568,7 @@ Partial Public Class Form3
         Me.ClientSize = New System.Drawing.Size(632, 480)
         Me.ContextMenu = Me.ContextMenu1
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.StatusBar1, Me.TextBox2, Me.Label13, Me.TextBox1, Me.GroupBox4, Me.Label2, Me.ComboBox10, Me.Label27, Me.Label4, Me.Label22, Me.Button20, Me.Button19, Me.Label6, Me.ComboBox1, Me.Label9, Me.ComboBox11, Me.Label10, Me.ComboBox12, Me.Label7, Me.ComboBox3, Me.Label8, Me.ComboBox4, Me.Label12, Me.ComboBox5, Me.Label23, Me.ComboBox8, Me.Label25, Me.ComboBox9, Me.PictureBox4, Me.Label32, Me.Label31, Me.TextBox6, Me.Panel1, Me.Button1, Me.Button2, Me.Button14, Me.Button13, Me.Button16, Me.Label26, Me.ComboBox13, Me.Button15, Me.PictureBox1, Me.Label18, Me.TextBox11, Me.Label28, Me.TextBox10, Me.Label15, Me.Label19, Me.Label16, Me.Label20, Me.Label17, Me.Label24, Me.Label29, Me.ComboBox6, Me.TextBox13, Me.Label30, Me.ComboBox7, Me.TextBox14, Me.Label5, Me.Label36, Me.Label37, Me.Label21, Me.Label34, Me.Label11, Me.Label35, Me.PictureBox2, Me.PictureBox3, Me.PictureBox5, Me.PictureBox6, Me.PictureBox7, Me.PictureBox8, Me.PictureBox9, Me.PictureBox10, Me.PictureBox11})
+        Me.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Menu = Me.MainMenu1
         Me.Name = "Form3"
         Me.Text = "電圧降下計算"
