@@ -222,7 +222,11 @@ Partial Public Class Form3
 
                 ' Truncated, not rounded, to three decimals, so 0.12345 becomes 0.123. Column 7 is
                 ' the 50 Hz impedance, column 10 the 60 Hz one.
-                KARIB = Int(Val(DD(ny, IIf(Trim(DD(51, 2)) = "60", 10, 7))) * 1000)
+                If Trim(DD(51, 2)) = "60" Then
+                    KARIB = Int(Val(DD(ny, 10)) * 1000)
+                Else
+                    KARIB = Int(Val(DD(ny, 7)) * 1000)
+                End If
                 KARI = KARIB / 1000
 
 

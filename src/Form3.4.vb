@@ -400,34 +400,91 @@ L0:
         If DD(2, 2) = DD(3, 5) Then MenuItem22_Click(Nothing, Nothing)
         If DD(2, 2) = DD(3, 6) Then MenuItem21_Click(Nothing, Nothing)
         '周波数
-        MenuItem91.Checked = DD(51, 2) = "50"
-        MenuItem92.Checked = DD(51, 2) = "60"
+        If DD(51, 2) = "50" Then
+            MenuItem91.Checked = True
+        Else
+            MenuItem91.Checked = False
+        End If
+        If DD(51, 2) = "60" Then
+            MenuItem92.Checked = True
+        Else
+            MenuItem92.Checked = False
+        End If
         Label22.Text = DD(51, 2) + "Hz"
         '保護
-        MenuItem121.Checked = DD(57, 2) <> "露出保護"
+        If DD(57, 2) <> "露出保護" Then
+            MenuItem121.Checked = True
+        Else
+            MenuItem121.Checked = False
+        End If
         MenuItem121_Click(Nothing, Nothing)
         '一般・耐火
         If DD(52, 2) = "耐火" Then MenuItem94_Click(Nothing, Nothing) Else MenuItem93_Click(Nothing, Nothing)
         '自家用・東電
-        MenuItem44.Checked = DD(60, 2) = "自家用"
-        MenuItem45.Checked = DD(60, 2) = "東電"
+        If DD(60, 2) = "自家用" Then
+            MenuItem44.Checked = True
+        Else
+            MenuItem44.Checked = False
+        End If
+        If DD(60, 2) = "東電" Then
+            MenuItem45.Checked = True
+        Else
+            MenuItem45.Checked = False
+        End If
         'ラック・配管
         If DD(65, 2) = "RACK" Then RACK()
         If DD(65, 2) = "PIPE" Then PIPE()
         '画面のリセット、表示
-        MenuItem57.Checked = DD(66, 2) = "する"
-        MenuItem128.Checked = DD(69, 2) = "表示"
-        MenuItem103.Checked = DD(70, 2) = "表示"
-        MenuItem127.Checked = DD(71, 2) = "表示"
-        MenuItem104.Checked = DD(72, 2) <> "表示"
+        If DD(66, 2) = "する" Then
+            MenuItem57.Checked = True
+        Else
+            MenuItem57.Checked = False
+        End If
+        If DD(69, 2) = "表示" Then
+            MenuItem128.Checked = True
+        Else
+            MenuItem128.Checked = False
+        End If
+        If DD(70, 2) = "表示" Then
+            MenuItem103.Checked = True
+        Else
+            MenuItem103.Checked = False
+        End If
+        If DD(71, 2) = "表示" Then
+            MenuItem127.Checked = True
+        Else
+            MenuItem127.Checked = False
+        End If
+        If DD(72, 2) <> "表示" Then
+            MenuItem104.Checked = True
+        Else
+            MenuItem104.Checked = False
+        End If
         MenuItem104_Click(Nothing, Nothing)
         '負荷単位
-        MenuItem89.Checked = DD(73, 2) = "KW"
-        MenuItem90.Checked = DD(73, 2) = "KVA"
-        MenuItem38.Checked = DD(73, 2) = "A"
+        If DD(73, 2) = "KW" Then
+            MenuItem89.Checked = True
+        Else
+            MenuItem89.Checked = False
+        End If
+        If DD(73, 2) = "KVA" Then
+            MenuItem90.Checked = True
+        Else
+            MenuItem90.Checked = False
+        End If
+        If DD(73, 2) = "A" Then
+            MenuItem38.Checked = True
+        Else
+            MenuItem38.Checked = False
+        End If
         Label9.Text = "負荷(" + DD(73, 2) + ")"
-        Label10.Visible = DD(73, 2) = "KW"
-        ComboBox12.Visible = DD(73, 2) = "KW"
+        If DD(73, 2) = "KW" Then
+            Label10.Visible = True
+            ComboBox12.Visible = True
+        Else
+            Label10.Visible = False
+            ComboBox12.Visible = False
+        End If
         '入力履歴
         For nn = 81 To 95
             ComboBox10.Items.Add(DD(nn, 1))

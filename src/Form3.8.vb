@@ -2,6 +2,7 @@ Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
     Dim YOKONO As Integer
+    Dim ROWNO As Integer
     Dim nn As Integer
 
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
@@ -299,7 +300,7 @@ Partial Public Class Form3
         StatusBar1.Panels(1).Text = "  エクセルへデータ出力中"
         ' Val reads only a leading number. An empty or non-numeric count gives 0, and then only
         ' the header row is written.
-        For ROWNO As Integer = 1 To Val(DD(53, 2))
+        For ROWNO = 1 To Val(DD(53, 2))
             For YOKONO = 1 To 40
                 ' Record n of EE goes to sheet row n + 2, below the header on row 2. For example,
                 ' record 1 lands on row 3. All 40 columns are copied, including columns 34 to 40,
