@@ -2,6 +2,7 @@ Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
     Dim YOKONO As Integer
+    Dim ROWNO As Integer
     Dim nn As Integer
 
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
@@ -175,6 +176,10 @@ Partial Public Class Form3
     End Sub
 
     Private Sub TAIKA()
+        MenuItem94.Checked = True
+        MenuItem93.Checked = False
+        DD(52, 2) = "耐火"
+        ComboBox4.Text = ""
         TextBox2.Text = "耐火ケーブルの種類を選択して下さい。"
         StatusBar1.Panels(0).Text = "耐火ケーブルの種類を選択して下さい。"
         Button19.BackColor = Color.FromArgb(255, 128, 128)
@@ -183,6 +188,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub IPPAN()
+        If MenuItem121.Checked = False Then MenuItem121_Click(Nothing, Nothing)
         TextBox2.Text = "一般ケーブルの種類を選択して下さい。"
         StatusBar1.Panels(0).Text = "一般ケーブルの種類を選択して下さい。"
         Button20.BackColor = Color.FromArgb(255, 128, 128)
@@ -294,7 +300,7 @@ Partial Public Class Form3
         StatusBar1.Panels(1).Text = "  エクセルへデータ出力中"
         ' Val reads only a leading number. An empty or non-numeric count gives 0, and then only
         ' the header row is written.
-        For ROWNO As Integer = 1 To Val(DD(53, 2))
+        For ROWNO = 1 To Val(DD(53, 2))
             For YOKONO = 1 To 40
                 ' Record n of EE goes to sheet row n + 2, below the header on row 2. For example,
                 ' record 1 lands on row 3. All 40 columns are copied, including columns 34 to 40,
