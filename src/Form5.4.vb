@@ -402,7 +402,7 @@ Partial Public Class Form5
                 Next
             Next
             HENSU = 1
-            For nn = 1 To 10
+            For nn = 1 To DAN
                 If WAIDOTT(nn) >= WAIDOTT(HENSU) Then
                     SKELW = WAIDOTT(nn)
                     HENSU = nn

@@ -260,7 +260,7 @@ Partial Public Class Form5
                     HENSU = nn
                 End If
                 nn = nn + 1
-            Loop While nn <= 10
+            Loop While nn <= DAN
             '************************************UDS＝UR****************
             For nn = 1 To DAN
                 WAIDO(nn) = 0
@@ -431,12 +431,14 @@ Partial Public Class Form5
     End Sub
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         SETTEI = "標準"
+        MOOD = 1
         Button25.BackColor = Color.FromArgb(192, 255, 255) : Button26.BackColor = Color.FromArgb(192, 255, 255)
         ' A red colour marks the active setting; the other two buttons go back to cyan.
         Button24.BackColor = Color.FromArgb(255, 128, 128) : LISTBOXHYOUJI()
     End Sub
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         SETTEI = "節約"
+        MOOD = 2
         ComboBox2.Text = "入力禁止" : ComboBox3.Text = "入力禁止" : ComboBox17.Text = "入力禁止"
         Button24.BackColor = Color.FromArgb(192, 255, 255)
         Button26.BackColor = Color.FromArgb(192, 255, 255)

@@ -6,6 +6,7 @@ Partial Public Class Form5
 
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         SETTEI = "ユーザー"
+        MOOD = 3
         ComboBox2.Text = "入力禁止"
         ComboBox3.Text = "入力禁止"
         ComboBox17.Text = "入力禁止"

@@ -149,6 +149,18 @@ Public Class Form5Tests
         Shut(form)
     End Sub
 
+    ''' <summary>The widest tier is searched among this data no.'s tiers only, not an earlier one's.</summary>
+    <Theory>
+    <InlineData("MenuItem42", "W=200 D=200 H=250 補強ｱﾝｸﾞﾙ=0")>
+    <InlineData("MenuItem47", "W=200 D=350 H=150 補強ｱﾝｸﾞﾙ=0")>
+    Public Sub WidestTierIsThisDataNumbers(route As String, expected As String)
+        Dim form = Open()
+        Click(form, route & " Button6 Button3 Button6 Button3 Button22 Button22 Button22 Button1 Button2")
+        Click(form, "Button6 Button3 Button6 Button1")
+        Assert.Equal(expected, Result(form))
+        Shut(form)
+    End Sub
+
     <Fact>
     Public Sub BendsElevenConduitsAndMoreInOneTier()
         Dim form = Open()
@@ -173,10 +185,13 @@ Public Class Form5Tests
         Shut(form)
     End Sub
 
-    <Fact>
-    Public Sub AngleRuleFollowsTheMenuInTheActiveMode()
+    ''' <summary>The mode comes from the menu or from the settings panel's buttons.</summary>
+    <Theory>
+    <InlineData("MenuItem7")>
+    <InlineData("MenuItem28 Button25")>
+    Public Sub AngleRuleFollowsTheMenuInTheActiveMode(mode As String)
         Dim form = Open()
-        Click(form, "MenuItem7 MenuItem11 Button8 Button8 Button8 Button1")
+        Click(form, mode & " MenuItem11 Button8 Button8 Button8 Button1 MenuItem14 Button1")
         Assert.Equal("W=370 D=370 H=130 補強ｱﾝｸﾞﾙ=25", Result(form))
         Shut(form)
     End Sub
