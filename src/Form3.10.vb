@@ -190,11 +190,12 @@ Partial Public Class Form3
             TextBox6.Text = KF
         End If
 
-        ' Exposed protection forces KF = 1 and shows 0 in both derating inputs.
+        ' Exposed protection forces KF = 1, shows 0 in both derating inputs and clears the KF box.
         If DD(57, 2) = "露出保護" Then
             ComboBox9.Text = 0
             ComboBox8.Text = 0
             KF = 1
+            TextBox6.Text = ""
 
         End If
 

@@ -721,8 +721,9 @@ L0:
             Next n
             Label1.Text = "1-" & Str(KAUNT + 1) : Label2.Text = OWARI : DD(OWARI, 1) = "1-" & Str(KAUNT + 1)
         End If
-        ' The other categories use the plain count, so 4 rows starting with "2" give "2- 4". With
-        ' no matching row, DD(OWARI, 1) is left as it was.
+        ' The other categories write each count into DD(OWARI, 1) as they go, and the loop then
+        ' counts that free row too, so 4 rows starting with "2" give "2- 5". With no matching row,
+        ' DD(OWARI, 1) is left as it was.
         If HYOUJI = "KANCHI" Then
             For n = 1 To 1000
                 If "2" = Microsoft.VisualBasic.Left(DD(n, 1), 1) Then

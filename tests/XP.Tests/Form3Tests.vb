@@ -132,6 +132,9 @@ Public Class Form3Tests
         Calc(form, "10", "50")
         Assert.Equal("1.77", form.TextBox6.Text)
         Assert.Contains("12", form.ComboBox8.Items.Cast(Of String)())
+        form.MenuItem121.PerformClick()
+        Calc(form, "10", "50")
+        Assert.Equal({"", "4.338"}, {form.TextBox6.Text, form.ComboBox6.Text})
         Shut(form)
     End Sub
 

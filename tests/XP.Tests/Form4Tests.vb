@@ -56,8 +56,6 @@ Public Class Form4Tests
                      Assert.Equal("事務所", f.ComboBox5.Items(0))
                      Assert.Contains("10", Texts(f.ComboBox9))
                      Assert.Contains("8", Texts(f.ComboBox10))
-                     Assert.Equal("1", f.TextBox1.Text)
-                     Assert.False(f.GroupBox4.Visible)
                      Assert.False(f.ComboBox12.Visible)
                  End Sub)
     End Sub

@@ -399,9 +399,12 @@ Public Class Form5Tests
     <Fact>
     Public Sub LowerBandAndDiameterTable()
         Dim form = Open()
+        Dim height = form.Height
         Click(form, "MenuItem69")
-        Assert.True(form.MenuItem19.Checked)
-        Click(form, "MenuItem19 MenuItem75")
+        Assert.True(form.Height > height)
+        Click(form, "MenuItem19")
+        Assert.Equal(height, form.Height)
+        Click(form, "MenuItem75")
         Assert.StartsWith("厚鋼配管の外径寸法", form.TextBox2.Text)
         Shut(form)
     End Sub

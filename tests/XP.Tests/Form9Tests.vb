@@ -175,6 +175,8 @@ Public Class Form9Tests
             Assert.Contains("文字の出力方法----------------- 縦１列", form.TextBox1.Text)
             Assert.False(form.TextBox1.Visible)
             form.MenuItem75.PerformClick()
+            Assert.True(form.TextBox1.Visible)
+            Assert.Contains("操作モード---------------------- 自動", form.TextBox1.Text)
             form.Button4.PerformClick()
             Assert.False(form.TextBox1.Visible)
             Close(form)
