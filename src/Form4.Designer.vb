@@ -933,6 +933,7 @@ Partial Public Class Form4
         Me.ClientSize = New System.Drawing.Size(632, 324)
         Me.ContextMenu = Me.ContextMenu1
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.StatusBar1, Me.GroupBox4, Me.Button12, Me.Button13, Me.Button1, Me.Button11, Me.Button4, Me.Button2, Me.Label16, Me.GroupBox2, Me.GroupBox3, Me.GroupBox1, Me.TextBox7, Me.TextBox3, Me.TextBox6, Me.Label8, Me.ComboBox3, Me.Label6, Me.ComboBox2, Me.Label5, Me.Button3, Me.ComboBox12, Me.Label2, Me.ComboBox10, Me.Label13, Me.ComboBox9, Me.Label11, Me.ComboBox5, Me.Label3, Me.ComboBox4, Me.Label4, Me.Label1, Me.TextBox1, Me.Label20})
+        Me.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Menu = Me.MainMenu1
         Me.Name = "Form4"
         Me.Text = "火災報知計算"

@@ -1359,6 +1359,7 @@ Partial Class Form5
         '
         Me.ClientSize = New System.Drawing.Size(896, 482)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.StatusBar1, Me.Label2, Me.Label10, Me.Label5, Me.Label6, Me.Label7, Me.Label8, Me.Label9, Me.Button31, Me.Button32, Me.Button33, Me.Button34, Me.Button35, Me.Button4, Me.Button5, Me.PictureBox1, Me.PictureBox2, Me.PictureBox3, Me.PictureBox4, Me.PictureBox5, Me.PictureBox6, Me.PictureBox7, Me.PictureBox8, Me.PictureBox9, Me.Label11, Me.TextBox1, Me.Label12, Me.ComboBox1, Me.Label3, Me.Button6, Me.Button7, Me.Button8, Me.Button9, Me.Button10, Me.Button11, Me.Button12, Me.Label4, Me.Button13, Me.Button14, Me.Button15, Me.Button16, Me.Button17, Me.Button18, Me.Button19, Me.Button20, Me.Button21, Me.Button22, Me.TextBox3, Me.TextBox4, Me.Button3, Me.Button23, Me.Button1, Me.Button2, Me.TextBox2, Me.GroupBox2})
+        Me.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Menu = Me.MainMenu1
         Me.Name = "Form5"
         Me.Text = "プルボックス計算"
