@@ -396,7 +396,8 @@ L1:
 
         End If
 
-        ' Turns the allowed drop into a limit that the size search compares with table column 7.
+        ' Turns the allowed drop into a limit that the size search compares with table column 7
+        ' (column 10 at 60 Hz).
         ' Example: 4 V allowed, KK √3, run 50, current 36.08 gives 4000 / (1.732 × 50 × 36.08) ≈
         ' 1.28.
         ZZ = KOUKALITU * 1000 / (KK * Val(ComboBox3.Text) * TextBox11.Text)

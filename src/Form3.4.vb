@@ -85,6 +85,7 @@ Partial Public Class Form3
                 e.Graphics.FillEllipse(Foo, Me.P3(i).X, Me.P3(i).Y, 8, 8)
             Next
         End If
+        Foo.Dispose()
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
@@ -316,6 +317,7 @@ L0:
         FileClose(1)
         Exit Sub
 L0:
+        FileClose(1)
         Me.Cursor = Cursors.Default
         Me.Opacity = 0.7
         MsgBox("自動保存でエラーが発生しました。", MsgBoxStyle.Critical)

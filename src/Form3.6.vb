@@ -134,7 +134,8 @@ Partial Public Class Form3
 #Region "終了処理"
 	Private Sub Form3_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 		' This is set before JIDOUHOZON, so the saved copy of DD(57, 2) is always "露出保護", whatever
-		' value it held while the form was in use.
+		' value it held while the form was in use. Cancel below gives the form its value back.
+		Dim HOGO As String = DD(57, 2)
 		DD(57, 2) = "露出保護"
 
 		Call JIDOUHOZON()
@@ -156,6 +157,7 @@ Partial Public Class Form3
 			' The auto-save has already run before the prompt, so cancelling keeps the form open
 			' and the saved data stays as written.
 			e.Cancel = True 'フォームを閉じない
+			DD(57, 2) = HOGO
 			Me.Opacity = 1
 
 		Else
@@ -605,8 +607,8 @@ Partial Public Class Form3
 		If e.KeyChar = Chr(Keys.Enter) Then
 			StatusBar1.Panels(0).Text = "データを変更して再計算出来ます。" 'ステータス
 			Button2.Focus()
+			Call KEISAN()
 		End If
-		Call KEISAN()
 	End Sub
 #End Region
 

@@ -189,7 +189,7 @@ Partial Public Class Form3
                 OWARI = 299
             ElseIf DD(64, 2) = "FP-4C" Then
                 STATO = 301
-                OWARI = 339
+                OWARI = 319
             ElseIf DD(64, 2) = "FPD" Then
                 STATO = 321
                 OWARI = 339
@@ -361,7 +361,7 @@ Partial Public Class Form3
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-4C" Then
             DD(64, 2) = "FP-4C"
             STATO = 301
-            OWARI = 339
+            OWARI = 319
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
             Dim xx As String = CStr(ComboBox4.Text)
             Call CV4CFP4C()

@@ -571,9 +571,8 @@ Partial Public Class Form3
             'ダイアログを表示する
             If .ShowDialog() = DialogResult.OK Then
 
-                ' The extension match is case-sensitive, so a file ending in ".XLS" is passed over
-                ' without loading and without a message.
-                If System.IO.Path.GetExtension(.FileName) = ".xls" Then
+                ' The extension match ignores case, so a file ending in ".XLS" is read as well.
+                If LCase(System.IO.Path.GetExtension(.FileName)) = ".xls" Then
 
                     Dim uriFilter1 As String
 

@@ -145,6 +145,10 @@ Public Class Form3Tests
         form.ComboBox9.Text = "840"
         Calc(form, "10", "50")
         Assert.Equal({"FPT14", "1.96"}, {form.ComboBox4.Text, form.TextBox6.Text})
+        Answer("Cancel")
+        form.Close()
+        Calc(form, "10", "50")
+        Assert.Equal({"15", "1.96"}, {form.ComboBox8.Text, form.TextBox6.Text})
         Shut(form)
     End Sub
 
