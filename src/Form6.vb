@@ -106,6 +106,7 @@ Public Class Form6
                 e.Graphics.FillEllipse(Brush, P3(i).X, P3(i).Y, 8, 8)
             Next i
         End If
+        Brush.Dispose()
     End Sub
 
     ''' <summary>
@@ -766,11 +767,11 @@ L0:
         PictureBox1.Image = Nothing
         StatusBar1.Panels(1).Text = "データ追加保存開始"
         If Dir("C:\Denkiya\GAZOU.kaz") <> Nothing Then
-            FileOpen(2, "C:\Denkiya\GAZOU.kaz", OpenMode.Binary, , , Len(GAZOU))
+            FileOpen(2, "C:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : GAZOU.ROOM = DD(pos, 1) : GAZOU.DATAA = DD(pos, 2) : GAZOU.DATAB = DD(pos, 3)
                 FilePut(2, GAZOU, pos) : pos += 1 : Loop While pos <= 1000 : FileClose(2) : StatusBar1.Panels(1).Text = "データ追加保存完了(C)"
         ElseIf Dir("D:\Denkiya\GAZOU.kaz") <> Nothing Then
-            FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Binary, , , Len(GAZOU))
+            FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : GAZOU.ROOM = DD(pos, 1) : GAZOU.DATAA = DD(pos, 2) : GAZOU.DATAB = DD(pos, 3)
                 FilePut(2, GAZOU, pos) : pos += 1 : Loop While pos <= 1000 : FileClose(2) : StatusBar1.Panels(1).Text = "データ追加保存完了(D)"
         Else : MsgBox("データベースファイルが見つかりません。", 48) : Exit Sub : End If
@@ -920,9 +921,9 @@ L0:
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' Only the image is printed, at its own size from (50, 50); neither the sketch in P3 nor
-        ' the stretching in PictureBox1 is applied. PictureBox1.Image must be set, but it is
-        ' Nothing after a lookup that found no image file.
-        e.Graphics.DrawImage(PictureBox1.Image, New Point(50, 50))
+        ' the stretching in PictureBox1 is applied. After a lookup that found no image file
+        ' PictureBox1.Image is Nothing, and the page stays blank.
+        If Not PictureBox1.Image Is Nothing Then e.Graphics.DrawImage(PictureBox1.Image, New Point(50, 50))
     End Sub
 
     Private Sub MenuItem52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem52.Click

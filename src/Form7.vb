@@ -149,6 +149,9 @@ Public Class Form7
 
 ERROR_Renamed:
         Me.Cursor = Cursors.Default
+        ' Only the records read before the error are searched and saved, so the save leaves the
+        ' rest of the file as it was.
+        DBKAUNT = pos - 1
         ' Closes file 2 in case the error happened while it was open.
         FileClose(2)
         Me.Opacity = 0.6
@@ -178,7 +181,7 @@ ERROR_Renamed:
             For ss = 1 To ZENBU - JIKAZU + 1
                 ' The comparison is exact, so case and full/half width must match as the notice in
                 ' TextBox2 says.
-                If RTrim(Me.TextBox1.Text) = Mid(DD(n, 1), ss, JIKAZU) Then
+                If Trim(Me.TextBox1.Text) = Mid(DD(n, 1), ss, JIKAZU) Then
                     Me.TextBox2.Text = ""
                     Me.TextBox3.Text = ""
                     ' TOMETA records the hit so Button2 and Button3 can continue from it.
@@ -212,7 +215,7 @@ ERROR_Renamed:
         For n = TOMETA + 1 To DBKAUNT
             ZENBU = Len(DD(n, 1))
             For ss = 1 To ZENBU - JIKAZU + 1
-                If Me.TextBox1.Text = Mid(DD(n, 1), ss, JIKAZU) Then
+                If Trim(Me.TextBox1.Text) = Mid(DD(n, 1), ss, JIKAZU) Then
                     Me.TextBox2.Text = ""
                     Me.TextBox3.Text = ""
                     TOMETA = n
@@ -229,9 +232,9 @@ ERROR_Renamed:
         Next n
         Me.StatusBar1.Panels(0).Text = " 検索終了"
         Me.StatusBar1.Panels(1).Text = n - 1 & "検索終了"
-        ' Setting 10000 makes the next forward search empty. A backward search then starts at 9999
-        ' and passes over the unloaded rows before reaching the entries.
-        TOMETA = 10000
+        ' Setting DBKAUNT + 1 makes the next forward search empty, and leaves n within DD for the
+        ' save. A backward search then starts at the last record.
+        TOMETA = DBKAUNT + 1
         Me.TextBox3.Text = "最後まで検索しました。"
         Me.Cursor = Cursors.Default
         Label1.Text = ""
@@ -247,6 +250,8 @@ ERROR_Renamed:
         If TOMETA <= 1 Then
             Me.Cursor = Cursors.Default
             TextBox3.Text = "最初に戻っています。"
+            ' The box no longer shows the entry, so the save writes into row 0, which is never stored.
+            n = 0
             Exit Sub
         End If
         TextBox2.Text = ""
@@ -256,7 +261,7 @@ ERROR_Renamed:
         For n = TOMETA - 1 To 1 Step -1
             ZENBU = Len(DD(n, 1))
             For ss = 1 To ZENBU - JIKAZU + 1
-                If Me.TextBox1.Text = Mid(DD(n, 1), ss, JIKAZU) Then
+                If Trim(Me.TextBox1.Text) = Mid(DD(n, 1), ss, JIKAZU) Then
                     Me.TextBox2.Text = ""
                     Me.TextBox3.Text = ""
                     TOMETA = n
@@ -353,7 +358,7 @@ ERROR_Renamed:
         Me.Cursor = Cursors.WaitCursor
         ' The save always writes the text boxes into DD(n) first, with n being whatever the last
         ' search or slot lookup left. After MenuItem4 that is the chosen slot; after a failed
-        ' forward search it is DBKAUNT + 1, and after a failed backward search it is 0. Neither of
+        ' forward search it is past DBKAUNT, and after a failed backward search it is 0. Neither of
         ' those two is in the saved range.
         TOMETA = n
         DD(n, 1) = Me.TextBox3.Text
@@ -371,11 +376,11 @@ ERROR_Renamed:
                 KAHOU.DATAA = DD(pos, 2)
                 KAHOU.DATAB = DD(pos, 3)
                 FilePut(2, KAHOU, pos)
-                Me.StatusBar1.Panels(1).Text = pos - 1 & "保存中"
+                Me.StatusBar1.Panels(1).Text = pos & "保存中"
             Next
             FileClose(2)
             Me.StatusBar1.Panels(0).Text = "ＤＢ保存完了(C:)"
-            Me.StatusBar1.Panels(1).Text = pos & "保存完了"
+            Me.StatusBar1.Panels(1).Text = pos - 1 & "保存完了"
             Me.Cursor = Cursors.Default
         ElseIf System.IO.File.Exists("D:\Denkiya\JITEN.kaz") = Yes Then
             FileOpen(2, "D:\Denkiya\JITEN.kaz", OpenMode.Random, , _

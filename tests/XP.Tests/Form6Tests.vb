@@ -249,6 +249,12 @@ Public Class Form6Tests
             Assert.Equal(Drawing.Color.Black.ToArgb(), page.GetPixel(48, 48).ToArgb())
             Assert.Equal(Drawing.Color.White.ToArgb(), page.GetPixel(52, 52).ToArgb())
         End Using
+        ' An item without a picture prints a blank page.
+        File.Delete("C:\Denkiya\2- 5.jpg")
+        form.ComboBox1.Text = "光電式分離型感知器"
+        form.Button1.PerformClick()
+        Answer("OK")
+        Assert.NotNull(PrintedBy(Sub() form.MenuItem52.PerformClick()))
         Close(form)
     End Sub
 

@@ -129,6 +129,37 @@ Public Class Form7Tests
     End Sub
 
     <Fact>
+    Public Sub ExitAfterBackAtFirstOrNextPastEndKeepsEntries()
+        Dim form = Open()
+        Assert.Equal("1:変圧器", Search(form, "変圧器"))
+        form.Button3.PerformClick()
+        Assert.Equal("最初に戻っています。", form.TextBox3.Text)
+        Close(form)
+        form = Open(False)
+        Assert.Equal("1:変圧器", Search(form, "変圧器"))
+        form.Button2.PerformClick()
+        form.Button2.PerformClick()
+        Answer("OK")
+        form.MenuItem7.PerformClick()
+        Assert.Equal("ＤＢ保存完了(C:)", form.StatusBar1.Panels(0).Text)
+        ' The save showed no box, so the OK is taken by the empty search's notice.
+        Search(form, "")
+        Close(form)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAfterFailedLoadWritesOnlyRecordsRead()
+        LayDenkiya()
+        File.WriteAllBytes("C:\Denkiya\JITEN.kaz", File.ReadAllBytes("C:\Denkiya\JITEN.kaz").Take(424 * 40).ToArray())
+        Answer("OK")
+        Dim form = Open(False)
+        Assert.Equal("フォームロードでエラーが発生しました。", Messages.Last())
+        Assert.Equal("36:デマンド", Search(form, "デマンド"))
+        Close(form)
+        Assert.Equal(424 * 40, New FileInfo("C:\Denkiya\JITEN.kaz").Length)
+    End Sub
+
+    <Fact>
     Public Sub ImportsDictionaryFromExcel()
         LayDenkiya()
         File.WriteAllBytes("C:\Denkiya\JITEN.kaz", Enumerable.Repeat(CByte(32), 424000).ToArray())
