@@ -92,6 +92,7 @@ Public Class Form2
                 e.Graphics.FillEllipse(b, P3(i).X, P3(i).Y, 8, 8)
             Next
         End If
+        b.Dispose()
     End Sub
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
         ' One point is stored per MouseMove event, so fast strokes leave gaps between dots rather

@@ -25,6 +25,8 @@ Partial Public Class Form5
     Private Sub EXCELOUT()
 
         On Error GoTo AAA
+        ' An Excel shown by an earlier export is the user's now, so the fields let go of it first.
+        xlApp = Nothing : xlBook = Nothing
 
         HENSU = 1L
 
@@ -423,10 +425,14 @@ Partial Public Class Form5
         StatusBar1.Panels(1I).Text = "  エクセルへデータ出力完了"
         Exit Sub
 
-' Any failure from starting Excel to the last cell jumps here. The form is dimmed to 0.6 opacity
-' only while the message box is open.
+' Any failure from starting Excel to the last cell jumps here, and the hidden Excel it started is
+' closed without saving. The form is dimmed to 0.6 opacity only while the message box is open.
 AAA:
         Cursor = Cursors.Default
+        If Not xlApp Is Nothing Then
+            If Not xlBook Is Nothing Then xlBook.Close(False)
+            xlApp.Quit()
+        End If
 
         Opacity = 0.6
 

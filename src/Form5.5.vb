@@ -106,12 +106,12 @@ Partial Public Class Form5
                     End If
                 Next n
             Next nn
-            ' For 立上げ the inner loop adds every row whatever ii is, so only the OKII(ii) bend term
-            ' makes the WAIDOT values differ. For 立下げ only rows ii to DAN are added.
+            ' For 立上げ rows ii back to 1 are added, for 立下げ rows ii to DAN, so each row's bend
+            ' OKII(ii) is stacked only on the rows it must pass.
             If GAZOUWA = "立上げ" Then
                 For ii = DAN To 1 Step -1
                     WAIDO(ii) = 0
-                    For n = DAN To 1 Step -1
+                    For n = ii To 1 Step -1
                         WAIDO(ii) = WAIDO(ii) + OKII(n) + Val(DBASE(11, MOOD))
                     Next n
                     WAIDOT(ii) = CInt(WAIDO(ii) + OKII(ii) * Val(DBASE(3, MOOD)) - Val(DBASE(11, MOOD)) + Val(DBASE(10, MOOD)))

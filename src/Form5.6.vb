@@ -67,6 +67,10 @@ Partial Public Class Form5
                             DBASE(r - 2, C - 1) = MATI
                         Next C
                     Next r
+                    ' Close(False) discards any changes to the workbook. Quit ends the Excel
+                    ' instance started by CreateObject.
+                    ObjSht.Close(False)
+                    ObjExcel.Quit()
                     StatusBar1.Panels(1).Text = "エクセルの読込みを完了しました。"
                 End If
             End If
@@ -84,6 +88,8 @@ Partial Public Class Form5
 
 ERRH:
         TRUEFALSE = True
+        ' An Excel already started is ended here too, so no hidden instance stays running.
+        If Not ObjExcel Is Nothing Then ObjExcel.Quit()
         ObjExcel = Nothing
         ObjSht = Nothing
         Me.Cursor = Cursors.Default
@@ -405,7 +411,10 @@ ERRH:
         ' applied.
         If DBASE(1, 1) = "標準" Then
             SETTEI = "標準"
+            MOOD = 1
             MenuItem6.Checked = True
+            MenuItem7.Checked = False
+            MenuItem8.Checked = False
             Button25.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
             Button26.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
             Button24.BackColor = Color.FromArgb(&HFF, &H80, &H80)
@@ -413,7 +422,10 @@ ERRH:
             MONITA()
         ElseIf DBASE(1, 1) = "節約" Then
             SETTEI = "節約"
+            MOOD = 2
             MenuItem7.Checked = True
+            MenuItem6.Checked = False
+            MenuItem8.Checked = False
             Button24.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
             Button26.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
             Button25.BackColor = Color.FromArgb(&HFF, &H80, &H80)
@@ -421,7 +433,10 @@ ERRH:
             MONITA()
         ElseIf DBASE(1, 1) = "ユーザー" Then
             SETTEI = "ユーザー"
+            MOOD = 3
             MenuItem8.Checked = True
+            MenuItem7.Checked = False
+            MenuItem6.Checked = False
             Button25.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
             Button24.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
             Button26.BackColor = Color.FromArgb(&HFF, &H80, &H80)

@@ -134,6 +134,7 @@ Partial Public Class Form5
                 e.Graphics.FillEllipse(b, P3(f).X, P3(f).Y, 8, 8)
             Next f
         End If
+        b.Dispose()
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove

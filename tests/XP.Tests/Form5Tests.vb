@@ -149,6 +149,17 @@ Public Class Form5Tests
         Shut(form)
     End Sub
 
+    ''' <summary>A rise stacks each tier's bend on the tiers before it, as a drop does on the tiers after it.</summary>
+    <Theory>
+    <InlineData("MenuItem45", "Button22 Button3 Button6")>
+    <InlineData("MenuItem46", "Button6 Button3 Button22")>
+    Public Sub RiseAndDropStackOnlyTheTiersPassed(route As String, pipes As String)
+        Dim form = Open()
+        Click(form, route & " " & pipes & " Button1")
+        Assert.Equal("W=350 D=950 H=950 補強ｱﾝｸﾞﾙ=50", Result(form))
+        Shut(form)
+    End Sub
+
     ''' <summary>The widest tier is searched among this data no.'s tiers only, not an earlier one's.</summary>
     <Theory>
     <InlineData("MenuItem42", "W=200 D=200 H=250 補強ｱﾝｸﾞﾙ=0")>
