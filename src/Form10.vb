@@ -97,7 +97,7 @@ Public Class Form10
 
         MenuItem19.Checked = False
         MenuItem12.Checked = True
-        MenuItem13.Checked = True
+        MenuItem13.Checked = False
         MenuItem14.Checked = True
         MenuItem15.Checked = True
 
@@ -415,6 +415,11 @@ Err_Renamed:
 
             KAKUCHO()
 
+            LISTHYOUJI()
+        Else
+            ' Unticked, the names are rebuilt from MOTO with their extensions.
+            If RadioButton1.Checked = tr Then FNAMEONLY()
+            If RadioButton2.Checked = tr Then FULLPASS()
             LISTHYOUJI()
         End If
     End Sub

@@ -191,16 +191,16 @@ Public Class Form11
         ElseIf CWA = "SNG" And DWA = "SNG" Then
             TextBox1.Text = "CとDドライブに同じファイルがありますがどちらも不足しています。"
             ' Slots past the missing count were emptied by KURIA and appear as blank lines.
-            TextBox1.Text = "下記のファイルがありません" + vbCrLf + ARU(1) + vbCrLf + ARU(2) + vbCrLf + ARU(3) + vbCrLf + ARU(4) + vbCrLf + ARU(5) + vbCrLf + ARU(6) + vbCrLf + ARU(7) + vbCrLf + ARU(8) + vbCrLf + ARU(9) + vbCrLf + ARU(10)
-            TextBox1.Text = "下記のファイルがありません" + vbCrLf + ARUA(1) + vbCrLf + ARUA(2) + vbCrLf + ARUA(3) + vbCrLf + ARUA(4) + vbCrLf + ARUA(5) + vbCrLf + ARUA(6) + vbCrLf + ARUA(7) + vbCrLf + ARUA(8) + vbCrLf + ARUA(9) + vbCrLf + ARUA(10)
+            TextBox1.Text = TextBox1.Text + vbCrLf + "下記のファイルがありません" + vbCrLf + ARU(1) + vbCrLf + ARU(2) + vbCrLf + ARU(3) + vbCrLf + ARU(4) + vbCrLf + ARU(5) + vbCrLf + ARU(6) + vbCrLf + ARU(7) + vbCrLf + ARU(8) + vbCrLf + ARU(9) + vbCrLf + ARU(10) + vbCrLf + ARU(11)
+            TextBox1.Text = TextBox1.Text + vbCrLf + "下記のファイルがありません" + vbCrLf + ARUA(1) + vbCrLf + ARUA(2) + vbCrLf + ARUA(3) + vbCrLf + ARUA(4) + vbCrLf + ARUA(5) + vbCrLf + ARUA(6) + vbCrLf + ARUA(7) + vbCrLf + ARUA(8) + vbCrLf + ARUA(9) + vbCrLf + ARUA(10) + vbCrLf + ARUA(11)
         ElseIf CWA = "SNG" And DWA = "NG" Then
             TextBox1.Text = "Cドライブのファイルが不足しています。"
-            TextBox1.Text = "下記のファイルがありません" + vbCrLf + ARU(1) + vbCrLf + ARU(2) + vbCrLf + ARU(3) + vbCrLf + ARU(4) + vbCrLf + ARU(5) + vbCrLf + ARU(6) + vbCrLf + ARU(7) + vbCrLf + ARU(8) + vbCrLf + ARU(9) + vbCrLf + ARU(10)
+            TextBox1.Text = TextBox1.Text + vbCrLf + "下記のファイルがありません" + vbCrLf + ARU(1) + vbCrLf + ARU(2) + vbCrLf + ARU(3) + vbCrLf + ARU(4) + vbCrLf + ARU(5) + vbCrLf + ARU(6) + vbCrLf + ARU(7) + vbCrLf + ARU(8) + vbCrLf + ARU(9) + vbCrLf + ARU(10) + vbCrLf + ARU(11)
         ElseIf CWA = "NG" And DWA = "OK" Then
             TextBox1.Text = "Dドライブのフォルダは全て正常です。"
         ElseIf CWA = "NG" And DWA = "SNG" Then
             TextBox1.Text = "Dドライブのファイルが不足しています。"
-            TextBox1.Text = "下記のファイルがありません" + vbCrLf + ARUA(1) + vbCrLf + ARUA(2) + vbCrLf + ARUA(3) + vbCrLf + ARUA(4) + vbCrLf + ARUA(5) + vbCrLf + ARUA(6) + vbCrLf + ARUA(7) + vbCrLf + ARUA(8) + vbCrLf + ARUA(9) + vbCrLf + ARUA(10)
+            TextBox1.Text = TextBox1.Text + vbCrLf + "下記のファイルがありません" + vbCrLf + ARUA(1) + vbCrLf + ARUA(2) + vbCrLf + ARUA(3) + vbCrLf + ARUA(4) + vbCrLf + ARUA(5) + vbCrLf + ARUA(6) + vbCrLf + ARUA(7) + vbCrLf + ARUA(8) + vbCrLf + ARUA(9) + vbCrLf + ARUA(10) + vbCrLf + ARUA(11)
         ElseIf CWA = "NG" And DWA = "NG" Then
             TextBox1.Text = "CとDドライブにファイルがありません、取扱い説明書のセットアップをご覧下さい。"
         End If

@@ -127,8 +127,7 @@ Partial Public Class Form9
             'FileDialogを表示する
 
             If .ShowDialog() = DialogResult.OK Then
-                ' A file with another extension is not read, but the steps after the With block
-                ' still run on whatever MOJI already holds.
+                ' A file with another extension is not read, and the load ends there as on Cancel.
                 If LCase(GetExtension(.FileName)) = ".dxf" Then
 
                     Cursor = Cursors.WaitCursor
@@ -138,9 +137,9 @@ Partial Public Class Form9
                     ' 読込み
                     fname = .FileName
                     strLine = strm.ReadLine()
-                    ' Reading stops at the first line that is exactly "EOF". That line is not
-                    ' stored.
-                    Do While strLine <> "EOF"
+                    ' Reading stops at the first line that is "EOF" once trimmed, or at the end of
+                    ' the file. That line is not stored.
+                    Do While Trim(strLine) <> "EOF" And strLine IsNot Nothing
                         ' Splitting on commas and joining the parts again removes every comma from
                         ' the line.
                         strTemp = Split(strLine, ",")
@@ -163,6 +162,9 @@ Partial Public Class Form9
                     Loop
                     strm.Close()
 
+                Else
+                    Cursor = Cursors.Default
+                    Exit Sub
                 End If
 
             Else

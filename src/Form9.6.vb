@@ -230,7 +230,7 @@ Partial Public Class Form9
                     For nn = n To n + 200
                         If KAZUDA = 1 Then
                             If "VERTEX" = MOJI(nn) Then
-                                For nx = nn + 1 To nn + 50
+                                For nx = nn + 1 To nn + 50 Step 2
                                     If 10 = Val(MOJI(nx)) Then
                                         LINEXY(1, II) = Int(Val(MOJI(nx + 1)) / LT) '10=Xの座標
                                         LINEXY(3, II + 3) = Int(Val(MOJI(nx + 1)) / LT)
@@ -247,7 +247,7 @@ Partial Public Class Form9
                         End If
                         If KAZUDA = 2 Then
                             If "VERTEX" = MOJI(nn) Then
-                                For nx = nn + 1 To nn + 50
+                                For nx = nn + 1 To nn + 50 Step 2
                                     If 10 = Val(MOJI(nx)) Then
                                         LINEXY(1, II + 1) = Int(Val(MOJI(nx + 1)) / LT) '10=Xの座標
                                         LINEXY(3, II) = Int(Val(MOJI(nx + 1)) / LT)
@@ -262,7 +262,7 @@ Partial Public Class Form9
                         End If
                         If KAZUDA = 3 Then
                             If "VERTEX" = MOJI(nn) Then
-                                For nx = nn + 1 To nn + 50
+                                For nx = nn + 1 To nn + 50 Step 2
                                     If 10 = Val(MOJI(nx)) Then
                                         LINEXY(1, II + 2) = Int(Val(MOJI(nx + 1)) / LT) '10=Xの座標
                                         LINEXY(3, II + 1) = Int(Val(MOJI(nx + 1)) / LT)
@@ -277,7 +277,7 @@ Partial Public Class Form9
                         End If
                         If KAZUDA = 4 Then
                             If "VERTEX" = MOJI(nn) Then
-                                For nx = nn + 1 To nn + 50
+                                For nx = nn + 1 To nn + 50 Step 2
                                     If 10 = Val(MOJI(nx)) Then
                                         LINEXY(1, II + 3) = Int(Val(MOJI(nx + 1)) / LT) '10=Xの座標
                                         LINEXY(3, II + 2) = Int(Val(MOJI(nx + 1)) / LT)
@@ -608,8 +608,8 @@ Partial Public Class Form9
             YKAZU = 0
             For n = 1 To YLINEEND - 1
                 For II = 1 To MOJISU
-                    YNOKAZU = Val(MOJIXY(II))
-                    If YNOKAZU >= YLINE(n) And YNOKAZU < YLINE(n + 1) Then
+                    YNOKAZU = LINEXY(8, II)
+                    If YNOKAZU < YLINE(n) And YNOKAZU >= YLINE(n + 1) Then
                         YKAZU = YKAZU + 1
                         YZAKAZU(n) = YKAZU
                     End If

@@ -156,9 +156,12 @@ Partial Public Class Form9
         Button3.Focus()
         Exit Sub
 
-' Any failure, including Excel not starting, ends the export here with a message.
+' Any failure, including Excel not starting, ends the export here with a message. An Excel
+' already started is closed without saving.
 stErrorHandler_EXCELOUT:
         Cursor = System.Windows.Forms.Cursors.Default
+        If Not Book Is Nothing Then Book.Close(False)
+        If Not ExcelApp Is Nothing Then ExcelApp.Quit()
         Opacity = 0.7
         MsgBox("ファイル保存でエラーが発生しました。" & vbCrLf & vbCrLf & "表形式データでない場合は「図面形式」又は「部屋名称」に設定した下さい。", MsgBoxStyle.Critical, "エラーメッセージ")
         Opacity = 1
@@ -486,6 +489,8 @@ stErrorHandler_EXCELOUT:
 
 stErrorHandler_EXCELOUT:
         Cursor = System.Windows.Forms.Cursors.Default
+        If Not Book Is Nothing Then Book.Close(False)
+        If Not ExcelApp Is Nothing Then ExcelApp.Quit()
         Opacity = 0.7
         MsgBox("文字のみエクセルへ出力でエラーが発生しました。" & vbCrLf & vbCrLf & "困ったな！", MsgBoxStyle.Critical, "エラーメッセージ")
         Opacity = 1

@@ -19,8 +19,7 @@ Partial Public Class Form9
             NAGASA = HNG
             Exit Sub
         End If
-        ' This shows the text as typed, so "50mm" appears verbatim even though NAGASA holds 50.
-        StatusBar1.Panels(1).Text = str + "(mm)に設定しました。"
+        StatusBar1.Panels(1).Text = CStr(NAGASA) + "(mm)に設定しました。"
         SHOKI()
     End Sub
 
@@ -366,9 +365,10 @@ Partial Public Class Form9
                 str = InputBox("結合する部分に挿入する文字を入力して下さい。" + ControlChars.CrLf + "現在設定=" + NINI, "文字を任意の文字を入れて結合する")
                 NINI = str
                 ' NINI holds the typed text itself as the separator. On cancel or empty input this
-                ' returns before refreshing, leaving this item checked, the others cleared and
-                ' NINI empty.
+                ' refreshes the listing and returns, leaving this item checked, the others cleared
+                ' and NINI empty.
                 If NINI = "" Then
+                    SHOKI()
                     Exit Sub
                 End If
             End If
@@ -520,10 +520,11 @@ Partial Public Class Form9
         If RadioButton2.Checked = samp Then
             MOJIHOUHOU = "全ての文字"
             MOJI_CHECK()
-            ' This checks the vertical-column item to match RETSU, but RETSUSU is not touched
-            ' here, unlike in the menu handler.
+            ' This checks the vertical-column item to match RETSU, and sets RETSUSU as the menu
+            ' handler does.
             MenuItem81.Checked = True
             RETSU = "縦１列"
+            RETSUSU = 1
 
             MOJISHITEI = "図面形式"
             SHOKI()
@@ -544,6 +545,7 @@ Partial Public Class Form9
             MenuItem81.Checked = True
 
             RETSU = "縦１列"
+            RETSUSU = 1
 
             MOJISHITEI = "図面形式"
 

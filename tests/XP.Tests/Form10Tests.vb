@@ -53,6 +53,8 @@ Public Class Form10Tests
         Assert.Equal({below & "a", below & "b"}, Listed(form))
         form.RadioButton1.Checked = True
         Assert.Equal({"a", "b"}, Listed(form))
+        form.CheckBox2.Checked = False
+        Assert.Equal({"a.txt", "b.dwg"}, Listed(form))
         ' One folder open at a time: opening sub1 closes sub2; sub2 holds no file.
         Dim sub1 = form.TreeView1.SelectedNode
         Dim sub2 = Browse(form, Path.Combine(pick, "sub2"))

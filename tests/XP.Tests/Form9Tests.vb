@@ -77,6 +77,24 @@ Public Class Form9Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LoadEndsWhereTheFileEnds()
+        ' The end marker with trailing spaces, then no end marker at all.
+        For Each ending In {"EOF  ", ""}
+            Using form As New Form9()
+                form.Show()
+                ' A data-over message would take the "OK"; else the help box below takes it.
+                AnswerFile(Changed("EOF" & vbCrLf, ending))
+                Answer("OK")
+                Dim sheet = Output(Sub() form.Button1.PerformClick())
+                Assert.Equal({"室名", "台数", "事務室", "'1/2", "倉庫", "3", "台", "倉庫"}, ColumnA(sheet))
+                form.MenuItem42.PerformClick()
+                Assert.StartsWith("操作説明", Messages.Last())
+                Close(form)
+            End Using
+        Next
+    End Sub
+
     ''' <summary>The cells of the sheet's first rows and columns, row by row, "" for an empty cell.</summary>
     Private Shared Function Grid(sheet As Object, rows As Integer, columns As Integer) As String()
         Return Enumerable.Range(1, rows).Select(Function(r) String.Join("|", Enumerable.Range(1, columns).Select(Function(c) CStr(sheet.Cells(r, c).Value)))).ToArray()
