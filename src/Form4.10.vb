@@ -240,9 +240,9 @@ Partial Public Class Form4
 
         result = MsgBox("計算結果をエクセルに出力しますか？", vbQuestion Or vbYesNoCancel Or vbDefaultButton2, "エクセルに出力")
         If result = MsgBoxResult.Yes Then
-            ' Export needs row 7 set to "出力" and TextBox1 at 1 or more. TextBox1 must hold a
-            ' number for this comparison.
-            If DD(7, 2) = "出力" And TextBox1.Text >= 1 Then
+            ' Export needs row 7 set to "出力" and TextBox1 at 1 or more. Val reads an empty or
+            ' non-numeric box as 0.
+            If DD(7, 2) = "出力" And Val(TextBox1.Text) >= 1 Then
                 StatusBar1.Panels(1).Text = "エクセルを開きます。"
                 Call EXCELOUT()   'エクセル出力処理
                 Me.Opacity = 1
@@ -740,6 +740,7 @@ Partial Public Class Form4
 
         ' Val gives 0 for text that does not start with a number, so such input shows row 0.
         nn = Val(TextBox8.Text)
+        If nn < 0 Or nn > UBound(DD) Then Exit Sub
         TextBox9.Text = DD(nn, 1)
         ComboBox1.Text = DD(nn, 2)
         ComboBox6.Text = DD(nn, 3)
@@ -777,6 +778,7 @@ Partial Public Class Form4
         ' Writes the editor fields back into DD row TextBox8 only. Nothing is written to a file
         ' here.
         nn = Val(TextBox8.Text)
+        If nn < 0 Or nn > UBound(DD) Then Exit Sub
         '２次元配列にした場合
         DD(nn, 1) = TextBox9.Text
         DD(nn, 2) = ComboBox1.Text

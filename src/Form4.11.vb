@@ -41,7 +41,7 @@ Partial Public Class Form4
             Cursor = System.Windows.Forms.Cursors.WaitCursor
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 '選択チェック
-                If System.IO.Path.GetExtension(.FileName) = ".xls" Then
+                If LCase(System.IO.Path.GetExtension(.FileName)) = ".xls" Then
                     FileName = .FileName
                     ' Excelオブジェクト作成
                     objApp = CreateObject("Excel.Application", "")
@@ -60,6 +60,8 @@ Partial Public Class Form4
                             DD(nn, n) = Trim(st)
                         Next
                     Next
+                    objBook.Close(False)
+                    objApp.Quit()
                 End If
             End If
         End With
@@ -67,10 +69,12 @@ Partial Public Class Form4
         objApp = Nothing
         objBook = Nothing
         Cursor = System.Windows.Forms.Cursors.Default
-        StatusBar1.Panels(1).Text = "読込みを完了しました。"
+        If FileName <> "" Then StatusBar1.Panels(1).Text = "読込みを完了しました。"
         Exit Sub
 OpenError:
         readEnd = True
+        If Not objBook Is Nothing Then objBook.Close(False)
+        If Not objApp Is Nothing Then objApp.Quit()
         objApp = Nothing
         objBook = Nothing
         Cursor = System.Windows.Forms.Cursors.Default
@@ -152,23 +156,23 @@ OpenError:
     End Sub
 
     ''' <summary>
-    ''' CheckedChanged also fires when a button is unchecked, and Checked is not tested, so KANCHI
-    ''' holds whatever value was assigned last.
+    ''' CheckedChanged also fires when a button is unchecked, so KANCHI is set only by the button
+    ''' that is now checked.
     ''' </summary>
     Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
-        KANCHI = "特種"
+        If RadioButton1.Checked Then KANCHI = "特種"
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
-        KANCHI = "1種"
+        If RadioButton2.Checked Then KANCHI = "1種"
     End Sub
 
     Private Sub RadioButton3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
-        KANCHI = "2種"
+        If RadioButton3.Checked Then KANCHI = "2種"
     End Sub
 
     Private Sub RadioButton4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
-        KANCHI = "3種"
+        If RadioButton4.Checked Then KANCHI = "3種"
     End Sub
 #End Region
 End Class

@@ -73,9 +73,9 @@ Partial Public Class Form4
         ComboBox3.Text = ""
         If KEISANMOOD = "A" Then
             ' Mode A searches rows 23 to 60, B searches 60 to 90, and C searches 90 to 105. With
-            ' an empty selection, KANCHIKI comes from row 23 (A), 62 (B) or 92 (C).
+            ' an empty selection, KANCHIKI and SHUBETU come from row 23 (A), 62 (B) or 92 (C).
             For i = 23 To 60
-                If "" = Trim(ComboBox5.Text) Then KANCHIKI = Trim(DD(23, 2))
+                If "" = Trim(ComboBox5.Text) Then KANCHIKI = Trim(DD(23, 2)) : SHUBETU = DD(23, 3)
                 If ComboBox5.Text = Trim(DD(i, 1)) And Trim(ComboBox5.Text) <> "" Then
                     KANCHIKI = Trim(DD(i, 2))
                     SHUBETU = DD(i, 3)
@@ -88,7 +88,7 @@ Partial Public Class Form4
             Next
         End If
         If KEISANMOOD = "B" Then
-            If "" = Trim(ComboBox5.Text) Then KANCHIKI = Trim(DD(62, 2))
+            If "" = Trim(ComboBox5.Text) Then KANCHIKI = Trim(DD(62, 2)) : SHUBETU = DD(62, 3)
             For i = 60 To 90
                 If ComboBox5.Text = Trim(DD(i, 1)) And Trim(ComboBox5.Text) <> "" Then
                     KANCHIKI = Trim(DD(i, 2))
@@ -102,7 +102,7 @@ Partial Public Class Form4
             Next
         End If
         If KEISANMOOD = "C" Then
-            If "" = Trim(ComboBox5.Text) Then KANCHIKI = Trim(DD(92, 2))
+            If "" = Trim(ComboBox5.Text) Then KANCHIKI = Trim(DD(92, 2)) : SHUBETU = DD(92, 3)
             For i = 90 To 105
                 If ComboBox5.Text = Trim(DD(i, 1)) And Trim(ComboBox5.Text) <> "" Then
                     KANCHIKI = Trim(DD(i, 2))
@@ -116,8 +116,8 @@ Partial Public Class Form4
             Next
         End If
 
-        ' If no row matched, SHUBETU keeps its value from the previous lookup, so the earlier
-        ' class stays checked.
+        ' If a typed name matched no row, SHUBETU keeps its value from the previous lookup, so the
+        ' earlier class stays checked.
         If SHUBETU = "1種" Then
             RadioButton2.Checked = True
         ElseIf SHUBETU = "2種" Then
@@ -198,8 +198,8 @@ Partial Public Class Form4
         End If
 
         ' This default fill runs after the type blocks, so on an empty selection those blocks used
-        ' only KANCHIKI from the default row. Writing the entry name into ComboBox5 lets the next
-        ' lookup match it by name.
+        ' only KANCHIKI and SHUBETU from the default row. Writing the entry name into ComboBox5
+        ' lets the next lookup match it by name.
         If KEISANMOOD = "A" AndAlso "" = Trim(ComboBox5.Text) Then
             KANCHIKI = Trim(DD(23, 2))
             SHUBETU = DD(23, 3)

@@ -11,7 +11,7 @@ Partial Public Class Form4
     Private BOUKA As String
     Private SYORI As String
     Private nn As Integer
-    Private KARIA As Integer
+    Private KARIA As Double
     Private KARIB As Integer
     Private MENSEKI As Integer
     Private NAGAI As String
@@ -63,6 +63,12 @@ Partial Public Class Form4
             MsgBox("間口又は奥行き寸法を入力して下さい。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
+        Try
+            ABC = CLng(ComboBox9.Text) + CLng(ComboBox10.Text)
+        Catch ex As Exception
+            MsgBox("間口又は奥行き寸法は数字を入力して下さい。", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End Try
 
         If ComboBox9.Text > 50 Or ComboBox10.Text > 50 Then
             MsgBox("注意：一辺が５０ｍを超える場合は警戒区域を分ける必要があります。", MsgBoxStyle.Exclamation)
@@ -158,6 +164,10 @@ Partial Public Class Form4
         End If
         If RadioButton5.Checked = f Then TAISHOU = "耐火"
         If RadioButton6.Checked = f Then TAISHOU = "その他"
+        ' A routine that stops without a count leaves these empty, so no earlier result is stored.
+        TextBox3.Text = ""
+        TextBox6.Text = ""
+        TextBox7.Text = ""
 
         If KANCHIKI = "煙感知器" Then
             Call KEMURIKEISANA()
@@ -230,8 +240,8 @@ Partial Public Class Form4
         ' division below from using zero.
         If MENSEKI = 0 Then Exit Sub
         TextBox6.Text = CDbl(ComboBox9.Text) * CDbl(ComboBox10.Text)
-        ' This rounds up the detector count. For a 200 ㎡ room at 75 ㎡ each, KARIA is 267 and KARIB
-        ' is 200, so the count is 3. For 150 ㎡, both are 200 and the count is 2.
+        ' This rounds up the detector count. For a 200 ㎡ room at 75 ㎡ each, KARIA is 266.7 and
+        ' KARIB is 200, so the count is 3. For 150 ㎡, both are 200 and the count is 2.
         KARIA = CDbl(TextBox6.Text) / MENSEKI * 100
         KARIB = Int(CDbl(TextBox6.Text) / MENSEKI) * 100
         If KARIA > KARIB Then

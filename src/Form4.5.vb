@@ -96,6 +96,10 @@ ENN:
         Dim U As Boolean = True
 
         On Error GoTo ENN
+        If Val(TextBox1.Text) < 1 Or Val(TextBox1.Text) > 100 Then
+            MsgBox("1以上100以下の数値にして下さい。")
+            Exit Sub
+        End If
 
         ' Clear a leftover flag from an earlier rejected run so this run is not skipped.
         If SYORI = "ON" Then SYORI = "OFF" '判定エラーの時は戻る
@@ -193,6 +197,10 @@ ENN:
         'ラジオボタン
         If RadioButton5.Checked = U Then TAISHOU = "耐火" '　　　　「’」以降はメモ　省略可能
         If RadioButton6.Checked = U Then TAISHOU = "その他"
+        ' A routine that stops without a count leaves these empty, so no earlier result is stored.
+        TextBox3.Text = ""
+        TextBox6.Text = ""
+        TextBox7.Text = ""
 
         If KANCHIKI = "煙感知器" Then KEMURIKEISANB()
 
@@ -224,8 +232,7 @@ ENN:
             BOU = "その他"
         End If
 
-        ' Val gives 0 for text that is not numeric, so row 0 is written. A row outside EE goes to
-        ' ENN.
+        ' The row index comes from TextBox1, checked to be 1 to 100 at the start.
         nn = Val(TextBox1.Text)
         ' Columns 1 to 13 hold one saved result. This write runs after the detector routine, so
         ' columns 10 to 12 keep what it left, including blanks after a rejection.
@@ -271,9 +278,9 @@ ENN:
         If MENSEKI = 0 Then Exit Sub
 
         TextBox6.Text = ComboBox9.Text * ComboBox10.Text
-        ' Ceiling division for the detector count: KARIA is the exact ratio times 100, rounded
-        ' into an Integer, and KARIB is the whole part times 100. With 45 m² and MENSEKI 40, KARIA
-        ' is 112 and KARIB is 100, so the count is 2. With 80 m² both are 200, so the count is 2.
+        ' Ceiling division for the detector count: KARIA is the exact ratio times 100, and KARIB
+        ' is the whole part times 100. With 45 m² and MENSEKI 40, KARIA is 112.5 and KARIB is 100,
+        ' so the count is 2. With 80 m² both are 200, so the count is 2.
         KARIA = TextBox6.Text / MENSEKI * 100 '%以下を含む
         KARIB = Int(TextBox6.Text / MENSEKI) * 100 '%までを含む
 

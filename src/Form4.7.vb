@@ -9,6 +9,10 @@ Partial Public Class Form4
         Dim mg As Boolean = True
 
         On Error GoTo keisan_kaishi_err
+        If Val(TextBox1.Text) < 1 Or Val(TextBox1.Text) > 100 Then
+            MsgBox("1以上100以下の数値にして下さい。")
+            Exit Sub
+        End If
         ' Clears a rejection flag left by the previous run, so a new run is not skipped.
         If SYORI = "ON" Then
             SYORI = "OFF"
@@ -87,6 +91,9 @@ Partial Public Class Form4
         If RadioButton6.Checked = mg Then
             TAISHOU = "その他"
         End If
+        ' A routine that stops without a count leaves these empty, so no earlier result is stored.
+        TextBox3.Text = ""
+        TextBox7.Text = ""
 
 
         ' Only one of these routines runs for a known detector type. An unknown type computes
@@ -129,8 +136,7 @@ Partial Public Class Form4
             BOU = "その他"
         End If
 
-        ' The row index comes from TextBox1. Val gives 0 for text that is not numeric, so the
-        ' result goes into row 0.
+        ' The row index comes from TextBox1, checked to be 1 to 100 at the start.
         nn = Val(TextBox1.Text)
 
         ' Results are stored even after a rejection. In that case columns 11 and 12 are stored as
@@ -180,8 +186,8 @@ keisan_kaishi_err:
         KARIA = ComboBox10.Text / MENSEKI * 100
         KARIB = Int(ComboBox10.Text / MENSEKI) * 100
 
-        ' Any leftover part of a spacing adds one detector, so 25 / 15 gives 1 + 1 = 2. A leftover
-        ' that rounds to zero hundredths counts as an exact fit: 30 / 15 gives 2.
+        ' Any leftover part of a spacing adds one detector, so 25 / 15 gives 1 + 1 = 2, and an
+        ' exact fit adds none: 30 / 15 gives 2.
         If KARIA > KARIB Then
             TextBox7.Text = KARIB / 100 + 1
         End If

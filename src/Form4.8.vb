@@ -476,9 +476,9 @@ LABEL1:
             If .ShowDialog() = DialogResult.OK Then
                 '拡張子を取得（空かもしれません）
                 Dim strEx As String = System.IO.Path.GetExtension(.FileName)
-                ' The comparison is exact and case-sensitive, so ".XLS" or ".xlsx" files are
-                ' skipped without a message. BOTAN still runs afterwards, as it does after Cancel.
-                If strEx = ".xls" Then
+                ' The comparison ignores case, so ".xlsx" and other files are skipped without a
+                ' message. BOTAN still runs afterwards, as it does after Cancel.
+                If LCase(strEx) = ".xls" Then
                     'まずExcelアプリケーション起動
                     excelアプリケーション = CreateObject("Excel.Application") 'Excelを起動
                     'Excelでファイルを開く
@@ -495,6 +495,8 @@ LABEL1:
                             EE(nn, n) = TEMP
                         Next
                     Next
+                    excelファイル.Close(False)
+                    excelアプリケーション.Quit()
                     Label1.Text = "読込み完了"
                     StatusBar1.Text = "  読込みを完了しました。"
 
@@ -513,6 +515,8 @@ LABEL1:
 
 LABEL1: 'エラー処理
         blnマクロ実行中エラーなし = True
+        If Not excelファイル Is Nothing Then excelファイル.Close(False)
+        If Not excelアプリケーション Is Nothing Then excelアプリケーション.Quit()
         excelアプリケーション = Nothing
         excelファイル = Nothing
         Me.Cursor = Cursors.Default

@@ -177,6 +177,10 @@ Public Class Form4Tests
     <InlineData("MenuItem14", "Button6", "RadioButton4", "", "4m未満", "", "10", "10", "", "OK", "差動スポット型感知器に３種はありません。", "//")>
     <InlineData("MenuItem14", "Button5", "RadioButton1", "", "4m未満", "", "10", "10", "", "OK", "煙感知器に特種はありません。", "//")>
     <InlineData("MenuItem14", "Button6", "RadioButton3", "", "4m未満", "1.5m", "10", "10", "", "OK", "梁の高さを入力して下さい。", "//")>
+    <InlineData("MenuItem14", "Button5", "RadioButton2", "", "4m-15m未満", "", "10.02", "15", "", "", "", "150.3/75/3")>
+    <InlineData("MenuItem37", "Button5", "RadioButton3", "", "4m未満", "", "6.01", "10", "", "", "", "60.1/60/2")>
+    <InlineData("MenuItem38", "Button5", "RadioButton3", "", "4m未満", "", "2", "30.1", "", "", "", "/30/2")>
+    <InlineData("MenuItem14", "Button5", "RadioButton3", "", "4m未満", "", "abc", "10", "", "OK", "間口又は奥行き寸法は数字を入力して下さい。", "//")>
     Public Sub CalculatesByTypeClassBandAndMode(mode As String, type As String, cls As String, construction As String, ceiling As String, beam As String,
                                                  width As String, depth As String, small As String, reply As String, message As String, expected As String)
         WithForm(Sub(f)
@@ -198,11 +202,47 @@ Public Class Form4Tests
                  End Sub)
     End Sub
 
-    <Fact>
-    Public Sub DataNumberOver100StopsTheRun()
+    ''' <summary>A run after one with a count, in a class the detector lacks, shows and stores no count.</summary>
+    <Theory>
+    <InlineData("MenuItem14", "Button5", "", "RadioButton2", "RadioButton1", "10", "10", "100/150/1", "煙感知器に特種はありません。")>
+    <InlineData("MenuItem37", "Button5", "", "RadioButton3", "RadioButton1", "10", "10", "100/60/2", "煙感知器に特種はありません。")>
+    <InlineData("MenuItem38", "Button5", "", "RadioButton4", "RadioButton1", "2", "40", "/20/2", "煙感知器に特種はありません。")>
+    <InlineData("MenuItem38", "Button6", "RadioButton6", "RadioButton2", "RadioButton4", "2", "25", "/10/3", "差動スポット型感知器に３種はありません。")>
+    <InlineData("MenuItem38", "Button7", "RadioButton6", "RadioButton1", "RadioButton3", "2", "20", "/8/3", "")>
+    Public Sub RunInAClassTheDetectorLacksKeepsNoEarlierResult(mode As String, type As String, construction As String, good As String, bad As String,
+                                                             width As String, depth As String, first As String, message As String)
         WithForm(Sub(f)
-                     f.TextBox1.Text = "101"
-                     Fill(f, "倉庫", "10", "10")
+                     CType(Item(f, mode), MenuItem).PerformClick()
+                     CType(Item(f, type), Button).PerformClick()
+                     If construction <> "" Then CType(Item(f, construction), RadioButton).Checked = True
+                     CType(Item(f, good), RadioButton).Checked = True
+                     f.ComboBox9.Text = width
+                     f.ComboBox10.Text = depth
+                     f.Button2.PerformClick()
+                     Assert.Equal(first, Result(f))
+                     CType(Item(f, bad), RadioButton).Checked = True
+                     Dim seen = Messages.Count
+                     If message <> "" Then Answer("OK")
+                     f.Button2.PerformClick()
+                     If message <> "" Then Assert.Equal(message, Messages.Last())
+                     Assert.Equal(If(message = "", seen, seen + 1), Messages.Count)
+                     Assert.Equal("//", Result(f))
+                     f.MenuItem7.PerformClick()
+                     f.Button1.PerformClick()
+                     Assert.Equal("//", Result(f))
+                 End Sub)
+    End Sub
+
+    ''' <summary>The number is checked before the width, which each mode would refuse next.</summary>
+    <Theory>
+    <InlineData("MenuItem14", "101", "10")>
+    <InlineData("MenuItem37", "0", "51")>
+    <InlineData("MenuItem38", "0", "3")>
+    Public Sub DataNumberOutside1To100StopsTheRun(mode As String, number As String, width As String)
+        WithForm(Sub(f)
+                     CType(Item(f, mode), MenuItem).PerformClick()
+                     f.TextBox1.Text = number
+                     Fill(f, "", width, "20")
                      Answer("OK")
                      f.Button3.PerformClick()
                      Assert.Equal("1以上100以下の数値にして下さい。", Messages.Last())
@@ -258,6 +298,9 @@ Public Class Form4Tests
                      f.TextBox1.Text = "1"
                      f.Button1.PerformClick()
                      Assert.Equal("一般居室", f.Label1.Text)
+                     f.TextBox1.Text = ""
+                     f.Button13.PerformClick()
+                     Assert.Equal("", f.TextBox1.Text)
                      f.MenuItem7.PerformClick()
                      Assert.False(f.Button1.Visible)
                  End Sub)
@@ -283,6 +326,14 @@ Public Class Form4Tests
                      Assert.Equal("倉庫", f.ComboBox5.Text)
                      Assert.Equal("100/70/2", Result(f))
                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithAnEmptyDataNumberExportsNothing()
+        Dim books = Directory.GetFiles(".", "Book*.xls").Length
+        WithForm(Sub(f) f.TextBox1.Text = "", closing:="Yes")
+        Assert.Equal("計算結果をエクセルに出力しますか？", Messages.Last())
+        Assert.Equal(books, Directory.GetFiles(".", "Book*.xls").Length)
     End Sub
 
     <Fact>
@@ -368,6 +419,10 @@ Public Class Form4Tests
                      f.Button14.PerformClick()
                      f.Button16.PerformClick()
                      Assert.Equal("301", f.TextBox8.Text)
+                     f.TextBox8.Text = "302"
+                     f.Button14.PerformClick()
+                     f.Button17.PerformClick()
+                     Assert.Equal("302", f.TextBox8.Text)
                      f.Button19.PerformClick()
                      Assert.False(f.GroupBox4.Visible)
                  End Sub)
