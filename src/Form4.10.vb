@@ -757,8 +757,8 @@ Partial Public Class Form4
         COMBOCLIA()
 
         nn = Val(TextBox8.Text)
-        ' Advances only while the row is 300 or less.
-        If nn > 300 Then Exit Sub
+        ' Advances only while the row is 0 to 300.
+        If nn < 0 Or nn > 300 Then Exit Sub
         nn = nn + 1
         TextBox8.Text = nn '前へ
         TextBox9.Text = DD(nn, 1)
@@ -794,7 +794,7 @@ Partial Public Class Form4
 
         nn = Val(TextBox8.Text)
         ' Row 1 still steps back to row 0.
-        If nn < 1 Then Exit Sub
+        If nn < 1 Or nn > UBound(DD) Then Exit Sub
         nn = nn - 1
         TextBox8.Text = nn  '１戻す
 

@@ -422,7 +422,12 @@ Public Class Form4Tests
                      f.TextBox8.Text = "302"
                      f.Button14.PerformClick()
                      f.Button17.PerformClick()
-                     Assert.Equal("302", f.TextBox8.Text)
+                     f.TextBox8.Text = "400"
+                     f.Button15.PerformClick()
+                     Assert.Equal("400", f.TextBox8.Text)
+                     f.TextBox8.Text = "-5"
+                     f.Button16.PerformClick()
+                     Assert.Equal("-5", f.TextBox8.Text)
                      f.Button19.PerformClick()
                      Assert.False(f.GroupBox4.Visible)
                  End Sub)
