@@ -440,9 +440,10 @@ ERROR_Renamed:
                     excelBook = myXls.Workbooks.open(XlsFileName)
                     Me.StatusBar1.Panels(0).Text = "データ読込み中"
 
-                    ' Row number equals record number. Rows 1 to DBKAUNT of Sheet1, columns 1 to
-                    ' 3, replace every loaded entry. Nothing is written to disk until the next
-                    ' save or exit.
+                    ' Row number equals record number. Rows 1 to 1000 of Sheet1, columns 1 to 3,
+                    ' replace every entry, also those a failed load left out, so all are searched
+                    ' and saved again. Nothing is written to disk until the next save or exit.
+                    DBKAUNT = 1000
                     For nyy = 1 To DBKAUNT
                         For nxx = 1 To 3
                             With excelBook

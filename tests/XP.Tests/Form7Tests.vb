@@ -157,6 +157,13 @@ Public Class Form7Tests
         Assert.Equal("36:デマンド", Search(form, "デマンド"))
         Close(form)
         Assert.Equal(424 * 40, New FileInfo("C:\Denkiya\JITEN.kaz").Length)
+        Answer("OK")
+        form = Open(False)
+        AnswerFile(Path.Combine(DenkiyaFolder, "JITEN.xls"))
+        Answer("OK")
+        form.MenuItem8.PerformClick()
+        Close(form)
+        Assert.Equal(424000, New FileInfo("C:\Denkiya\JITEN.kaz").Length)
     End Sub
 
     <Fact>
