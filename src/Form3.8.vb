@@ -443,12 +443,11 @@ ERR_EX:
     End Sub
 
     ''' <summary>
-    ''' Same history scheme, for ComboBox11 in column 3. This one has no test for empty text, so an
-    ''' empty entry can be pushed in.
+    ''' Same history scheme, for ComboBox11 in column 3.
     ''' </summary>
     Private Sub GAKUSHUC()
         For nn = 81 To 95
-            If Trim(DD(nn, 3)) = ComboBox11.Text Then
+            If Trim(DD(nn, 3)) = ComboBox11.Text Or ComboBox11.Text = "" Then
                 Exit Sub
             End If
         Next

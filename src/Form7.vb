@@ -432,8 +432,8 @@ ERROR_Renamed:
             .FilterIndex = 2
             Me.Cursor = Cursors.WaitCursor
             If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                ' The comparison is case-sensitive, so only a lowercase ".xls" is imported. Any
-                ' other file still ends with the completion message.
+                ' The comparison is case-sensitive, so only a lowercase ".xls" is imported. Only
+                ' an imported file ends with the completion message.
                 If System.IO.Path.GetExtension(.FileName) = ".xls" Then
                     XlsFileName = .FileName
                     myXls = CreateObject("Excel.Application")
@@ -467,7 +467,7 @@ ERROR_Renamed:
         myXls = Nothing
         excelBook = Nothing
         Me.Cursor = Cursors.Default
-        MsgBox("エクセルＤＢ読込み完了")
+        If XlsFileName <> "" Then MsgBox("エクセルＤＢ読込み完了")
         Exit Sub
 
 ERROR_Renamed:
