@@ -165,9 +165,7 @@ Partial Public Class Form4
         If RadioButton5.Checked = f Then TAISHOU = "耐火"
         If RadioButton6.Checked = f Then TAISHOU = "その他"
         ' A routine that stops without a count leaves these empty, so no earlier result is stored.
-        TextBox3.Text = ""
-        TextBox6.Text = ""
-        TextBox7.Text = ""
+        Call NYURYOKUCLIAR()
 
         If KANCHIKI = "煙感知器" Then
             Call KEMURIKEISANA()

@@ -198,9 +198,7 @@ ENN:
         If RadioButton5.Checked = U Then TAISHOU = "耐火" '　　　　「’」以降はメモ　省略可能
         If RadioButton6.Checked = U Then TAISHOU = "その他"
         ' A routine that stops without a count leaves these empty, so no earlier result is stored.
-        TextBox3.Text = ""
-        TextBox6.Text = ""
-        TextBox7.Text = ""
+        Call NYURYOKUCLIAR()
 
         If KANCHIKI = "煙感知器" Then KEMURIKEISANB()
 

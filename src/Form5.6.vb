@@ -406,42 +406,15 @@ ERRH:
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
 
 
-        ' The stored mode is read from DBASE(1, 1). A value other than the three mode names leaves
-        ' SETTEI and the mode buttons as they were, while the angle setting below is still
-        ' applied.
+        ' The stored mode is read from DBASE(1, 1) and set as its mode menu item sets it. A value
+        ' other than the three mode names leaves SETTEI and the mode buttons as they were, while
+        ' the angle setting below is still applied.
         If DBASE(1, 1) = "標準" Then
-            SETTEI = "標準"
-            MOOD = 1
-            MenuItem6.Checked = True
-            MenuItem7.Checked = False
-            MenuItem8.Checked = False
-            Button25.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
-            Button26.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
-            Button24.BackColor = Color.FromArgb(&HFF, &H80, &H80)
-            LISTBOXHYOUJI()
-            MONITA()
+            MenuItem6_Click(sender, e)
         ElseIf DBASE(1, 1) = "節約" Then
-            SETTEI = "節約"
-            MOOD = 2
-            MenuItem7.Checked = True
-            MenuItem6.Checked = False
-            MenuItem8.Checked = False
-            Button24.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
-            Button26.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
-            Button25.BackColor = Color.FromArgb(&HFF, &H80, &H80)
-            LISTBOXHYOUJI()
-            MONITA()
+            MenuItem7_Click(sender, e)
         ElseIf DBASE(1, 1) = "ユーザー" Then
-            SETTEI = "ユーザー"
-            MOOD = 3
-            MenuItem8.Checked = True
-            MenuItem7.Checked = False
-            MenuItem6.Checked = False
-            Button25.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
-            Button24.BackColor = Color.FromArgb(&HC0, &HFF, &HFF)
-            Button26.BackColor = Color.FromArgb(&HFF, &H80, &H80)
-            LISTBOXHYOUJI()
-            MONITA()
+            MenuItem8_Click(sender, e)
         End If
         ' The angle setting is written into the active mode's column, as MenuItem11 and 12 do;
         ' MenuItem14 and 15 write row 2 into column 1, the 標準 column, which MONITA reads.
