@@ -35,7 +35,15 @@ Public Module Support
 
     ''' <summary>Runs the action, which starts the calculator, and gives its process (Nothing when none started).</summary>
     Public Function CalculatorStartedBy(action As Action) As Process
-        Dim running = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xcalc")).ToList()
+        ' A process that ends while the list is read has no name any more; it is not the calculator.
+        Dim isCalculator = Function(p As Process)
+                               Try
+                                   Return p.ProcessName.EndsWith("xcalc")
+                               Catch
+                                   Return False
+                               End Try
+                           End Function
+        Dim running = Function() Process.GetProcesses().Where(isCalculator).ToList()
         Dim before = running().Select(Function(p) p.Id).ToList()
         action()
         For tries = 1 To 50
