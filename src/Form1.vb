@@ -66,10 +66,8 @@ Public Class Form1
         Dim msg As Integer
         ' The form is dimmed while the dialog is up and restored to full opacity on either answer.
         Me.Opacity = 0.7
-        ' 36 is 4 (Yes and No buttons) plus 32 (question icon); MsgBox returns 6 when Yes is
-        ' clicked.
-        msg = MsgBox("このフォームを閉じると全て終了します。" & vbCrLf & "お疲れ様でした、終了しますか？", 36, "終了確認")
-        If msg = 6 Then  '「はい」がクリックされたとき
+        msg = MsgBox("このフォームを閉じると全て終了します。" & vbCrLf & "お疲れ様でした、終了しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "終了確認")
+        If msg = MsgBoxResult.Yes Then  '「はい」がクリックされたとき
             Me.Opacity = 1
         Else          '「いいえ」がクリックされたとき
             Me.Opacity = 1

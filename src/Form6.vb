@@ -269,12 +269,11 @@ Public Class Form6
     End Sub
 
     ''' <summary>
-    ''' MsgBox style 36 is Yes/No (4) plus the question icon (32). Every close, including 終了, passes
-    ''' through here, and answering No cancels it. The form is dimmed to 70% while the question is
-    ''' open.
+    ''' Every close, including 終了, passes through here, and answering No cancels it. The form is
+    ''' dimmed to 70% while the question is open.
     ''' </summary>
     Private Sub Form6_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Me.Opacity = 0.7 : Dim MSG As Integer : MSG = MsgBox("終了しますか？", 36, "画像検索を終了")
+        Me.Opacity = 0.7 : Dim MSG As Integer : MSG = MsgBox("終了しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "画像検索を終了")
         If MSG = vbYes Then : Me.Opacity = 1 : Else : Me.Opacity = 1 : e.Cancel = True : End If
     End Sub
 
@@ -304,7 +303,7 @@ Public Class Form6
             pos = 1 : Do : FileGet(2, GAZOU, pos)
                 DD(pos, 1) = Trim(GAZOU.ROOM) : DD(pos, 2) = Trim(GAZOU.DATAA) : DD(pos, 3) = Trim(GAZOU.DATAB) : pos += 1 : Loop While pos <= 1000
             FileClose(2) : StatusBar1.Panels(1).Text = ("データベースの読込完了(D)")
-        Else : MsgBox("データベースファイルが見つかりません。", 48) : Exit Sub : End If
+        Else : MsgBox("データベースファイルが見つかりません。", MsgBoxStyle.Exclamation) : Exit Sub : End If
         ' The designer leaves every pen and colour item checked, and these lines reset them to
         ' medium red. If the data file is missing, Exit Sub above skips this, and Paint then falls
         ' into the thin, black branch.
@@ -329,7 +328,7 @@ Public Class Form6
         StatusBar1.Panels(0).Text = "コメントは100文字以内で入力して下さい。"
         Exit Sub
 L0:
-        FileClose(2) : Me.Opacity = 0.6 : MsgBox("フォームロードでエラーが発生しました。", 16) : Me.Opacity = 1
+        FileClose(2) : Me.Opacity = 0.6 : MsgBox("フォームロードでエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     Private Sub GAZCD()
@@ -367,7 +366,7 @@ L0:
         TextBox1.Text = "最後まで検索しました。該当なし"
         Exit Sub
 L0:
-        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("表示でエラーが発生しました。", 16) : Me.Opacity = 1
+        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("表示でエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     ''' <summary>
@@ -448,7 +447,7 @@ L0:
         End If
         Exit Sub
 L0:
-        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("次へでエラーが発生しました。", 16) : Me.Opacity = 1
+        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("次へでエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     ''' <summary>
@@ -523,7 +522,7 @@ L0:
         End If
         Exit Sub
 L0:
-        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("戻るでエラーが発生しました。", 16) : Me.Opacity = 1
+        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("戻るでエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
@@ -696,17 +695,17 @@ L0:
             FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : GAZOU.ROOM = DD(pos, 1) : GAZOU.DATAA = DD(pos, 2) : GAZOU.DATAB = DD(pos, 3)
                 FilePut(2, GAZOU, pos) : pos += 1 : Loop While pos <= 1000 : FileClose(2) : StatusBar1.Panels(1).Text = "データベースの変更保存完了(D)"
-        Else : MsgBox("データベースファイルが見つかりません。", 48) : Exit Sub : End If
+        Else : MsgBox("データベースファイルが見つかりません。", MsgBoxStyle.Exclamation) : Exit Sub : End If
         Exit Sub
 L0:
-        FileClose(2) : Me.Opacity = 0.6 : MsgBox("データ変更保存でエラーが発生しました。", 16) : Me.Opacity = 1
+        FileClose(2) : Me.Opacity = 0.6 : MsgBox("データ変更保存でエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
         On Error GoTo L0
         If HYOUJI = "ALL" Then
             StatusBar1.Panels(0).Text = "分類を指定して下さい。"
-            MsgBox("メニューより登録する分類を指定して下さい。", 0) : Exit Sub : End If
+            MsgBox("メニューより登録する分類を指定して下さい。", MsgBoxStyle.OkOnly) : Exit Sub : End If
         KAUNT = 0 : Label1.Text = "" : Label2.Text = "" : StatusBar1.Panels(1).Text = "データ末尾検索中"
         ' The first row whose code is exactly 20 characters long becomes the slot for the new
         ' entry. If no row matches, OWARI keeps its previous value, which is 0 on first use.
@@ -758,7 +757,7 @@ L0:
         DD(OWARI, 2) = ComboBox1.Text() : DD(OWARI, 3) = (Microsoft.VisualBasic.Left(TextBox1.Text, 50)) : DADD = OWARI : StatusBar1.Panels(1).Text = "データ末尾検索終了"
         Exit Sub
 L0:
-        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("データ追加保存でエラーが発生しました。", 16) : Me.Opacity = 1
+        Me.Cursor = Cursors.Default : Me.Opacity = 0.6 : MsgBox("データ追加保存でエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -774,10 +773,10 @@ L0:
             FileOpen(2, "D:\Denkiya\GAZOU.kaz", OpenMode.Random, , , Len(GAZOU))
             pos = 1 : Do : GAZOU.ROOM = DD(pos, 1) : GAZOU.DATAA = DD(pos, 2) : GAZOU.DATAB = DD(pos, 3)
                 FilePut(2, GAZOU, pos) : pos += 1 : Loop While pos <= 1000 : FileClose(2) : StatusBar1.Panels(1).Text = "データ追加保存完了(D)"
-        Else : MsgBox("データベースファイルが見つかりません。", 48) : Exit Sub : End If
+        Else : MsgBox("データベースファイルが見つかりません。", MsgBoxStyle.Exclamation) : Exit Sub : End If
         Exit Sub
 L0:
-        FileClose(2) : Me.Opacity = 0.6 : MsgBox("データ変更保存でエラーが発生しました。", 16) : Me.Opacity = 1
+        FileClose(2) : Me.Opacity = 0.6 : MsgBox("データ変更保存でエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
@@ -835,7 +834,7 @@ L0:
         END_END = True
         objAp = Nothing : objBooks = Nothing
         Me.Cursor = Cursors.Default
-        Me.Opacity = 0.6 : MsgBox("エクセルファイルを開くでエラーが発生しました。", 16) : Me.Opacity = 1
+        Me.Opacity = 0.6 : MsgBox("エクセルファイルを開くでエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     ''' <summary>
@@ -866,12 +865,11 @@ L0:
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
         On Error GoTo L0
         StatusBar1.Panels(1).Text = "電卓を開きます。"
-        ' 1 is AppWinStyle.NormalFocus; False with -1 returns at once without waiting for the
-        ' calculator to close.
-        Shell("calc.exe", 1, False, -1)
+        ' False with -1 returns at once without waiting for the calculator to close.
+        Shell("calc.exe", AppWinStyle.NormalFocus, False, -1)
         Exit Sub
 L0:
-        FileClose(2) : Me.Opacity = 0.6 : MsgBox("電卓でエラーが発生しました。", 16) : Me.Opacity = 1
+        FileClose(2) : Me.Opacity = 0.6 : MsgBox("電卓でエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub
 
     Private Sub MenuItem51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem51.Click
