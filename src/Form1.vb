@@ -21,9 +21,6 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim flg As Boolean
-        flg = True
-
         Text = "電気屋のソフト Var-4.0 by jaldavex(有)"
         ' This size replaces whatever size the designer set.
         Width = 488
@@ -39,16 +36,16 @@ Public Class Form1
 
         ' C is tried first, and D only when C lacks either file; with neither, a message is shown
         ' but loading continues.
-        If System.IO.File.Exists("C:\Denkiya\READ ME.txt") = flg And _
-        System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = flg Then
-            If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = flg And _
-            System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = flg Then
+        If System.IO.File.Exists("C:\Denkiya\READ ME.txt") = True And _
+        System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = True Then
+            If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = True And _
+            System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = True Then
                 StatusBar1.Text = "(C)ドライブのファイル システムは正常です。"
             End If
-        ElseIf System.IO.File.Exists("D:\Denkiya\READ ME.txt") = flg And _
-        System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = flg Then
-            If System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = flg And _
-            System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = flg Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\READ ME.txt") = True And _
+        System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = True Then
+            If System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = True And _
+            System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = True Then
                 StatusBar1.Text = "(D)ドライブのファイル システムは正常です。"
             End If
         Else
@@ -141,12 +138,9 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
-        Dim flg As Boolean
-        flg = True
-
         ' C takes precedence over D; when neither has the manual, nothing happens and the status
         ' bar is unchanged.
-        If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = flg Then
+        If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = True Then
             StatusBar1.Text = "取扱い説明書を開きます。(C)"
             Dim myWord As Word.Application
             Dim myDoc As Word.Document
@@ -155,7 +149,7 @@ Public Class Form1
             myDoc = myWord.Documents.Open("C:\Denkiya\MANUAL.doc")
             ' Word starts hidden, so it is shown only after the document is open.
             myWord.Visible = True
-        ElseIf System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = flg Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = True Then
             StatusBar1.Text = "取扱い説明書を開きます。(D)"
             Dim myWord As Word.Application
             Dim myDoc As Word.Document

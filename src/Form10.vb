@@ -285,8 +285,6 @@ Err_Renamed:
 
     Private Sub FAILHIRAKU()
 
-        Const tr As Boolean = True
-
         ListBox1.Items.Clear()
         KAUNT = 0
         JIKAZU = 0
@@ -327,21 +325,21 @@ Err_Renamed:
 
             ' FNAMEONLY or FULLPASS must fill FLNAME before KAKUCHO trims it. LISTHYOUJI then
             ' replaces the raw names added above.
-            If RadioButton1.Checked = tr Then
+            If RadioButton1.Checked = True Then
 
                 FNAMEONLY()
 
 
             End If
 
-            If RadioButton2.Checked = tr Then
+            If RadioButton2.Checked = True Then
 
                 FULLPASS()
 
 
             End If
 
-            If CheckBox2.Checked = tr Then
+            If CheckBox2.Checked = True Then
 
                 KAKUCHO()
             End If
@@ -389,9 +387,7 @@ Err_Renamed:
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
-        Const tr As Boolean = True
-
-        If RadioButton2.Checked = tr Then
+        If RadioButton2.Checked = True Then
             FULLPASS()
             If CheckBox2.Checked Then KAKUCHO()
             LISTHYOUJI()
@@ -409,17 +405,15 @@ Err_Renamed:
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
 
-        Const tr As Boolean = True
-
-        If CheckBox2.Checked = tr Then
+        If CheckBox2.Checked = True Then
 
             KAKUCHO()
 
             LISTHYOUJI()
         Else
             ' Unticked, the names are rebuilt from MOTO with their extensions.
-            If RadioButton1.Checked = tr Then FNAMEONLY()
-            If RadioButton2.Checked = tr Then FULLPASS()
+            If RadioButton1.Checked = True Then FNAMEONLY()
+            If RadioButton2.Checked = True Then FULLPASS()
             LISTHYOUJI()
         End If
     End Sub
@@ -549,37 +543,32 @@ Err_Renamed:
     End Sub
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
-        Const tr As Boolean = True
-
         ' Checked mirrors the TreeView setting, and each click flips both. The handlers below
         ' follow the same pattern.
         If MenuItem19.Checked = False Then
             MenuItem19.Checked = True
             TreeView1.HotTracking = True
-        ElseIf MenuItem19.Checked = tr Then
+        ElseIf MenuItem19.Checked = True Then
             MenuItem19.Checked = False
             TreeView1.HotTracking = False
         End If
     End Sub
 
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
-        Const tr As Boolean = True
         If MenuItem12.Checked = False Then
             MenuItem12.Checked = True
             TreeView1.HideSelection = True
-        ElseIf MenuItem12.Checked = tr Then
+        ElseIf MenuItem12.Checked = True Then
             MenuItem12.Checked = False
             TreeView1.HideSelection = False
         End If
     End Sub
 
     Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        Const tr As Boolean = True
-
         If MenuItem15.Checked = False Then
             MenuItem15.Checked = True
             TreeView1.ShowPlusMinus = True
-        ElseIf MenuItem15.Checked = tr Then
+        ElseIf MenuItem15.Checked = True Then
             MenuItem15.Checked = False
             TreeView1.ShowPlusMinus = False
         End If
@@ -587,24 +576,20 @@ Err_Renamed:
     End Sub
 
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
-        Const tr As Boolean = True
-
         If MenuItem13.Checked = False Then
             MenuItem13.Checked = True
             TreeView1.ShowRootLines = True
-        ElseIf MenuItem13.Checked = tr Then
+        ElseIf MenuItem13.Checked = True Then
             MenuItem13.Checked = False
             TreeView1.ShowRootLines = False
         End If
     End Sub
 
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
-        Const tr As Boolean = True
-
         If MenuItem14.Checked = False Then
             MenuItem14.Checked = True
             TreeView1.ShowLines = True
-        ElseIf MenuItem14.Checked = tr Then
+        ElseIf MenuItem14.Checked = True Then
             MenuItem14.Checked = False
             TreeView1.ShowLines = False
         End If

@@ -97,7 +97,6 @@ Public Class Form7
     End Sub
 
     Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Const Yes As Boolean = True
         On Error GoTo ERROR_Renamed
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Text = "電気設備豆辞典 by サンプル技研(有)"
@@ -109,7 +108,7 @@ Public Class Form7
         Me.TextBox2.Visible = False
         Me.TextBox1.Focus()
         ' The C: copy takes precedence, and D: is used only when C: has no file.
-        If System.IO.File.Exists("C:\Denkiya\JITEN.kaz") = Yes Then
+        If System.IO.File.Exists("C:\Denkiya\JITEN.kaz") = True Then
             FileOpen(2, "C:\Denkiya\JITEN.kaz", OpenMode.Random, , _
                     , Len(KAHOU))
             ' Reads exactly DBKAUNT records. When the loop ends, pos is DBKAUNT + 1, so pos - 1 is
@@ -125,7 +124,7 @@ Public Class Form7
             Me.StatusBar1.Panels(0).Text = "ＤＢ読込完了(C:)"
             Me.StatusBar1.Panels(1).Text = pos - 1 & "読込完了(C:)"
             Me.Cursor = Cursors.Default
-        ElseIf System.IO.File.Exists("D:\Denkiya\JITEN.kaz") = Yes Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\JITEN.kaz") = True Then
             FileOpen(2, "D:\Denkiya\JITEN.kaz", OpenMode.Random, , _
                     , Len(KAHOU))
             For pos = 1 To DBKAUNT
@@ -352,7 +351,6 @@ ERROR_Renamed:
     End Sub
 
     Private Sub JIDOUHOZON()
-        Const Yes As Boolean = True
         On Error GoTo ERROR_Renamed
         Me.StatusBar1.Panels(0).Text = " データ保存中"
         Me.Cursor = Cursors.WaitCursor
@@ -368,7 +366,7 @@ ERROR_Renamed:
         DD(n, 3) = Mid(Me.TextBox2.Text, 101, 100)
         ' Saving only overwrites an existing file, never creates one. C: is checked before D:, the
         ' same order as loading, so the data goes back to the file it came from.
-        If System.IO.File.Exists("C:\Denkiya\JITEN.kaz") = Yes Then
+        If System.IO.File.Exists("C:\Denkiya\JITEN.kaz") = True Then
             FileOpen(2, "C:\Denkiya\JITEN.kaz", OpenMode.Random, , _
                     , Len(KAHOU))
             For pos = 1 To DBKAUNT
@@ -382,7 +380,7 @@ ERROR_Renamed:
             Me.StatusBar1.Panels(0).Text = "ＤＢ保存完了(C:)"
             Me.StatusBar1.Panels(1).Text = pos - 1 & "保存完了"
             Me.Cursor = Cursors.Default
-        ElseIf System.IO.File.Exists("D:\Denkiya\JITEN.kaz") = Yes Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\JITEN.kaz") = True Then
             FileOpen(2, "D:\Denkiya\JITEN.kaz", OpenMode.Random, , _
                     , Len(KAHOU))
             For pos = 1 To DBKAUNT
@@ -462,7 +460,6 @@ ERROR_Renamed:
                 End If
             End If
         End With
-        Const Yes As Boolean = True
         ' This only drops the references and does not close the workbook.
         myXls = Nothing
         excelBook = Nothing
@@ -473,7 +470,6 @@ ERROR_Renamed:
 ERROR_Renamed:
         Me.Cursor = Cursors.Default
 
-        Const YYes As Boolean = True
         myXls = Nothing
         excelBook = Nothing
         Me.Cursor = Cursors.Default
