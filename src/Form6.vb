@@ -782,7 +782,6 @@ L0:
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
         On Error GoTo L0
         StatusBar1.Panels(1).Text = "エクセルを開きます。"
-        Dim END_END As Boolean 'True/Falseの2つの値を持つ
         Dim objAp As Excel.Application
         Dim objBooks As Object
         With OpenFileDialog1
@@ -817,8 +816,7 @@ L0:
                     Dim DDB As Integer = 1
                     Do
                         Dim range As Excel.Range = objBooks.Worksheets("Sheet1").Cells(DDA, DDB)
-                        Dim sheetD As String = range.Value
-                        DD(DDA, DDB) = sheetD
+                        DD(DDA, DDB) = range.Value
                         DDB += 1
                     Loop While DDB <= 3
                     DDA += 1
@@ -826,12 +824,10 @@ L0:
                 StatusBar1.Panels(1).Text = "エクセルを読込完了"
             End If
         End With
-        END_END = True
         objAp = Nothing : objBooks = Nothing
         Me.Cursor = Cursors.Default
         Exit Sub
 L0:
-        END_END = True
         objAp = Nothing : objBooks = Nothing
         Me.Cursor = Cursors.Default
         Me.Opacity = 0.6 : MsgBox("エクセルファイルを開くでエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1

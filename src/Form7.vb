@@ -294,10 +294,8 @@ ERROR_Renamed:
         Me.TextBox1.Text = ""
         Me.TextBox2.Text = ""
         Me.TextBox3.Text = ""
-        Dim AA As String
         For n = 1 To DBKAUNT
-            AA = Trim(DD(n, 1))
-            JIKAZU = Len(AA)
+            JIKAZU = Len(Trim(DD(n, 1)))
             ' Stops at the first term exactly 20 characters long and shows the entry just before
             ' it. If record 1 is the match, row 0 is shown, and it is never loaded.
             If JIKAZU = 20 Then
@@ -324,10 +322,8 @@ ERROR_Renamed:
         Me.TextBox1.Text = ""
         Me.TextBox2.Text = ""
         Me.TextBox3.Text = ""
-        Dim AA As String
         For n = 1 To DBKAUNT
-            AA = Trim(DD(n, 1))
-            JIKAZU = Len(AA)
+            JIKAZU = Len(Trim(DD(n, 1)))
             ' The first term exactly 20 characters long marks the slot opened for input. n stays
             ' at this slot, so the following save writes the two text boxes into it.
             If JIKAZU = 20 Then
@@ -419,7 +415,6 @@ ERROR_Renamed:
         i = 2
         Dim myXls, excelBook
         Dim sheet As Excel.Range
-        Dim excelSheet As Excel.Worksheet
         Dim XlsFileName As String
         With OpenFileDialog1
             .CheckFileExists = True
