@@ -189,18 +189,18 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
-        Dim f16 As New Form6
-        f16.Show()
+        Dim f6 As New Form6
+        f6.Show()
     End Sub
 
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
-        Dim f17 As New Form7
-        f17.Show()
+        Dim f7 As New Form7
+        f7.Show()
     End Sub
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
-        Dim f18 As New Form8
-        f18.Show()
+        Dim f8 As New Form8
+        f8.Show()
     End Sub
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
