@@ -783,7 +783,7 @@ L0:
         On Error GoTo L0
         StatusBar1.Panels(1).Text = "エクセルを開きます。"
         Dim objAp As Excel.Application
-        Dim objBooks As Object
+        Dim objBook As Object
         With OpenFileDialog1
             'xlsファイルの表示
             .Filter = "すべてのファイル(*.*)|*.*|xlsファイル(*.xls)|*.xls"
@@ -805,7 +805,7 @@ L0:
                 Dim fileName As String = .FileName
                 'エクセルを起動
                 objAp = CreateObject("Excel.Application")
-                objBooks = objAp.Workbooks.Open(fileName)
+                objBook = objAp.Workbooks.Open(fileName)
                 StatusBar1.Panels(1).Text = "エクセルデータ読込み中"
                 ' Cells A1:C1000 of the sheet named Sheet1 overwrite DD rows 1–1000 directly, so
                 ' the sheet must follow the same layout: code, name and note in columns 1–3, with
@@ -815,7 +815,7 @@ L0:
                 Do
                     Dim DDB As Integer = 1
                     Do
-                        Dim range As Excel.Range = objBooks.Worksheets("Sheet1").Cells(DDA, DDB)
+                        Dim range As Excel.Range = objBook.Worksheets("Sheet1").Cells(DDA, DDB)
                         DD(DDA, DDB) = range.Value
                         DDB += 1
                     Loop While DDB <= 3
@@ -824,11 +824,11 @@ L0:
                 StatusBar1.Panels(1).Text = "エクセルを読込完了"
             End If
         End With
-        objAp = Nothing : objBooks = Nothing
+        objAp = Nothing : objBook = Nothing
         Me.Cursor = Cursors.Default
         Exit Sub
 L0:
-        objAp = Nothing : objBooks = Nothing
+        objAp = Nothing : objBook = Nothing
         Me.Cursor = Cursors.Default
         Me.Opacity = 0.6 : MsgBox("エクセルファイルを開くでエラーが発生しました。", MsgBoxStyle.Critical) : Me.Opacity = 1
     End Sub

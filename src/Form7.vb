@@ -414,7 +414,7 @@ ERROR_Renamed:
         Me.Cursor = Cursors.WaitCursor
         i = 2
         Dim myXls, excelBook
-        Dim sheet As Excel.Range
+        Dim cell As Excel.Range
         Dim XlsFileName As String
         With OpenFileDialog1
             .CheckFileExists = True
@@ -440,11 +440,11 @@ ERROR_Renamed:
                     For nyy = 1 To DBKAUNT
                         For nxx = 1 To 3
                             With excelBook
-                                sheet = .Worksheets("Sheet1").Cells(nyy, nxx)
+                                cell = .Worksheets("Sheet1").Cells(nyy, nxx)
                             End With
                             ' Late-bound access under Option Strict Off. An empty cell leaves its
                             ' entry empty.
-                            str = sheet.Value
+                            str = cell.Value
                             DD(nyy, nxx) = str
                             Me.StatusBar1.Panels(0).Text = nyy & "読込み中"
                             Me.StatusBar1.Panels(1).Text = str
