@@ -39,16 +39,16 @@ Partial Public Class Form3
         Label37.Text = ""
 
         If ComboBox11.Text = "" Then
-            MsgBox("負荷を入力して下さい。", 32)
+            MsgBox("負荷を入力して下さい。", MsgBoxStyle.Question)
             Exit Sub
         End If
 
         If DD(63, 2) = "" And ComboBox4.Text = "" Then
-            MsgBox("ケーブルを選択してください。", 32)
+            MsgBox("ケーブルを選択してください。", MsgBoxStyle.Question)
             Exit Sub
         End If
         If DD(64, 2) = "" And ComboBox4.Text = "" Then
-            MsgBox("ケーブルを選択してください。", 32)
+            MsgBox("ケーブルを選択してください。", MsgBoxStyle.Question)
             Exit Sub
         End If
 
@@ -77,7 +77,7 @@ Partial Public Class Form3
 
             If JOKENB = "変更" And JOKENC = "変更" Then
                 TextBox2.Text = "変更前" + "=" + EE(DATANO, 23) + "*変更後=" + Trim(ComboBox6.Text) + "*" + vbCrLf + "変更前" + "=" + EE(DATANO, 24) + "*変更後=" + Trim(ComboBox7.Text) + "*"
-                MsgBox("降下電圧と降下率を同時に変更できません。", 48)
+                MsgBox("降下電圧と降下率を同時に変更できません。", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
 
@@ -234,7 +234,7 @@ Partial Public Class Form3
                 If Trim(DD(51, 2)) = "50" Then
 
                     If KARI = 0 Then
-                        MsgBox("負荷が大きい為電線サイズを上げて再度計算して下さい。-1A", 48)
+                        MsgBox("負荷が大きい為電線サイズを上げて再度計算して下さい。-1A", MsgBoxStyle.Exclamation)
                         Exit Sub
                     End If
 
@@ -253,7 +253,7 @@ Partial Public Class Form3
                 ElseIf Trim(DD(51, 2)) = "60" Then
 
                     If KARI = 0 Then
-                        MsgBox("負荷が大きい為電線サイズを上げて再度計算して下さい。-1D", 48)
+                        MsgBox("負荷が大きい為電線サイズを上げて再度計算して下さい。-1D", MsgBoxStyle.Exclamation)
                         Exit Sub
                     End If
 
@@ -335,7 +335,7 @@ Partial Public Class Form3
 L1:
         FileClose(1)
         Me.Opacity = 0.7
-        MsgBox("一般計算開始でエラーが発生しました。", 16)
+        MsgBox("一般計算開始でエラーが発生しました。", MsgBoxStyle.Critical)
         Me.Opacity = 1
 
     End Sub
@@ -409,7 +409,7 @@ L1:
 L1:
         FileClose(1)
         Me.Opacity = 0.7
-        MsgBox("一般計算開始-Bでエラーが発生しました。", 16)
+        MsgBox("一般計算開始-Bでエラーが発生しました。", MsgBoxStyle.Critical)
         Me.Opacity = 1
     End Sub
 
@@ -500,7 +500,7 @@ L1:
 L0:
         FileClose(1)
         Me.Opacity = 0.7
-        MsgBox("一般計算開始-Aでエラーが発生しました。", 16)
+        MsgBox("一般計算開始-Aでエラーが発生しました。", MsgBoxStyle.Critical)
         Me.Opacity = 1
 
     End Sub

@@ -318,7 +318,7 @@ Partial Public Class Form3
         KULIA()
         Me.Text = "降下率表を表示 by jaldavex(有)"
         PictureBox1.Image = PictureBox7.Image
-        MsgBox("６０ｍ以下で電気事業者より供給を受ける場合は２％以下" + vbCrLf + vbCrLf + "６０ｍ以下で自家用電気設備より供給を受ける場合は３％以下", 64, )
+        MsgBox("６０ｍ以下で電気事業者より供給を受ける場合は２％以下" + vbCrLf + vbCrLf + "６０ｍ以下で自家用電気設備より供給を受ける場合は３％以下", MsgBoxStyle.Information, )
     End Sub
 
 
@@ -455,7 +455,7 @@ Partial Public Class Form3
         PictureBox1.Image = PictureBox9.Image
 
         MsgBox("ケーブルラックの耐火遮へい参考画像です。" + vbCrLf + vbCrLf + "Ⅰ又はⅡの方法で施工します。" + vbCrLf + vbCrLf + _
-        "25mmの珪酸カルシュウム板で保護します。" + vbCrLf + vbCrLf + "施工性とスペースが関係します。", 64, )
+        "25mmの珪酸カルシュウム板で保護します。" + vbCrLf + vbCrLf + "施工性とスペースが関係します。", MsgBoxStyle.Information, )
 
 
     End Sub
@@ -604,7 +604,7 @@ Partial Public Class Form3
                     Next ny
 
                     StatusBar1.Panels(1).Text = "エクセルの読込みを完了しました。"
-                    MsgBox("エクセル計算結果データ読込み完了しました。", 64, )
+                    MsgBox("エクセル計算結果データ読込み完了しました。", MsgBoxStyle.Information, )
 
                 End If
 
@@ -631,7 +631,7 @@ EXERA:
         Me.Cursor = Cursors.Default
         ' The form is dimmed only while the error message is shown, then restored.
         Me.Opacity = 0.7  '透明度
-        MsgBox("エクセルファイル(計算結果)読込みでエラーが発生しました。", 16, )
+        MsgBox("エクセルファイル(計算結果)読込みでエラーが発生しました。", MsgBoxStyle.Critical, )
         Me.Opacity = 1  '透明度
 
     End Sub

@@ -101,8 +101,7 @@ Partial Public Class Form3
 
                 Exit For
             ElseIf Label37.Text > 1200 Then
-                ' 48 is the exclamation icon.
-                MsgBox("適合する範囲外です。", 48)
+                MsgBox("適合する範囲外です。", MsgBoxStyle.Exclamation)
                 Exit For
             End If
         Next
@@ -117,7 +116,7 @@ Partial Public Class Form3
 
                 Exit For
             ElseIf Label37.Text > 1200 Then
-                MsgBox("適合する範囲外です。", 48)
+                MsgBox("適合する範囲外です。", MsgBoxStyle.Exclamation)
                 Exit For
             End If
         Next
@@ -405,27 +404,27 @@ Partial Public Class Form3
         ' These checks end the routine on the first missing setting, in this order: supply system,
         ' type, load unit, frequency, rack or conduit.
         If Label27.Text = "" Then
-            MsgBox("電源方式を指定してください。", 0 + 0)
+            MsgBox("電源方式を指定してください。", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
         If DD(52, 2) = "" Then
-            MsgBox("一般/耐火の種別を指定してください。", 0 + 0)
+            MsgBox("一般/耐火の種別を指定してください。", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
         If Trim(DD(73, 2)) = "" Then
-            MsgBox("負荷単位を指定してください。", 0 + 0)
+            MsgBox("負荷単位を指定してください。", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
         If Trim(DD(51, 2)) = "" Then
-            MsgBox("周波数を指定してください。", 0 + 0)
+            MsgBox("周波数を指定してください。", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
         If DD(65, 2) = "" Then
-            MsgBox("ラック/配管を設定してください。", 0 + 0)
+            MsgBox("ラック/配管を設定してください。", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
@@ -531,14 +530,14 @@ Err_hozon:
         ' The form is dimmed while the error message is open and restored afterwards.
         Me.Opacity = 0.7
 
-        MsgBox("計算結果保存でエラーが発生しました。", 16 + 0)
+        MsgBox("計算結果保存でエラーが発生しました。", MsgBoxStyle.Critical)
 
         Me.Opacity = 1
 
     End Sub
 
     Private Sub ComboBox11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox11.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             StatusBar1.Panels(0).Text = "計算準備完了"
             Button1.Focus()
         End If
@@ -593,7 +592,7 @@ Err_hozon:
 
     Private Sub ComboBox6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox6.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             StatusBar1.Panels(0).Text = "計算準備完了"
             Button1.Focus()
         End If
@@ -601,7 +600,7 @@ Err_hozon:
 
     Private Sub ComboBox7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox7.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             StatusBar1.Panels(0).Text = "計算準備完了"
             Button1.Focus()
         End If
@@ -612,27 +611,27 @@ Err_hozon:
     ''' </summary>
     Private Sub ComboBox8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox8.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             ComboBox4.Focus()
         End If
     End Sub
 
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             StatusBar1.Panels(0).Text = "計算準備完了"
             Button1.Focus()
         End If
     End Sub
 
     Private Sub ComboBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox5.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             StatusBar1.Panels(0).Text = "計算準備完了"
             Button1.Focus()
         End If
     End Sub
 
     Private Sub ComboBox12_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox12.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             StatusBar1.Panels(0).Text = "計算準備完了"
             Button1.Focus()
         End If
@@ -641,8 +640,7 @@ Err_hozon:
     Private Sub Label5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label5.Click
         StatusBar1.Panels(0).Text = "取扱い説明書を開きますか？"
 
-        ' 4 + 32 asks Yes/No with a question icon.
-        ret = MsgBox("取扱い説明書を開きますか？", 4 + 32, "取扱い説明書を開く")
+        ret = MsgBox("取扱い説明書を開きますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "取扱い説明書を開く")
 
         If ret = vbYes Then
             TORISETU()
