@@ -459,19 +459,15 @@ Partial Public Class Form3
 	''' bar stays as it was.
 	''' </summary>
 	Private Sub TORISETU()
-		Dim bFlag As Boolean
 		Dim WDapp As Word.Application
 		Dim WDdoc As Word.Document
-		bFlag = True
-		' Comparing with bFlag, which is always True here, has the same result as testing Exists
-		' directly.
-		If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = bFlag Then
+		If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = True Then
 			StatusBar1.Panels(1).Text = "取扱い説明書を開きます。(C)"
 			' Each call starts a new Word instance through late binding.
 			WDapp = CreateObject("Word.Application")
 			WDdoc = WDapp.Documents.Open(FileName:=("C:\Denkiya\MANUAL.doc"))
 			WDapp.Visible = True
-		ElseIf System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = bFlag Then 
+		ElseIf System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = True Then 
 			StatusBar1.Panels(1).Text = "取扱い説明書を開きます。(D)"
 			WDapp = CreateObject("Word.Application")
 			WDdoc = WDapp.Documents.Open(FileName:=("D:\Denkiya\MANUAL.doc"))

@@ -570,9 +570,7 @@ L0:
 
         PrintDialog1.Document = PrintDocument1
 
-        Dim result As DialogResult
-        result = PrintDialog1.ShowDialog()
-        If result = DialogResult.OK Then PrintDocument1.Print()
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
 
     End Sub
 

@@ -33,52 +33,50 @@ Partial Public Class Form3
     ''' pen recolours and resizes the whole drawing, not just later strokes.
     ''' </summary>
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
-        Dim flag As Boolean
-        flag = True
         Dim Foo As New SolidBrush(Color.Black)
         ' Pen size items draw dots of 3, 5 or 8 pixels. If none is checked, nothing is drawn. If
         ' no colour item is checked, the brush stays black.
-        If MenuItem6.Checked = flag Then
-            If MenuItem10.Checked = flag Then
+        If MenuItem6.Checked = True Then
+            If MenuItem10.Checked = True Then
                 Foo.Color = Color.Black
-            ElseIf MenuItem11.Checked = flag Then
+            ElseIf MenuItem11.Checked = True Then
                 Foo.Color = Color.Red
-            ElseIf MenuItem12.Checked = flag Then
+            ElseIf MenuItem12.Checked = True Then
                 Foo.Color = Color.Blue
-            ElseIf MenuItem13.Checked = flag Then
+            ElseIf MenuItem13.Checked = True Then
                 Foo.Color = Color.Green
-            ElseIf MenuItem14.Checked = flag Then
+            ElseIf MenuItem14.Checked = True Then
                 Foo.Color = Color.Yellow
             End If
             ' Starts at 1 because P3(0) never holds a recorded point.
             For i = 1 To Cnt Step 1
                 e.Graphics.FillEllipse(Foo, Me.P3(i).X, Me.P3(i).Y, 3, 3)
             Next
-        ElseIf MenuItem7.Checked = flag Then
-            If MenuItem10.Checked = flag Then
+        ElseIf MenuItem7.Checked = True Then
+            If MenuItem10.Checked = True Then
                 Foo.Color = Color.Black
-            ElseIf MenuItem11.Checked = flag Then
+            ElseIf MenuItem11.Checked = True Then
                 Foo.Color = Color.Red
-            ElseIf MenuItem12.Checked = flag Then
+            ElseIf MenuItem12.Checked = True Then
                 Foo.Color = Color.Blue
-            ElseIf MenuItem13.Checked = flag Then
+            ElseIf MenuItem13.Checked = True Then
                 Foo.Color = Color.Green
-            ElseIf MenuItem14.Checked = flag Then
+            ElseIf MenuItem14.Checked = True Then
                 Foo.Color = Color.Yellow
             End If
             For i = 1 To Cnt Step 1
                 e.Graphics.FillEllipse(Foo, Me.P3(i).X, Me.P3(i).Y, 5, 5)
             Next
-        ElseIf MenuItem8.Checked = flag Then
-            If MenuItem10.Checked = flag Then
+        ElseIf MenuItem8.Checked = True Then
+            If MenuItem10.Checked = True Then
                 Foo.Color = Color.Black
-            ElseIf MenuItem11.Checked = flag Then
+            ElseIf MenuItem11.Checked = True Then
                 Foo.Color = Color.Red
-            ElseIf MenuItem12.Checked = flag Then
+            ElseIf MenuItem12.Checked = True Then
                 Foo.Color = Color.Blue
-            ElseIf MenuItem13.Checked = flag Then
+            ElseIf MenuItem13.Checked = True Then
                 Foo.Color = Color.Green
-            ElseIf MenuItem14.Checked = flag Then
+            ElseIf MenuItem14.Checked = True Then
                 Foo.Color = Color.Yellow
             End If
             For i = 1 To Cnt Step 1
@@ -177,12 +175,10 @@ Partial Public Class Form3
     ''' is filled here; nothing is written to the data file.
     ''' </summary>
     Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
-        Dim flag As Boolean
         Dim filePath As String
         Dim wb As Object
         Dim ex As Excel.Application
         Dim cell As Excel.Range
-        Dim val As String
         On Error GoTo L0
 
         StatusBar1.Panels(1).Text = "エクセルを開きす。"
@@ -218,8 +214,7 @@ Partial Public Class Form3
                             cell = wb.Worksheets("Sheet1").Cells(ny, nx)
                             ' An empty cell yields Nothing, which Trim later treats as an empty
                             ' string.
-                            val = cell.Value
-                            DD(ny, nx) = val
+                            DD(ny, nx) = cell.Value
                         Next
                     Next
 
@@ -234,14 +229,12 @@ Partial Public Class Form3
                 End If
             End If
         End With
-        flag = True
         ex = Nothing
         wb = Nothing
         Me.Cursor = Cursors.Default
         Exit Sub
 ' Any error in the import lands here, after the wait cursor was set.
 L0:
-        flag = True
         ex = Nothing
         wb = Nothing
         Me.Cursor = Cursors.Default
@@ -257,12 +250,10 @@ L0:
     ''' before D:. It never creates the file; if neither exists, nothing is saved.
     ''' </summary>
     Private Sub JIDOUHOZON()
-        Dim flag As Boolean
-        flag = True
         On Error GoTo L0
         StatusBar1.Panels(1).Text = "自動保存開始しました。"
 
-        If File.Exists("C:\Denkiya\DENATU.veltenor") = flag Then
+        If File.Exists("C:\Denkiya\DENATU.veltenor") = True Then
             FileOpen(1, "C:\Denkiya\DENATU.veltenor", OpenMode.Random, _
                       OpenAccess.Default, OpenShare.Default, Len(DENATU))
             ' A blank first row in columns 1 and 2 is taken to mean no data was loaded. The file
@@ -288,7 +279,7 @@ L0:
                 FilePut(1, DENATU, pos)
             Next
             StatusBar1.Panels(1).Text = "  データベースを保存完了(C:)"
-        ElseIf File.Exists("D:\Denkiya\DENATU.veltenor") = flag Then
+        ElseIf File.Exists("D:\Denkiya\DENATU.veltenor") = True Then
             FileOpen(1, "D:\Denkiya\DENATU.veltenor", OpenMode.Random, _
                      OpenAccess.Default, OpenShare.Default, Len(DENATU))
             If Trim(DD(1, 1)) = "" And Trim(DD(1, 2)) = "" Then
@@ -331,15 +322,13 @@ L0:
     ''' runs only after a complete read; if no file exists, DD is left untouched.
     ''' </summary>
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim flag As Boolean
-        flag = True
         On Error GoTo L0
         Me.Width = 640
         Me.Height = 528
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Text = "電圧降下計算・ケーブルラック by lornenor・エンジニアリング(有)"
         StatusBar1.Panels(1).Text = "データベースを読込開始"
-        If File.Exists("C:\Denkiya\DENATU.veltenor") = flag Then
+        If File.Exists("C:\Denkiya\DENATU.veltenor") = True Then
             FileOpen(1, "C:\Denkiya\DENATU.veltenor", OpenMode.Random, _
                     OpenAccess.Default, OpenShare.Default, Len(DENATU))
             For pos = 1 To 500
@@ -358,7 +347,7 @@ L0:
             FileClose(1)
             StatusBar1.Panels(1).Text = "データベースを読込完了(C:)"
             SHOKISETTEI()
-        ElseIf File.Exists("D:\Denkiya\DENATU.veltenor") = flag Then
+        ElseIf File.Exists("D:\Denkiya\DENATU.veltenor") = True Then
             FileOpen(1, "D:\Denkiya\DENATU.veltenor", OpenMode.Random, _
                     OpenAccess.Default, OpenShare.Default, Len(DENATU))
             For pos = 1 To 500

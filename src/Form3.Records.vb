@@ -583,7 +583,6 @@ Partial Public Class Form3
                     objWorkBook1 = objXL.Workbooks.Open(uriFilter1)
 
                     Dim MyMoveRng As Excel.Range
-                    Dim MyMove As String
 
                     StatusBar1.Panels(1).Text = "エクセル計算結果データ読込み中"
                     '行
@@ -595,9 +594,8 @@ Partial Public Class Form3
                             ' With DD(53, 2) = "10" this reads sheet rows 3 to 12, 40 columns
                             ' each, 400 cells in all.
                             MyMoveRng = objWorkBook1.Worksheets(SHEETNAME).Cells(ny + 2, nx)
-                            MyMove = MyMoveRng.Value
 
-                            EE(ny, nx) = MyMove
+                            EE(ny, nx) = MyMoveRng.Value
                         Next nx
 
 
@@ -658,9 +656,7 @@ EXERA:
 
     Private Sub MenuItem136_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem136.Click
 
-        Dim TKMNAME As String
-        TKMNAME = InputBox("シート名称を入力してください。")
-        SHEETNAME = Trim(TKMNAME)
+        SHEETNAME = Trim(InputBox("シート名称を入力してください。"))
 
         ' InputBox returns empty text on cancel, so cancelling or entering only spaces loads
         ' nothing.

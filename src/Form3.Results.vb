@@ -235,7 +235,7 @@ Partial Public Class Form3
             OWARI = 199
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVDFPD()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "CVT" Then
@@ -244,7 +244,7 @@ Partial Public Class Form3
             OWARI = 219
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVTFPT()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "CVQ" Then
@@ -253,7 +253,7 @@ Partial Public Class Form3
             OWARI = 239
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVQFPQ()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "CVF" Then
@@ -262,7 +262,7 @@ Partial Public Class Form3
             OWARI = 439
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVFNO()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "IV" Then
@@ -270,7 +270,7 @@ Partial Public Class Form3
             STATO = 381
             OWARI = 399
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call IVHIV()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-1C" Then
@@ -278,7 +278,7 @@ Partial Public Class Form3
             STATO = 101
             OWARI = 119
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV1CFP1C()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-2C" Then
@@ -286,7 +286,7 @@ Partial Public Class Form3
             STATO = 121
             OWARI = 139
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV2CFP2C()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-3C" Then
@@ -294,7 +294,7 @@ Partial Public Class Form3
             STATO = 141
             OWARI = 159
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV3CFP3C()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-4C" Then
@@ -302,35 +302,35 @@ Partial Public Class Form3
             STATO = 161
             OWARI = 179
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV4CFP4C()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "FPD" Then
             DD(64, 2) = "FPD"
             STATO = 321
             OWARI = 339
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVDFPD()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "FPT" Then
             DD(64, 2) = "FPT"
             STATO = 341
             OWARI = 359
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVTFPT()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "FPQ" Then
             DD(64, 2) = "FPQ"
             STATO = 361
             OWARI = 379
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CVQFPQ()
             ComboBox4.Text = xx
         ElseIf NURYOKUL = "HIV" Then
             DD(64, 2) = "HIV"
             STATO = 401
             OWARI = 419
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call IVHIV()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-1C" Then
@@ -338,7 +338,7 @@ Partial Public Class Form3
             STATO = 241
             OWARI = 259
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV1CFP1C()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-2C" Then
@@ -346,7 +346,7 @@ Partial Public Class Form3
             STATO = 261
             OWARI = 279
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV2CFP2C()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-3C" Then
@@ -354,7 +354,7 @@ Partial Public Class Form3
             STATO = 281
             OWARI = 299
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV3CFP3C()
             ComboBox4.Text = xx
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-4C" Then
@@ -362,7 +362,7 @@ Partial Public Class Form3
             STATO = 301
             OWARI = 319
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = CStr(ComboBox4.Text)
+            Dim xx As String = ComboBox4.Text
             Call CV4CFP4C()
             ComboBox4.Text = xx
         End If
