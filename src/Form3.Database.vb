@@ -33,57 +33,57 @@ Partial Public Class Form3
     ''' pen recolours and resizes the whole drawing, not just later strokes.
     ''' </summary>
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
-        Dim Foo As New SolidBrush(Color.Black)
+        Dim brush As New SolidBrush(Color.Black)
         ' Pen size items draw dots of 3, 5 or 8 pixels. If none is checked, nothing is drawn. If
         ' no colour item is checked, the brush stays black.
         If MenuItem6.Checked = True Then
             If MenuItem10.Checked = True Then
-                Foo.Color = Color.Black
+                brush.Color = Color.Black
             ElseIf MenuItem11.Checked = True Then
-                Foo.Color = Color.Red
+                brush.Color = Color.Red
             ElseIf MenuItem12.Checked = True Then
-                Foo.Color = Color.Blue
+                brush.Color = Color.Blue
             ElseIf MenuItem13.Checked = True Then
-                Foo.Color = Color.Green
+                brush.Color = Color.Green
             ElseIf MenuItem14.Checked = True Then
-                Foo.Color = Color.Yellow
+                brush.Color = Color.Yellow
             End If
             ' Starts at 1 because P3(0) never holds a recorded point.
             For i = 1 To Cnt Step 1
-                e.Graphics.FillEllipse(Foo, Me.P3(i).X, Me.P3(i).Y, 3, 3)
+                e.Graphics.FillEllipse(brush, Me.P3(i).X, Me.P3(i).Y, 3, 3)
             Next
         ElseIf MenuItem7.Checked = True Then
             If MenuItem10.Checked = True Then
-                Foo.Color = Color.Black
+                brush.Color = Color.Black
             ElseIf MenuItem11.Checked = True Then
-                Foo.Color = Color.Red
+                brush.Color = Color.Red
             ElseIf MenuItem12.Checked = True Then
-                Foo.Color = Color.Blue
+                brush.Color = Color.Blue
             ElseIf MenuItem13.Checked = True Then
-                Foo.Color = Color.Green
+                brush.Color = Color.Green
             ElseIf MenuItem14.Checked = True Then
-                Foo.Color = Color.Yellow
+                brush.Color = Color.Yellow
             End If
             For i = 1 To Cnt Step 1
-                e.Graphics.FillEllipse(Foo, Me.P3(i).X, Me.P3(i).Y, 5, 5)
+                e.Graphics.FillEllipse(brush, Me.P3(i).X, Me.P3(i).Y, 5, 5)
             Next
         ElseIf MenuItem8.Checked = True Then
             If MenuItem10.Checked = True Then
-                Foo.Color = Color.Black
+                brush.Color = Color.Black
             ElseIf MenuItem11.Checked = True Then
-                Foo.Color = Color.Red
+                brush.Color = Color.Red
             ElseIf MenuItem12.Checked = True Then
-                Foo.Color = Color.Blue
+                brush.Color = Color.Blue
             ElseIf MenuItem13.Checked = True Then
-                Foo.Color = Color.Green
+                brush.Color = Color.Green
             ElseIf MenuItem14.Checked = True Then
-                Foo.Color = Color.Yellow
+                brush.Color = Color.Yellow
             End If
             For i = 1 To Cnt Step 1
-                e.Graphics.FillEllipse(Foo, Me.P3(i).X, Me.P3(i).Y, 8, 8)
+                e.Graphics.FillEllipse(brush, Me.P3(i).X, Me.P3(i).Y, 8, 8)
             Next
         End If
-        Foo.Dispose()
+        brush.Dispose()
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
@@ -177,7 +177,7 @@ Partial Public Class Form3
     Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
         Dim filePath As String
         Dim wb As Object
-        Dim ex As Excel.Application
+        Dim xlApp As Excel.Application
         Dim cell As Excel.Range
         On Error GoTo L0
 
@@ -202,9 +202,9 @@ Partial Public Class Form3
                 If Path.GetExtension(.FileName) = ".xls" Then
 
                     filePath = .FileName
-                    ex = CreateObject("Excel.Application")
+                    xlApp = CreateObject("Excel.Application")
 
-                    wb = ex.Workbooks.Open(filePath)
+                    wb = xlApp.Workbooks.Open(filePath)
 
                     StatusBar1.Panels(1).Text = "エクセルを開いてます。データ読込み中"
 
@@ -221,7 +221,7 @@ Partial Public Class Form3
                     ' Close(False) discards any changes to the workbook. Quit ends the Excel
                     ' instance started by CreateObject.
                     wb.Close(False)
-                    ex.Quit()
+                    xlApp.Quit()
 
                     StatusBar1.Panels(1).Text = "エクセルの読込みを完了しました。"
                     MsgBox("エクセルデータベースの読込み完了しました。" + ControlChars.CrLf + ControlChars.CrLf + "このソフトを一旦終了して再起動してください。", MsgBoxStyle.Information)
@@ -229,13 +229,13 @@ Partial Public Class Form3
                 End If
             End If
         End With
-        ex = Nothing
+        xlApp = Nothing
         wb = Nothing
         Me.Cursor = Cursors.Default
         Exit Sub
 ' Any error in the import lands here, after the wait cursor was set.
 L0:
-        ex = Nothing
+        xlApp = Nothing
         wb = Nothing
         Me.Cursor = Cursors.Default
         ' The form is dimmed only while the error box is shown.

@@ -574,15 +574,15 @@ Partial Public Class Form3
                 ' The extension match ignores case, so a file ending in ".XLS" is read as well.
                 If LCase(System.IO.Path.GetExtension(.FileName)) = ".xls" Then
 
-                    Dim uriFilter1 As String
+                    Dim filePath As String
 
-                    uriFilter1 = .FileName
+                    filePath = .FileName
 
                     'Excelオブジェクトを生成する
                     objXL = CreateObject("Excel.Application")
-                    objWorkBook1 = objXL.Workbooks.Open(uriFilter1)
+                    objWorkBook1 = objXL.Workbooks.Open(filePath)
 
-                    Dim MyMoveRng As Excel.Range
+                    Dim cell As Excel.Range
 
                     StatusBar1.Panels(1).Text = "エクセル計算結果データ読込み中"
                     '行
@@ -593,9 +593,9 @@ Partial Public Class Form3
                             ' Sheet rows 1 and 2 are skipped, so EE row n holds sheet row n + 2.
                             ' With DD(53, 2) = "10" this reads sheet rows 3 to 12, 40 columns
                             ' each, 400 cells in all.
-                            MyMoveRng = objWorkBook1.Worksheets(SHEETNAME).Cells(ny + 2, nx)
+                            cell = objWorkBook1.Worksheets(SHEETNAME).Cells(ny + 2, nx)
 
-                            EE(ny, nx) = MyMoveRng.Value
+                            EE(ny, nx) = cell.Value
                         Next nx
 
 

@@ -235,136 +235,136 @@ Partial Public Class Form3
             OWARI = 199
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVDFPD()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "CVT" Then
             DD(63, 2) = "CVT"
             STATO = 201
             OWARI = 219
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVTFPT()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "CVQ" Then
             DD(63, 2) = "CVQ"
             STATO = 221
             OWARI = 239
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVQFPQ()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "CVF" Then
             DD(63, 2) = "CVF"
             STATO = 421
             OWARI = 439
 
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVFNO()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "IV" Then
             DD(63, 2) = "IV"
             STATO = 381
             OWARI = 399
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call IVHIV()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-1C" Then
             DD(63, 2) = "CV-1C"
             STATO = 101
             OWARI = 119
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV1CFP1C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-2C" Then
             DD(63, 2) = "CV-2C"
             STATO = 121
             OWARI = 139
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV2CFP2C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-3C" Then
             DD(63, 2) = "CV-3C"
             STATO = 141
             OWARI = 159
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV3CFP3C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "CV" And NURYOKUR = "-4C" Then
             DD(63, 2) = "CV-4C"
             STATO = 161
             OWARI = 179
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV4CFP4C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "FPD" Then
             DD(64, 2) = "FPD"
             STATO = 321
             OWARI = 339
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVDFPD()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "FPT" Then
             DD(64, 2) = "FPT"
             STATO = 341
             OWARI = 359
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVTFPT()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "FPQ" Then
             DD(64, 2) = "FPQ"
             STATO = 361
             OWARI = 379
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CVQFPQ()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUL = "HIV" Then
             DD(64, 2) = "HIV"
             STATO = 401
             OWARI = 419
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call IVHIV()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-1C" Then
             DD(64, 2) = "FP-1C"
             STATO = 241
             OWARI = 259
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV1CFP1C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-2C" Then
             DD(64, 2) = "FP-2C"
             STATO = 261
             OWARI = 279
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV2CFP2C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-3C" Then
             DD(64, 2) = "FP-3C"
             STATO = 281
             OWARI = 299
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV3CFP3C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         ElseIf NURYOKUT = "FP" And NURYOKUR = "-4C" Then
             DD(64, 2) = "FP-4C"
             STATO = 301
             OWARI = 319
             '負荷容量 ⇒ 負荷容量の数値（種別部分を除く）
-            Dim xx As String = ComboBox4.Text
+            Dim chosenCable As String = ComboBox4.Text
             Call CV4CFP4C()
-            ComboBox4.Text = xx
+            ComboBox4.Text = chosenCable
         End If
 
         ' Menu ticks are cleared for every missing setting before any message, although only the
