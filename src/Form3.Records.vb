@@ -318,7 +318,7 @@ Partial Public Class Form3
         KULIA()
         Me.Text = "降下率表を表示 by jaldavex(有)"
         PictureBox1.Image = PictureBox7.Image
-        MsgBox("６０ｍ以下で電気事業者より供給を受ける場合は２％以下" + vbCrLf + vbCrLf + "６０ｍ以下で自家用電気設備より供給を受ける場合は３％以下", 64, )
+        MsgBox("６０ｍ以下で電気事業者より供給を受ける場合は２％以下" + vbCrLf + vbCrLf + "６０ｍ以下で自家用電気設備より供給を受ける場合は３％以下", MsgBoxStyle.Information, )
     End Sub
 
 
@@ -455,7 +455,7 @@ Partial Public Class Form3
         PictureBox1.Image = PictureBox9.Image
 
         MsgBox("ケーブルラックの耐火遮へい参考画像です。" + vbCrLf + vbCrLf + "Ⅰ又はⅡの方法で施工します。" + vbCrLf + vbCrLf + _
-        "25mmの珪酸カルシュウム板で保護します。" + vbCrLf + vbCrLf + "施工性とスペースが関係します。", 64, )
+        "25mmの珪酸カルシュウム板で保護します。" + vbCrLf + vbCrLf + "施工性とスペースが関係します。", MsgBoxStyle.Information, )
 
 
     End Sub
@@ -574,16 +574,15 @@ Partial Public Class Form3
                 ' The extension match ignores case, so a file ending in ".XLS" is read as well.
                 If LCase(System.IO.Path.GetExtension(.FileName)) = ".xls" Then
 
-                    Dim uriFilter1 As String
+                    Dim filePath As String
 
-                    uriFilter1 = .FileName
+                    filePath = .FileName
 
                     'Excelオブジェクトを生成する
                     objXL = CreateObject("Excel.Application")
-                    objWorkBook1 = objXL.Workbooks.Open(uriFilter1)
+                    objWorkBook1 = objXL.Workbooks.Open(filePath)
 
-                    Dim MyMoveRng As Excel.Range
-                    Dim MyMove As String
+                    Dim cell As Excel.Range
 
                     StatusBar1.Panels(1).Text = "エクセル計算結果データ読込み中"
                     '行
@@ -594,17 +593,16 @@ Partial Public Class Form3
                             ' Sheet rows 1 and 2 are skipped, so EE row n holds sheet row n + 2.
                             ' With DD(53, 2) = "10" this reads sheet rows 3 to 12, 40 columns
                             ' each, 400 cells in all.
-                            MyMoveRng = objWorkBook1.Worksheets(SHEETNAME).Cells(ny + 2, nx)
-                            MyMove = MyMoveRng.Value
+                            cell = objWorkBook1.Worksheets(SHEETNAME).Cells(ny + 2, nx)
 
-                            EE(ny, nx) = MyMove
+                            EE(ny, nx) = cell.Value
                         Next nx
 
 
                     Next ny
 
                     StatusBar1.Panels(1).Text = "エクセルの読込みを完了しました。"
-                    MsgBox("エクセル計算結果データ読込み完了しました。", 64, )
+                    MsgBox("エクセル計算結果データ読込み完了しました。", MsgBoxStyle.Information, )
 
                 End If
 
@@ -631,7 +629,7 @@ EXERA:
         Me.Cursor = Cursors.Default
         ' The form is dimmed only while the error message is shown, then restored.
         Me.Opacity = 0.7  '透明度
-        MsgBox("エクセルファイル(計算結果)読込みでエラーが発生しました。", 16, )
+        MsgBox("エクセルファイル(計算結果)読込みでエラーが発生しました。", MsgBoxStyle.Critical, )
         Me.Opacity = 1  '透明度
 
     End Sub
@@ -658,9 +656,7 @@ EXERA:
 
     Private Sub MenuItem136_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem136.Click
 
-        Dim TKMNAME As String
-        TKMNAME = InputBox("シート名称を入力してください。")
-        SHEETNAME = Trim(TKMNAME)
+        SHEETNAME = Trim(InputBox("シート名称を入力してください。"))
 
         ' InputBox returns empty text on cancel, so cancelling or entering only spaces loads
         ' nothing.
