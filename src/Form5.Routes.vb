@@ -396,9 +396,8 @@ Partial Public Class Form5
 
 
         Me.Opacity = (0.7)
-        ' The style 64 + 4 + 256 is an information icon plus Yes/No buttons with the second button
-        ' as default. Pressing Enter therefore answers No and nothing is exported.
-        ret = MsgBox("エクセルへ出力しますか?", 64 + 4 + 256, "エクセルに出力")
+        ' No is the default button, so pressing Enter answers No and nothing is exported.
+        ret = MsgBox("エクセルへ出力しますか?", MsgBoxStyle.Information Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
 
         ' This reads as (ret = vbYes) = True, so only the Yes button starts the export.
         If ret = vbYes = True Then

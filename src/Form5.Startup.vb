@@ -234,8 +234,8 @@ Partial Public Class Form5
 			FileClose(1)
 			StatusBar1.Panels.Item(1).Text = "データベースを読込み完了(D)"
 		ElseIf File.Exists("C:\Denkiya\PBOX.kaz") = False And File.Exists("D:\Denkiya\PBOX.kaz") = False Then 
-			' Style 48 is the warning icon. Without a file, DBASE keeps its current contents.
-			MsgBox("データベースファイルが見つかりません。", 48, Nothing)
+			' Without a file, DBASE keeps its current contents.
+			MsgBox("データベースファイルが見つかりません。", MsgBoxStyle.Exclamation, Nothing)
 		End If
 		SYOKISETTEI()
 		Exit Sub
@@ -243,8 +243,8 @@ ERR_Renamed:
 		' Closes file number 1 so that an error partway through the read does not leave it open.
 		FileClose(1)
 		Opacity = 0.6
-		' Style 16 is the critical icon, and the form is dimmed while the message is shown.
-		MsgBox("フォームロードでエラーが発生しました。", 16, Nothing)
+		' The form is dimmed while the message is shown.
+		MsgBox("フォームロードでエラーが発生しました。", MsgBoxStyle.Critical, Nothing)
 		Opacity = 1
 	End Sub
 	''' <summary>
@@ -415,28 +415,27 @@ ERR_Renamed:
 		
 		FileClose(1)
 		Opacity = 0.6
-		MsgBox("初期設定読込みでエラーが発生しました。", 16, Nothing)
+		MsgBox("初期設定読込みでエラーが発生しました。", MsgBoxStyle.Critical, Nothing)
 		Opacity = 1
 	End Sub
 	''' <summary>
-	''' Asks whether to export before the window closes. The style value 291 gives Yes/No/Cancel
-	''' with No as the default button. The reply is 6 for Yes and 2 for Cancel, and anything else is
-	''' No.
+	''' Asks whether to export before the window closes, with No as the default button. Any reply
+	''' other than Yes or Cancel counts as No.
 	''' </summary>
 	Private Sub Form5_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 		Dim yb As Integer
 		' The form is dimmed while the question is shown and restored to full opacity on every
 		' path.
 		Opacity = 0.6
-		yb = MsgBox("計算結果をエクセルに出力しますか？", 291, "エクセルに出力")
-		If yb = 6 Then
+		yb = MsgBox("計算結果をエクセルに出力しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
+		If yb = vbYes Then
             ' Yes exports only when the setting in DBASE(16, 1) permits it. Otherwise the form
             ' closes without exporting.
             If DBASE(16, 1) = "する" Or DBASE(16, 1) = "" Then
                 Call EXCELOUT()
                 Opacity = 1
             End If
-        ElseIf yb = 2 Then 
+        ElseIf yb = vbCancel Then 
             ' Cancel keeps the form open.
             e.Cancel = True
             Opacity = 1
