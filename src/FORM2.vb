@@ -38,20 +38,19 @@ Public Class Form2
         InitializeComponent()
     End Sub
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
-        Dim flg As Boolean = True
         Dim b As New SolidBrush(Color.Black)
         ' Exactly one of MenuItem2, 3 and 4 is checked at a time, and it picks the dot size. If no
         ' colour item is checked, the brush stays black from its constructor.
-        If Me.MenuItem2.Checked = flg Then
-            If Me.MenuItem5.Checked = flg Then
+        If Me.MenuItem2.Checked = True Then
+            If Me.MenuItem5.Checked = True Then
                 b.Color = Color.Black
-            ElseIf Me.MenuItem6.Checked = flg Then
+            ElseIf Me.MenuItem6.Checked = True Then
                 b.Color = Color.Red
-            ElseIf Me.MenuItem7.Checked = flg Then
+            ElseIf Me.MenuItem7.Checked = True Then
                 b.Color = Color.Blue
-            ElseIf Me.MenuItem8.Checked = flg Then
+            ElseIf Me.MenuItem8.Checked = True Then
                 b.Color = Color.Green
-            ElseIf Me.MenuItem9.Checked = flg Then
+            ElseIf Me.MenuItem9.Checked = True Then
                 b.Color = Color.Yellow
             End If
             ' This reads P3(1) to P3(Cnt). With Cnt = 0 the loop does not run, so painting before
@@ -61,31 +60,31 @@ Public Class Form2
                 ' down. A point at (10, 10) gives a 3 px dot covering 10 to 13.
                 e.Graphics.FillEllipse(b, P3(i).X, P3(i).Y, 3, 3)
             Next
-        ElseIf Me.MenuItem3.Checked = flg Then
-            If Me.MenuItem5.Checked = flg Then
+        ElseIf Me.MenuItem3.Checked = True Then
+            If Me.MenuItem5.Checked = True Then
                 b.Color = Color.Black
-            ElseIf Me.MenuItem6.Checked = flg Then
+            ElseIf Me.MenuItem6.Checked = True Then
                 b.Color = Color.Red
-            ElseIf Me.MenuItem7.Checked = flg Then
+            ElseIf Me.MenuItem7.Checked = True Then
                 b.Color = Color.Blue
-            ElseIf Me.MenuItem8.Checked = flg Then
+            ElseIf Me.MenuItem8.Checked = True Then
                 b.Color = Color.Green
-            ElseIf Me.MenuItem9.Checked = flg Then
+            ElseIf Me.MenuItem9.Checked = True Then
                 b.Color = Color.Yellow
             End If
             For i = 1 To Cnt
                 e.Graphics.FillEllipse(b, P3(i).X, P3(i).Y, 5, 5)
             Next
-        ElseIf Me.MenuItem4.Checked = flg Then
-            If Me.MenuItem5.Checked = flg Then
+        ElseIf Me.MenuItem4.Checked = True Then
+            If Me.MenuItem5.Checked = True Then
                 b.Color = Color.Black
-            ElseIf Me.MenuItem6.Checked = flg Then
+            ElseIf Me.MenuItem6.Checked = True Then
                 b.Color = Color.Red
-            ElseIf Me.MenuItem7.Checked = flg Then
+            ElseIf Me.MenuItem7.Checked = True Then
                 b.Color = Color.Blue
-            ElseIf Me.MenuItem8.Checked = flg Then
+            ElseIf Me.MenuItem8.Checked = True Then
                 b.Color = Color.Green
-            ElseIf Me.MenuItem9.Checked = flg Then
+            ElseIf Me.MenuItem9.Checked = True Then
                 b.Color = Color.Yellow
             End If
             For i = 1 To Cnt

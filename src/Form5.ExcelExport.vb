@@ -519,8 +519,6 @@ AAA:
     ''' </summary>
     Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
 
-        Dim CHECK As Boolean = True
-
         If MenuItem21.Checked = False Then
 
             MenuItem21.Checked = True
@@ -528,7 +526,7 @@ AAA:
             GroupBox2.Visible = True
             SHOKIHYOUJI()
 
-        ElseIf MenuItem21.Checked = CHECK Then
+        ElseIf MenuItem21.Checked = True Then
 
             MenuItem21.Checked = False
             MenuItem28.Checked = False
@@ -544,8 +542,6 @@ AAA:
     ''' </summary>
     Private Sub MenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
 
-        Dim CHECK As Boolean = True
-
         If MenuItem28.Checked = False Then
 
             MenuItem21.Checked = True
@@ -553,7 +549,7 @@ AAA:
             GroupBox2.Visible = True
             SHOKIHYOUJI()
 
-        ElseIf MenuItem28.Checked = CHECK Then
+        ElseIf MenuItem28.Checked = True Then
 
             MenuItem21.Checked = False
             MenuItem28.Checked = False

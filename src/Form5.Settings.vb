@@ -77,8 +77,6 @@ Partial Public Class Form5
         End With
         ' Also reached when the dialog is cancelled or the file is not .xls; DBASE is then
         ' unchanged, but the status bar still reports the close.
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         ObjExcel = Nothing
         ObjSht = Nothing
 
@@ -87,7 +85,6 @@ Partial Public Class Form5
         Exit Sub
 
 ERRH:
-        TRUEFALSE = True
         ' An Excel already started is ended here too, so no hidden instance stays running.
         If Not ObjExcel Is Nothing Then ObjExcel.Quit()
         ObjExcel = Nothing
@@ -302,14 +299,12 @@ ERRH:
     End Sub
 
     Private Sub DBASEHOZON()
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         On Error GoTo ERRH
         StatusBar1.Panels(1).Text = "データベースに保存開始"
         ' Saves only into a file that already exists. C:\Denkiya is tried first, so when both
         ' drives hold PBOX.kaz only the C: copy is updated. If neither exists, nothing is written
         ' and the user is asked to choose the file.
-        If System.IO.File.Exists("C:\Denkiya\PBOX.kaz") = TRUEFALSE Then
+        If System.IO.File.Exists("C:\Denkiya\PBOX.kaz") = True Then
             ' Random mode with record length Len(PBOX) gives fixed-size records, and FilePut
             ' writes table row pos as record pos, so records 1 to 100 match DBASE rows 1 to 100
             ' one to one.
@@ -329,7 +324,7 @@ ERRH:
             FileClose(1)
             StatusBar1.Panels(1).Text = "データベースに保存完了(C)"
 
-        ElseIf System.IO.File.Exists("D:\Denkiya\PBOX.kaz") = TRUEFALSE Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\PBOX.kaz") = True Then
 
             FileOpen(1, "D:\Denkiya\PBOX.kaz", OpenMode.Random, , , Len(PBOX))
             pos = 1
@@ -542,8 +537,6 @@ ERRH:
     ''' the taller 544 height and a checked one back to 416, with the width staying 552.
     ''' </summary>
     Private Sub MenuItem69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem69.Click
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         '選択された時
         If MenuItem69.Checked = False Then
             MenuItem19.Checked = True
@@ -551,7 +544,7 @@ ERRH:
             MISERU()
 
             '選択を外した時
-        ElseIf MenuItem69.Checked = TRUEFALSE Then
+        ElseIf MenuItem69.Checked = True Then
             MenuItem19.Checked = False
             MenuItem69.Checked = False '未選択の時
             MISENAI()
@@ -576,15 +569,13 @@ ERRH:
     End Sub
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         '選択された時
         If MenuItem19.Checked = False Then
             MenuItem19.Checked = True
             MenuItem69.Checked = True
             MISERU()
             '選択を外した時
-        ElseIf MenuItem19.Checked = TRUEFALSE Then
+        ElseIf MenuItem19.Checked = True Then
             MenuItem19.Checked = False
             MenuItem69.Checked = False
             MISENAI()

@@ -39,7 +39,6 @@ Partial Public Class Form5
     Dim SKELMAX, PICHI, WX, DX, HX As Integer
 
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
-        Dim kk As Boolean = True
 
         ' The brush starts black, so if no colour item is checked, the dots are still drawn in
         ' black.
@@ -50,22 +49,22 @@ Partial Public Class Form5
         ' binds tighter than Or; 42, 43 and 45 to 48 are route items and are not read. The sizes are
         ' tried small, medium, then large, and the first checked one wins. If no size item is
         ' checked, nothing is drawn at all.
-        If MenuItem29.Checked Or MenuItem41.Checked = kk Then
+        If MenuItem29.Checked Or MenuItem41.Checked = True Then
             ' The colours are tried in order black, red, blue, green, yellow, so black wins if
             ' more than one is checked.
-            If MenuItem38.Checked = kk Then
+            If MenuItem38.Checked = True Then
                 b.Color = Color.Black
             Else
-                If MenuItem34.Checked = kk Then
+                If MenuItem34.Checked = True Then
                     b.Color = Color.Red
                 Else
-                    If MenuItem35.Checked = kk Then
+                    If MenuItem35.Checked = True Then
                         b.Color = Color.Blue
                     Else
-                        If MenuItem36.Checked = kk Then
+                        If MenuItem36.Checked = True Then
                             b.Color = Color.Green
                         Else
-                            If MenuItem37.Checked Or MenuItem49.Checked = kk Then
+                            If MenuItem37.Checked Or MenuItem49.Checked = True Then
                                 b.Color = Color.Yellow
                             End If
                         End If
@@ -83,20 +82,20 @@ Partial Public Class Form5
             Next f
 
 
-        ElseIf MenuItem31.Checked = kk Then
-            If MenuItem38.Checked = kk Then
+        ElseIf MenuItem31.Checked = True Then
+            If MenuItem38.Checked = True Then
                 b.Color = Color.Black
             Else
-                If MenuItem34.Checked = kk Then
+                If MenuItem34.Checked = True Then
                     b.Color = Color.Red
                 Else
-                    If MenuItem35.Checked = kk Then
+                    If MenuItem35.Checked = True Then
                         b.Color = Color.Blue
                     Else
-                        If MenuItem36.Checked = kk Then
+                        If MenuItem36.Checked = True Then
                             b.Color = Color.Green
                         Else
-                            If MenuItem37.Checked Or MenuItem49.Checked = kk Then
+                            If MenuItem37.Checked Or MenuItem49.Checked = True Then
                                 b.Color = Color.Yellow
                             End If
                         End If
@@ -109,20 +108,20 @@ Partial Public Class Form5
             Next f
 
 
-        ElseIf MenuItem32.Checked = kk Then
-            If MenuItem38.Checked = kk Then
+        ElseIf MenuItem32.Checked = True Then
+            If MenuItem38.Checked = True Then
                 b.Color = Color.Black
             Else
-                If MenuItem34.Checked = kk Then
+                If MenuItem34.Checked = True Then
                     b.Color = Color.Red
                 Else
-                    If MenuItem35.Checked = kk Then
+                    If MenuItem35.Checked = True Then
                         b.Color = Color.Blue
                     Else
-                        If MenuItem36.Checked = kk Then
+                        If MenuItem36.Checked = True Then
                             b.Color = Color.Green
                         Else
-                            If MenuItem37.Checked Or MenuItem49.Checked = kk Then
+                            If MenuItem37.Checked Or MenuItem49.Checked = True Then
                                 b.Color = Color.Yellow
                             End If
                         End If
