@@ -4,7 +4,6 @@ Imports Microsoft.Office.Core
 Partial Public Class Form5
     Inherits System.Windows.Forms.Form
 
-    Private CHOTTOHOZON As String
     Private DANCHECK As Integer
     Private HENSU As Integer
     Private MAXDAN As Integer
@@ -443,8 +442,6 @@ AAA:
 
     Private Sub GAKUSHU()
 
-        Dim HON1 As Integer
-
         ' Blank text, or text already at the top of the recent list, leaves the list unchanged.
         If Trim(ComboBox1.Text) = DBASE(1, 5I) Or Trim(ComboBox1.Text) = "" Then Exit Sub
 
@@ -452,10 +449,7 @@ AAA:
 
             If Trim(ComboBox1.Text) = DBASE(n, 5I) Then
 
-
-                HON1 = n
-
-                For nn = HON1 - 1 To 1 Step -1
+                For nn = n - 1 To 1 Step -1
 
                     DBASE(nn + 1L, 5I) = DBASE(nn, 5I)
 
@@ -738,11 +732,6 @@ AAA:
             End If
 
             TextBox4.Text = TextBox4.Text & "+" & CStr(PAIPE(n, DAN))
-
-            CHOTTOHOZON = TextBox4.Text
-
-            TextBox4.Text = ""
-            TextBox4.Text = CHOTTOHOZON
 
         Next
 

@@ -30,7 +30,6 @@ Partial Public Class Form5
         Dim ObjRange As Excel.Range
         Dim r As Integer
         Dim C As Integer
-        Dim MATI As String
         With OpenFileDialog1
             .CheckFileExists = True
             .RestoreDirectory = True
@@ -59,12 +58,11 @@ Partial Public Class Form5
                         ' ユーザー columns that LISTBOXHYOUJI shows.
                         For C = 2 To 6
                             ObjRange = ObjSht.Worksheets("Sheet1").Cells(r, C)
-                            MATI = CStr(ObjRange.Value) & ""
                             ' Cell (r, C) lands in DBASE(r - 2, C - 1), so spreadsheet rows 3 to
                             ' 100 fill table rows 1 to 98 and columns B to F fill table columns 1
                             ' to 5. For example, B3 goes to DBASE(1, 1) and F100 to DBASE(98, 5),
                             ' while table rows 99 and 100 keep their old values.
-                            DBASE(r - 2, C - 1) = MATI
+                            DBASE(r - 2, C - 1) = CStr(ObjRange.Value) & ""
                         Next C
                     Next r
                     ' Close(False) discards any changes to the workbook. Quit ends the Excel
