@@ -26,7 +26,7 @@ Partial Public Class Form5
         StatusBar1.Panels(1).Text = "エクセルを開きます。"
         Dim fileName As String
         Dim ObjExcel As Excel.Application
-        Dim ObjSht As Object
+        Dim ObjBook As Object
         Dim ObjRange As Excel.Range
         Dim r As Integer
         Dim C As Integer
@@ -49,15 +49,14 @@ Partial Public Class Form5
                     ' Excel is started through late binding. Any failure here or in the read loop,
                     ' such as a workbook without a sheet named Sheet1, jumps to ERRH.
                     ObjExcel = CreateObject("Excel.Application", "")
-                    ' ObjSht holds the workbook returned by Open, and cells are read from its
-                    ' worksheet named Sheet1.
-                    ObjSht = ObjExcel.Workbooks.Open(fileName)
+                    ' Cells are read from the opened workbook's worksheet named Sheet1.
+                    ObjBook = ObjExcel.Workbooks.Open(fileName)
                     StatusBar1.Text = "エクセルを開いています。データ読込み中"
                     For r = 3 To 100
                         ' With C from 2 to 6, spreadsheet columns B, C and D become the 標準, 節約 and
                         ' ユーザー columns that LISTBOXHYOUJI shows.
                         For C = 2 To 6
-                            ObjRange = ObjSht.Worksheets("Sheet1").Cells(r, C)
+                            ObjRange = ObjBook.Worksheets("Sheet1").Cells(r, C)
                             ' Cell (r, C) lands in DBASE(r - 2, C - 1), so spreadsheet rows 3 to
                             ' 100 fill table rows 1 to 98 and columns B to F fill table columns 1
                             ' to 5. For example, B3 goes to DBASE(1, 1) and F100 to DBASE(98, 5),
@@ -67,7 +66,7 @@ Partial Public Class Form5
                     Next r
                     ' Close(False) discards any changes to the workbook. Quit ends the Excel
                     ' instance started by CreateObject.
-                    ObjSht.Close(False)
+                    ObjBook.Close(False)
                     ObjExcel.Quit()
                     StatusBar1.Panels(1).Text = "エクセルの読込みを完了しました。"
                 End If
@@ -76,7 +75,7 @@ Partial Public Class Form5
         ' Also reached when the dialog is cancelled or the file is not .xls; DBASE is then
         ' unchanged, but the status bar still reports the close.
         ObjExcel = Nothing
-        ObjSht = Nothing
+        ObjBook = Nothing
 
         Me.Cursor = Cursors.Default
         StatusBar1.Panels(1).Text = "エクセルのクローズを完了しました。"
@@ -86,7 +85,7 @@ ERRH:
         ' An Excel already started is ended here too, so no hidden instance stays running.
         If Not ObjExcel Is Nothing Then ObjExcel.Quit()
         ObjExcel = Nothing
-        ObjSht = Nothing
+        ObjBook = Nothing
         Me.Cursor = Cursors.Default
         ' The form is dimmed to 60% opacity while the modal message box is open and restored once
         ' it is dismissed.

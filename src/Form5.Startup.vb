@@ -29,7 +29,7 @@ Partial Public Class Form5
 	Private SKELH As Integer
 	Private SKELW As Integer
 	Private SHOKI As String
-	Private Str As String
+	Private entryName As String
 	Private PBOX As PBOXDATA
 	Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
 	Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -344,8 +344,8 @@ ERR_Renamed:
 		' skipped.
 		For i = 1 To 20
 			
-			Str = RTrim(DBASE(i, 5))
-			If Str <> "" Then ComboBox1.Items.Add(Str)
+			entryName = RTrim(DBASE(i, 5))
+			If entryName <> "" Then ComboBox1.Items.Add(entryName)
 			
 		Next 
 		
@@ -423,19 +423,19 @@ ERR_Renamed:
 	''' other than Yes or Cancel counts as No.
 	''' </summary>
 	Private Sub Form5_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-		Dim yb As Integer
+		Dim answer As Integer
 		' The form is dimmed while the question is shown and restored to full opacity on every
 		' path.
 		Opacity = 0.6
-		yb = MsgBox("計算結果をエクセルに出力しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
-		If yb = vbYes Then
+		answer = MsgBox("計算結果をエクセルに出力しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
+		If answer = vbYes Then
             ' Yes exports only when the setting in DBASE(16, 1) permits it. Otherwise the form
             ' closes without exporting.
             If DBASE(16, 1) = "する" Or DBASE(16, 1) = "" Then
                 Call EXCELOUT()
                 Opacity = 1
             End If
-        ElseIf yb = vbCancel Then 
+        ElseIf answer = vbCancel Then 
             ' Cancel keeps the form open.
             e.Cancel = True
             Opacity = 1
