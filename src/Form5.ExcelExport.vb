@@ -23,7 +23,7 @@ Partial Public Class Form5
 
     Private Sub EXCELOUT()
 
-        On Error GoTo AAA
+        On Error GoTo ERRH
         ' An Excel shown by an earlier export is the user's now, so the fields let go of it first.
         xlApp = Nothing : xlBook = Nothing
 
@@ -426,7 +426,7 @@ Partial Public Class Form5
 
 ' Any failure from starting Excel to the last cell jumps here, and the hidden Excel it started is
 ' closed without saving. The form is dimmed to 0.6 opacity only while the message box is open.
-AAA:
+ERRH:
         Cursor = Cursors.Default
         If Not xlApp Is Nothing Then
             If Not xlBook Is Nothing Then xlBook.Close(False)

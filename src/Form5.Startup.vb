@@ -190,7 +190,7 @@ Partial Public Class Form5
 	''' database file is found.
 	''' </summary>
 	Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		On Error GoTo ERR_Renamed
+		On Error GoTo ERRH
 		Width = 552
 		Height = 416
 		Me.StartPosition = FormStartPosition.CenterScreen
@@ -239,7 +239,7 @@ Partial Public Class Form5
 		End If
 		SYOKISETTEI()
 		Exit Sub
-ERR_Renamed: 
+ERRH: 
 		' Closes file number 1 so that an error partway through the read does not leave it open.
 		FileClose(1)
 		Opacity = 0.6
@@ -252,7 +252,7 @@ ERR_Renamed:
 	''' DBASE.
 	''' </summary>
 	Private Sub SYOKISETTEI()
-		On Error GoTo ERR_Renamed
+		On Error GoTo ERRH
 		
 		HAIKANROOT = "水平左曲り"
 		Label2.Location = New System.Drawing.Point(328, 164)
@@ -411,7 +411,7 @@ ERR_Renamed:
 		MONITA()
 		StatusBar1.Panels.Item(0).Text = "配管を登録後「計算」をクリックする"
 		Exit Sub
-ERR_Renamed: 
+ERRH: 
 		
 		FileClose(1)
 		Opacity = 0.6
