@@ -27,23 +27,23 @@ Partial Public Class Form5
         ' An Excel shown by an earlier export is the user's now, so the fields let go of it first.
         xlApp = Nothing : xlBook = Nothing
 
-        HENSU = 1L
+        HENSU = 1
 
         ' Scans all 100 data columns for the largest tier count in row 23. At n = 1 the column
         ' compares equal to itself, so MAXDAN is always set at least once, and on a tie the later
         ' column wins.
         For n = 1 To 100
 
-            If Val(EXC(23L, n)) >= Val(EXC(23L, HENSU)) Then
+            If Val(EXC(23, n)) >= Val(EXC(23, HENSU)) Then
 
-                MAXDAN = EXC(23L, n)
+                MAXDAN = EXC(23, n)
                 HENSU = n
 
             End If
 
         Next
 
-        StatusBar1.Panels(1I).Text = " エクセルを開いています。(終了はエクセルで行ってください。)"
+        StatusBar1.Panels(1).Text = " エクセルを開いています。(終了はエクセルで行ってください。)"
 
         Cursor = Cursors.WaitCursor
 
@@ -51,37 +51,37 @@ Partial Public Class Form5
 
         xlBook = xlApp.Workbooks.Add()
 
-        xlSheet = CType(xlBook.Worksheets(1I), Excel.Worksheet)
+        xlSheet = CType(xlBook.Worksheets(1), Excel.Worksheet)
 
-        xlSheet.Cells(1I, 1I) = "データNO:"
-        xlSheet.Cells(2I, 1I) = "名  称"
-        xlSheet.Cells(3I, 1I) = "配管ルート"
-        xlSheet.Cells(4I, 1I) = "Ｗ寸法"
-        xlSheet.Cells(5I, 1I) = "Ｄ寸法"
-        xlSheet.Cells(6I, 1I) = "Ｈ寸法"
-        xlSheet.Cells(7I, 1I) = "計算条件"
-        xlSheet.Cells(8I, 1I) = "電源の区分"
-        xlSheet.Cells(9I, 1I) = "ノーマルの倍率(強電のみ)"
-        xlSheet.Cells(10I, 1I) = "アングルの有無"
-        xlSheet.Cells(11I, 1I) = "アングル400-600未満"
-        xlSheet.Cells(12I, 1I) = "アングル600-800未満"
-        xlSheet.Cells(13I, 1I) = "アングル800-1,000未満"
-        xlSheet.Cells(14I, 1I) = "アングル1,000以上"
-        xlSheet.Cells(15I, 1I) = "端部寸法(水平/垂直)"
-        xlSheet.Cells(16I, 1I) = "水平の間隔(並び間隔)"
-        xlSheet.Cells(17I, 1I) = "垂直の間隔(段の間隔)"
-        xlSheet.Cells(18I, 1I) = "サイズピッチ"
-        xlSheet.Cells(19I, 1I) = "高さの倍数(1段の時)"
-        xlSheet.Cells(20I, 1I) = "長さの倍数(強電)"
-        xlSheet.Cells(21I, 1I) = "長さの倍数(弱電)"
-        xlSheet.Cells(22I, 1I) = "使用アングルサイズ"
-        xlSheet.Cells(23I, 1I) = "登録段数"
+        xlSheet.Cells(1, 1) = "データNO:"
+        xlSheet.Cells(2, 1) = "名  称"
+        xlSheet.Cells(3, 1) = "配管ルート"
+        xlSheet.Cells(4, 1) = "Ｗ寸法"
+        xlSheet.Cells(5, 1) = "Ｄ寸法"
+        xlSheet.Cells(6, 1) = "Ｈ寸法"
+        xlSheet.Cells(7, 1) = "計算条件"
+        xlSheet.Cells(8, 1) = "電源の区分"
+        xlSheet.Cells(9, 1) = "ノーマルの倍率(強電のみ)"
+        xlSheet.Cells(10, 1) = "アングルの有無"
+        xlSheet.Cells(11, 1) = "アングル400-600未満"
+        xlSheet.Cells(12, 1) = "アングル600-800未満"
+        xlSheet.Cells(13, 1) = "アングル800-1,000未満"
+        xlSheet.Cells(14, 1) = "アングル1,000以上"
+        xlSheet.Cells(15, 1) = "端部寸法(水平/垂直)"
+        xlSheet.Cells(16, 1) = "水平の間隔(並び間隔)"
+        xlSheet.Cells(17, 1) = "垂直の間隔(段の間隔)"
+        xlSheet.Cells(18, 1) = "サイズピッチ"
+        xlSheet.Cells(19, 1) = "高さの倍数(1段の時)"
+        xlSheet.Cells(20, 1) = "長さの倍数(強電)"
+        xlSheet.Cells(21, 1) = "長さの倍数(弱電)"
+        xlSheet.Cells(22, 1) = "使用アングルサイズ"
+        xlSheet.Cells(23, 1) = "登録段数"
 
         ' Each tier uses a block of 20 rows after row 25. Tier k, pipe p sits in row 25 + 20*(k-1)
         ' + p, so tier 3, pipe 5 lands in row 70 and tier 10 ends at row 225.
         For nn = 1 To 20
 
-            xlSheet.Cells(nn + 25, 1I) = "1 段目　" & CStr(nn) & "本目"
+            xlSheet.Cells(nn + 25, 1) = "1 段目　" & CStr(nn) & "本目"
 
         Next
 
@@ -90,7 +90,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 45, 1I) = "2 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 45, 1) = "2 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -100,7 +100,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 65, 1I) = "3 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 65, 1) = "3 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -110,7 +110,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 85, 1I) = "4 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 85, 1) = "4 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -120,7 +120,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 105, 1I) = "5 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 105, 1) = "5 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -130,7 +130,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 125, 1I) = "6 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 125, 1) = "6 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -141,7 +141,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 145, 1I) = "7 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 145, 1) = "7 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -151,7 +151,7 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 165, 1I) = "8 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 165, 1) = "8 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -161,17 +161,17 @@ Partial Public Class Form5
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 185, 1I) = "9 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 185, 1) = "9 段目　" & CStr(nn) & "本目"
 
             Next
 
         End If
 
-        If MAXDAN = 10I Then
+        If MAXDAN = 10 Then
 
             For nn = 1 To 20
 
-                xlSheet.Cells(nn + 205, 1I) = "10 段目　" & CStr(nn) & "本目"
+                xlSheet.Cells(nn + 205, 1) = "10 段目　" & CStr(nn) & "本目"
 
             Next
 
@@ -183,31 +183,31 @@ Partial Public Class Form5
         For nx = 1 To TXN
 
 
-            If EXC(1L, nx) > 0L Then
+            If EXC(1, nx) > 0 Then
 
-                xlSheet.Cells(1I, nx + 1I) = EXC(1L, nx)
-                xlSheet.Cells(2I, nx + 1I) = EXC(2L, nx)
-                xlSheet.Cells(3I, nx + 1I) = EXC(3L, nx)
-                xlSheet.Cells(4I, nx + 1I) = EXC(4L, nx)
-                xlSheet.Cells(5I, nx + 1I) = EXC(5L, nx)
-                xlSheet.Cells(6I, nx + 1I) = EXC(6L, nx)
-                xlSheet.Cells(7I, nx + 1I) = EXC(7L, nx)
-                xlSheet.Cells(8I, nx + 1I) = EXC(8L, nx)
-                xlSheet.Cells(9I, nx + 1I) = EXC(9L, nx)
-                xlSheet.Cells(10I, nx + 1I) = EXC(10L, nx)
-                xlSheet.Cells(11I, nx + 1I) = EXC(11L, nx)
-                xlSheet.Cells(12I, nx + 1I) = EXC(12L, nx)
-                xlSheet.Cells(13I, nx + 1I) = EXC(13L, nx)
-                xlSheet.Cells(14I, nx + 1I) = EXC(14L, nx)
-                xlSheet.Cells(15I, nx + 1I) = EXC(15L, nx)
-                xlSheet.Cells(16I, nx + 1I) = EXC(16L, nx)
-                xlSheet.Cells(17I, nx + 1I) = EXC(17L, nx)
-                xlSheet.Cells(18I, nx + 1I) = EXC(18L, nx)
-                xlSheet.Cells(19I, nx + 1I) = EXC(19L, nx)
-                xlSheet.Cells(20I, nx + 1I) = EXC(20L, nx)
-                xlSheet.Cells(21I, nx + 1I) = EXC(21L, nx)
-                xlSheet.Cells(22I, nx + 1I) = EXC(22L, nx)
-                xlSheet.Cells(23I, nx + 1I) = EXC(23L, nx)
+                xlSheet.Cells(1, nx + 1) = EXC(1, nx)
+                xlSheet.Cells(2, nx + 1) = EXC(2, nx)
+                xlSheet.Cells(3, nx + 1) = EXC(3, nx)
+                xlSheet.Cells(4, nx + 1) = EXC(4, nx)
+                xlSheet.Cells(5, nx + 1) = EXC(5, nx)
+                xlSheet.Cells(6, nx + 1) = EXC(6, nx)
+                xlSheet.Cells(7, nx + 1) = EXC(7, nx)
+                xlSheet.Cells(8, nx + 1) = EXC(8, nx)
+                xlSheet.Cells(9, nx + 1) = EXC(9, nx)
+                xlSheet.Cells(10, nx + 1) = EXC(10, nx)
+                xlSheet.Cells(11, nx + 1) = EXC(11, nx)
+                xlSheet.Cells(12, nx + 1) = EXC(12, nx)
+                xlSheet.Cells(13, nx + 1) = EXC(13, nx)
+                xlSheet.Cells(14, nx + 1) = EXC(14, nx)
+                xlSheet.Cells(15, nx + 1) = EXC(15, nx)
+                xlSheet.Cells(16, nx + 1) = EXC(16, nx)
+                xlSheet.Cells(17, nx + 1) = EXC(17, nx)
+                xlSheet.Cells(18, nx + 1) = EXC(18, nx)
+                xlSheet.Cells(19, nx + 1) = EXC(19, nx)
+                xlSheet.Cells(20, nx + 1) = EXC(20, nx)
+                xlSheet.Cells(21, nx + 1) = EXC(21, nx)
+                xlSheet.Cells(22, nx + 1) = EXC(22, nx)
+                xlSheet.Cells(23, nx + 1) = EXC(23, nx)
 
             End If
 
@@ -219,19 +219,19 @@ Partial Public Class Form5
 
             If MAXDAN >= 1 Then
 
-                ny = CInt(EXC(1L, n))
+                ny = CInt(EXC(1, n))
 
                 For nn = 1 To 20
 
                     ' A zero marks an empty pipe slot and is written as a blank cell rather than
                     ' 0.
-                    If EXC(nn + 25, nx) = 0L Then
+                    If EXC(nn + 25, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 25, nx + 1I) = ""
+                        xlSheet.Cells(nn + 25, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 25, nx + 1I) = EXC(nn + 25, nx)
+                        xlSheet.Cells(nn + 25, nx + 1) = EXC(nn + 25, nx)
 
                     End If
 
@@ -244,13 +244,13 @@ Partial Public Class Form5
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 45, nx) = 0L Then
+                    If EXC(nn + 45, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 45, nx + 1I) = ""
+                        xlSheet.Cells(nn + 45, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 45, nx + 1I) = EXC(nn + 45, nx)
+                        xlSheet.Cells(nn + 45, nx + 1) = EXC(nn + 45, nx)
 
                     End If
 
@@ -261,18 +261,18 @@ Partial Public Class Form5
 
             If MAXDAN >= 3 Then
 
-                ny = CInt(EXC(1L, n))
+                ny = CInt(EXC(1, n))
 
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 65, nx) = 0L Then
+                    If EXC(nn + 65, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 65, nx + 1I) = ""
+                        xlSheet.Cells(nn + 65, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 65, nx + 1I) = EXC(nn + 65, nx)
+                        xlSheet.Cells(nn + 65, nx + 1) = EXC(nn + 65, nx)
 
                     End If
 
@@ -285,13 +285,13 @@ Partial Public Class Form5
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 85, nx) = 0L Then
+                    If EXC(nn + 85, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 85, nx + 1I) = ""
+                        xlSheet.Cells(nn + 85, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 85, nx + 1I) = EXC(nn + 85, nx)
+                        xlSheet.Cells(nn + 85, nx + 1) = EXC(nn + 85, nx)
 
                     End If
 
@@ -302,17 +302,17 @@ Partial Public Class Form5
 
             If MAXDAN >= 5 Then
 
-                ny = CInt(EXC(1L, n))
+                ny = CInt(EXC(1, n))
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 105, nx) = 0L Then
+                    If EXC(nn + 105, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 105, nx + 1I) = ""
+                        xlSheet.Cells(nn + 105, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 105, nx + 1I) = EXC(nn + 105, nx)
+                        xlSheet.Cells(nn + 105, nx + 1) = EXC(nn + 105, nx)
 
                     End If
 
@@ -324,13 +324,13 @@ Partial Public Class Form5
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 125, nx) = 0L Then
+                    If EXC(nn + 125, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 125, nx + 1I) = ""
+                        xlSheet.Cells(nn + 125, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 125, nx + 1I) = EXC(nn + 125, nx)
+                        xlSheet.Cells(nn + 125, nx + 1) = EXC(nn + 125, nx)
 
                     End If
 
@@ -341,17 +341,17 @@ Partial Public Class Form5
 
             If MAXDAN >= 7 Then
 
-                ny = CInt(EXC(1L, n))
+                ny = CInt(EXC(1, n))
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 145, nx) = 0L Then
+                    If EXC(nn + 145, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 145, nx + 1I) = ""
+                        xlSheet.Cells(nn + 145, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 145, nx + 1I) = EXC(nn + 145, nx)
+                        xlSheet.Cells(nn + 145, nx + 1) = EXC(nn + 145, nx)
 
                     End If
 
@@ -363,13 +363,13 @@ Partial Public Class Form5
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 165, nx) = 0L Then
+                    If EXC(nn + 165, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 165, nx + 1I) = ""
+                        xlSheet.Cells(nn + 165, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 165, nx + 1I) = EXC(nn + 165, nx)
+                        xlSheet.Cells(nn + 165, nx + 1) = EXC(nn + 165, nx)
 
                     End If
 
@@ -379,17 +379,17 @@ Partial Public Class Form5
 
             If MAXDAN >= 9 Then
 
-                ny = CInt(EXC(1L, n))
+                ny = CInt(EXC(1, n))
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 185, nx) = 0L Then
+                    If EXC(nn + 185, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 185, nx + 1I) = ""
+                        xlSheet.Cells(nn + 185, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 185, nx + 1I) = EXC(nn + 185, nx)
+                        xlSheet.Cells(nn + 185, nx + 1) = EXC(nn + 185, nx)
 
                     End If
 
@@ -397,17 +397,17 @@ Partial Public Class Form5
 
             End If
 
-            If MAXDAN >= 10I Then
+            If MAXDAN >= 10 Then
 
                 For nn = 1 To 20
 
-                    If EXC(nn + 205, nx) = 0L Then
+                    If EXC(nn + 205, nx) = 0 Then
 
-                        xlSheet.Cells(nn + 205, nx + 1I) = ""
+                        xlSheet.Cells(nn + 205, nx + 1) = ""
 
                     Else
 
-                        xlSheet.Cells(nn + 205, nx + 1I) = EXC(nn + 205, nx)
+                        xlSheet.Cells(nn + 205, nx + 1) = EXC(nn + 205, nx)
 
                     End If
 
@@ -421,7 +421,7 @@ Partial Public Class Form5
         ' to close, as the status text says.
         xlSheet.Application.Visible = True
         Cursor = Cursors.Default
-        StatusBar1.Panels(1I).Text = "  エクセルへデータ出力完了"
+        StatusBar1.Panels(1).Text = "  エクセルへデータ出力完了"
         Exit Sub
 
 ' Any failure from starting Excel to the last cell jumps here, and the hidden Excel it started is
@@ -443,25 +443,25 @@ ERRH:
     Private Sub GAKUSHU()
 
         ' Blank text, or text already at the top of the recent list, leaves the list unchanged.
-        If Trim(ComboBox1.Text) = DBASE(1, 5I) Or Trim(ComboBox1.Text) = "" Then Exit Sub
+        If Trim(ComboBox1.Text) = DBASE(1, 5) Or Trim(ComboBox1.Text) = "" Then Exit Sub
 
         For n = 2 To 20
 
-            If Trim(ComboBox1.Text) = DBASE(n, 5I) Then
+            If Trim(ComboBox1.Text) = DBASE(n, 5) Then
 
                 For nn = n - 1 To 1 Step -1
 
-                    DBASE(nn + 1L, 5I) = DBASE(nn, 5I)
+                    DBASE(nn + 1, 5) = DBASE(nn, 5)
 
                 Next
-                DBASE(1I, 5I) = Trim(ComboBox1.Text)
+                DBASE(1, 5) = Trim(ComboBox1.Text)
 
                 With ComboBox1
                     .Items.Clear()
                     .Text = Trim(DBASE(1, 5))
                     For i = 2 To 20
 
-                        .Items.Add(DBASE(i, 5I))
+                        .Items.Add(DBASE(i, 5))
 
                     Next
 
@@ -479,16 +479,16 @@ ERRH:
         ' 2, and the old slot 19 moves to 20.
         For n = 20 To 2 Step -1
 
-            DBASE(n, 5I) = DBASE(n - 1L, 5)
+            DBASE(n, 5) = DBASE(n - 1, 5)
 
         Next
 
-        DBASE(1I, 5I) = Trim(ComboBox1.Text)
+        DBASE(1, 5) = Trim(ComboBox1.Text)
 
         With ComboBox1
 
             .Items.Clear()
-            .Text = Trim(DBASE(1, 5I))
+            .Text = Trim(DBASE(1, 5))
 
             For n = 1 To 20
 
@@ -503,7 +503,7 @@ ERRH:
         ' without calling DBASEHOZON.
         DBASEHOZON()
 
-        StatusBar1.Panels(1I).Text = "自動保存開始"
+        StatusBar1.Panels(1).Text = "自動保存開始"
 
     End Sub
 
@@ -594,7 +594,7 @@ ERRH:
 
         ' Checked before the increment below, so the data count stops at 100, matching the 100
         ' columns EXCELOUT scans.
-        If TextBox1.Text = 100L Then
+        If TextBox1.Text = 100 Then
 
             MsgBox("1回につき100データ迄の計算です。")
             Exit Sub
@@ -616,9 +616,9 @@ ERRH:
 
         Next
 
-        TextBox1.Text = CDbl(TextBox1.Text) + 1L
+        TextBox1.Text = CDbl(TextBox1.Text) + 1
 
-        DAN = 1L
+        DAN = 1
         TextBox2.Text = ""
         TextBox3.Text = "1段目"
         TextBox4.Text = ""
@@ -630,7 +630,7 @@ ERRH:
         Label6.Visible = False
         Label7.Visible = False
         Label8.Visible = False
-        StatusBar1.Panels(0I).Text = "配管を登録後「計算」をクリックする"
+        StatusBar1.Panels(0).Text = "配管を登録後「計算」をクリックする"
     End Sub
 
 
@@ -642,14 +642,14 @@ ERRH:
 
         For nn = 1 To 10
 
-            If PAIPE(1, nn) > 0L Then DAN = DAN + 1
+            If PAIPE(1, nn) > 0 Then DAN = DAN + 1
 
         Next
 
 
         ' Stops at 10 because the per-tier arrays cleared in Button2_Click and the export blocks
         ' both cover tiers 1 to 10.
-        If DAN = 10L Then
+        If DAN = 10 Then
 
             MsgBox("登録段数は10段迄です。", MsgBoxStyle.Exclamation)
             Exit Sub
@@ -721,7 +721,7 @@ ERRH:
 
         ' Joins the current tier's pipes with "+" up to the first empty slot, so 22, 28, 0 shows
         ' as "22+28". An empty tier shows "0".
-        TextBox4.Text = CStr(PAIPE(1L, DAN))
+        TextBox4.Text = CStr(PAIPE(1, DAN))
 
         For n = 2 To 20
 
