@@ -29,7 +29,7 @@ Partial Public Class Form5
 	Private SKELH As Integer
 	Private SKELW As Integer
 	Private SHOKI As String
-	Private Str As String
+	Private entryName As String
 	Private PBOX As PBOXDATA
 	Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
 	Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -190,7 +190,7 @@ Partial Public Class Form5
 	''' database file is found.
 	''' </summary>
 	Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		On Error GoTo ERR_Renamed
+		On Error GoTo ERRH
 		Width = 552
 		Height = 416
 		Me.StartPosition = FormStartPosition.CenterScreen
@@ -234,17 +234,17 @@ Partial Public Class Form5
 			FileClose(1)
 			StatusBar1.Panels.Item(1).Text = "データベースを読込み完了(D)"
 		ElseIf File.Exists("C:\Denkiya\PBOX.kaz") = False And File.Exists("D:\Denkiya\PBOX.kaz") = False Then 
-			' Style 48 is the warning icon. Without a file, DBASE keeps its current contents.
-			MsgBox("データベースファイルが見つかりません。", 48, Nothing)
+			' Without a file, DBASE keeps its current contents.
+			MsgBox("データベースファイルが見つかりません。", MsgBoxStyle.Exclamation, Nothing)
 		End If
 		SYOKISETTEI()
 		Exit Sub
-ERR_Renamed: 
+ERRH: 
 		' Closes file number 1 so that an error partway through the read does not leave it open.
 		FileClose(1)
 		Opacity = 0.6
-		' Style 16 is the critical icon, and the form is dimmed while the message is shown.
-		MsgBox("フォームロードでエラーが発生しました。", 16, Nothing)
+		' The form is dimmed while the message is shown.
+		MsgBox("フォームロードでエラーが発生しました。", MsgBoxStyle.Critical, Nothing)
 		Opacity = 1
 	End Sub
 	''' <summary>
@@ -252,7 +252,7 @@ ERR_Renamed:
 	''' DBASE.
 	''' </summary>
 	Private Sub SYOKISETTEI()
-		On Error GoTo ERR_Renamed
+		On Error GoTo ERRH
 		
 		HAIKANROOT = "水平左曲り"
 		Label2.Location = New System.Drawing.Point(328, 164)
@@ -344,8 +344,8 @@ ERR_Renamed:
 		' skipped.
 		For i = 1 To 20
 			
-			Str = RTrim(DBASE(i, 5))
-			If Str <> "" Then ComboBox1.Items.Add(Str)
+			entryName = RTrim(DBASE(i, 5))
+			If entryName <> "" Then ComboBox1.Items.Add(entryName)
 			
 		Next 
 		
@@ -411,32 +411,31 @@ ERR_Renamed:
 		MONITA()
 		StatusBar1.Panels.Item(0).Text = "配管を登録後「計算」をクリックする"
 		Exit Sub
-ERR_Renamed: 
+ERRH: 
 		
 		FileClose(1)
 		Opacity = 0.6
-		MsgBox("初期設定読込みでエラーが発生しました。", 16, Nothing)
+		MsgBox("初期設定読込みでエラーが発生しました。", MsgBoxStyle.Critical, Nothing)
 		Opacity = 1
 	End Sub
 	''' <summary>
-	''' Asks whether to export before the window closes. The style value 291 gives Yes/No/Cancel
-	''' with No as the default button. The reply is 6 for Yes and 2 for Cancel, and anything else is
-	''' No.
+	''' Asks whether to export before the window closes, with No as the default button. Any reply
+	''' other than Yes or Cancel counts as No.
 	''' </summary>
 	Private Sub Form5_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-		Dim yb As Integer
+		Dim answer As Integer
 		' The form is dimmed while the question is shown and restored to full opacity on every
 		' path.
 		Opacity = 0.6
-		yb = MsgBox("計算結果をエクセルに出力しますか？", 291, "エクセルに出力")
-		If yb = 6 Then
+		answer = MsgBox("計算結果をエクセルに出力しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
+		If answer = vbYes Then
             ' Yes exports only when the setting in DBASE(16, 1) permits it. Otherwise the form
             ' closes without exporting.
             If DBASE(16, 1) = "する" Or DBASE(16, 1) = "" Then
                 Call EXCELOUT()
                 Opacity = 1
             End If
-        ElseIf yb = 2 Then 
+        ElseIf answer = vbCancel Then 
             ' Cancel keeps the form open.
             e.Cancel = True
             Opacity = 1

@@ -26,11 +26,10 @@ Partial Public Class Form5
         StatusBar1.Panels(1).Text = "エクセルを開きます。"
         Dim fileName As String
         Dim ObjExcel As Excel.Application
-        Dim ObjSht As Object
+        Dim ObjBook As Object
         Dim ObjRange As Excel.Range
         Dim r As Integer
         Dim C As Integer
-        Dim MATI As String
         With OpenFileDialog1
             .CheckFileExists = True
             .RestoreDirectory = True
@@ -50,26 +49,24 @@ Partial Public Class Form5
                     ' Excel is started through late binding. Any failure here or in the read loop,
                     ' such as a workbook without a sheet named Sheet1, jumps to ERRH.
                     ObjExcel = CreateObject("Excel.Application", "")
-                    ' ObjSht holds the workbook returned by Open, and cells are read from its
-                    ' worksheet named Sheet1.
-                    ObjSht = ObjExcel.Workbooks.Open(fileName)
+                    ' Cells are read from the opened workbook's worksheet named Sheet1.
+                    ObjBook = ObjExcel.Workbooks.Open(fileName)
                     StatusBar1.Text = "エクセルを開いています。データ読込み中"
                     For r = 3 To 100
                         ' With C from 2 to 6, spreadsheet columns B, C and D become the 標準, 節約 and
                         ' ユーザー columns that LISTBOXHYOUJI shows.
                         For C = 2 To 6
-                            ObjRange = ObjSht.Worksheets("Sheet1").Cells(r, C)
-                            MATI = CStr(ObjRange.Value) & ""
+                            ObjRange = ObjBook.Worksheets("Sheet1").Cells(r, C)
                             ' Cell (r, C) lands in DBASE(r - 2, C - 1), so spreadsheet rows 3 to
                             ' 100 fill table rows 1 to 98 and columns B to F fill table columns 1
                             ' to 5. For example, B3 goes to DBASE(1, 1) and F100 to DBASE(98, 5),
                             ' while table rows 99 and 100 keep their old values.
-                            DBASE(r - 2, C - 1) = MATI
+                            DBASE(r - 2, C - 1) = CStr(ObjRange.Value) & ""
                         Next C
                     Next r
                     ' Close(False) discards any changes to the workbook. Quit ends the Excel
                     ' instance started by CreateObject.
-                    ObjSht.Close(False)
+                    ObjBook.Close(False)
                     ObjExcel.Quit()
                     StatusBar1.Panels(1).Text = "エクセルの読込みを完了しました。"
                 End If
@@ -77,21 +74,18 @@ Partial Public Class Form5
         End With
         ' Also reached when the dialog is cancelled or the file is not .xls; DBASE is then
         ' unchanged, but the status bar still reports the close.
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         ObjExcel = Nothing
-        ObjSht = Nothing
+        ObjBook = Nothing
 
         Me.Cursor = Cursors.Default
         StatusBar1.Panels(1).Text = "エクセルのクローズを完了しました。"
         Exit Sub
 
 ERRH:
-        TRUEFALSE = True
         ' An Excel already started is ended here too, so no hidden instance stays running.
         If Not ObjExcel Is Nothing Then ObjExcel.Quit()
         ObjExcel = Nothing
-        ObjSht = Nothing
+        ObjBook = Nothing
         Me.Cursor = Cursors.Default
         ' The form is dimmed to 60% opacity while the modal message box is open and restored once
         ' it is dismissed.
@@ -302,14 +296,12 @@ ERRH:
     End Sub
 
     Private Sub DBASEHOZON()
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         On Error GoTo ERRH
         StatusBar1.Panels(1).Text = "データベースに保存開始"
         ' Saves only into a file that already exists. C:\Denkiya is tried first, so when both
         ' drives hold PBOX.kaz only the C: copy is updated. If neither exists, nothing is written
         ' and the user is asked to choose the file.
-        If System.IO.File.Exists("C:\Denkiya\PBOX.kaz") = TRUEFALSE Then
+        If System.IO.File.Exists("C:\Denkiya\PBOX.kaz") = True Then
             ' Random mode with record length Len(PBOX) gives fixed-size records, and FilePut
             ' writes table row pos as record pos, so records 1 to 100 match DBASE rows 1 to 100
             ' one to one.
@@ -329,7 +321,7 @@ ERRH:
             FileClose(1)
             StatusBar1.Panels(1).Text = "データベースに保存完了(C)"
 
-        ElseIf System.IO.File.Exists("D:\Denkiya\PBOX.kaz") = TRUEFALSE Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\PBOX.kaz") = True Then
 
             FileOpen(1, "D:\Denkiya\PBOX.kaz", OpenMode.Random, , , Len(PBOX))
             pos = 1
@@ -542,8 +534,6 @@ ERRH:
     ''' the taller 544 height and a checked one back to 416, with the width staying 552.
     ''' </summary>
     Private Sub MenuItem69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem69.Click
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         '選択された時
         If MenuItem69.Checked = False Then
             MenuItem19.Checked = True
@@ -551,7 +541,7 @@ ERRH:
             MISERU()
 
             '選択を外した時
-        ElseIf MenuItem69.Checked = TRUEFALSE Then
+        ElseIf MenuItem69.Checked = True Then
             MenuItem19.Checked = False
             MenuItem69.Checked = False '未選択の時
             MISENAI()
@@ -576,15 +566,13 @@ ERRH:
     End Sub
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
-        Dim TRUEFALSE As Boolean
-        TRUEFALSE = True
         '選択された時
         If MenuItem19.Checked = False Then
             MenuItem19.Checked = True
             MenuItem69.Checked = True
             MISERU()
             '選択を外した時
-        ElseIf MenuItem19.Checked = TRUEFALSE Then
+        ElseIf MenuItem19.Checked = True Then
             MenuItem19.Checked = False
             MenuItem69.Checked = False
             MISENAI()
