@@ -49,7 +49,7 @@ Partial Public Class Form9
         ' This check runs after the clearing, and before the wait cursor is set, so nothing needs
         ' restoring on exit.
         If MOJI(3) = "" Then
-            MsgBox("DXFデータをまだ読込んでいません。", 64, "エラーメッセージ")
+            MsgBox("DXFデータをまだ読込んでいません。", MsgBoxStyle.Information, "エラーメッセージ")
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor
@@ -189,7 +189,7 @@ Partial Public Class Form9
                 aaa5(1) = vbCrLf & "文字のX座標= " & LINEXY(7, 6) & "　文字のY座標= " & LINEXY(8, 6) & "　文字= " & MOJIXY(6)
                 aaa6(1) = vbCrLf & "文字のX座標= " & LINEXY(7, 7) & "　文字のY座標= " & LINEXY(8, 7) & "　文字= " & MOJIXY(7)
                 aaa7(1) = vbCrLf & "文字のX座標= " & LINEXY(7, 8) & "　文字のY座標= " & LINEXY(8, 8) & "　文字= " & MOJIXY(8)
-                MsgBox(aaa(0) & aaa1(1) & aaa2(1) & aaa3(1) & aaa4(1) & aaa5(1) & aaa6(1) & aaa7(1), 0, "文字データの座標")
+                MsgBox(aaa(0) & aaa1(1) & aaa2(1) & aaa3(1) & aaa4(1) & aaa5(1) & aaa6(1) & aaa7(1), MsgBoxStyle.OkOnly, "文字データの座標")
             End If
         End If
 
@@ -342,13 +342,12 @@ Partial Public Class Form9
                 Next nx
             Next nn
             ' Negative ends matter because the grid scans below only look at values from 1 upward,
-            ' so such segments never become grid lines. MsgBox 36 is Yes/No with a question icon;
-            ' 6 is Yes and 7 is No.
+            ' so such segments never become grid lines.
             If KAZU >= 1 Then
-                TYOUSHI = MsgBox(KAZU & "個マイナス座標を検出しました作業を続けますか？", 36, "座標確認")
-                If TYOUSHI = 6 Then
+                TYOUSHI = MsgBox(KAZU & "個マイナス座標を検出しました作業を続けますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "座標確認")
+                If TYOUSHI = MsgBoxResult.Yes Then
                     StatusBar1.Panels(0).Text = "編集続行"
-                ElseIf TYOUSHI = 7 Then
+                ElseIf TYOUSHI = MsgBoxResult.No Then
                     Cursor = Cursors.Default
                     Label1.Text = "始めからやり直してください。DXF読込みをクリック"
                     StatusBar1.Panels(0).Text = "DXF読込みをクリック"
@@ -375,7 +374,7 @@ Partial Public Class Form9
                 AAA25(1) = vbCrLf & "線のX座標= " & LINEXY(3, 5) & " 線のY座標= " & LINEXY(4, 5)
                 AAA26(1) = vbCrLf & "線のX座標= " & LINEXY(1, 6) & " 線のY座標= " & LINEXY(2, 6)
                 AAA27(1) = vbCrLf & "線のX座標= " & LINEXY(3, 6) & " 線のY座標= " & LINEXY(4, 6)
-                MsgBox(AAA(0) & AAA1(1) & AAA2(1) & AAA3(1) & AAA4(1) & AAA5(1) & AAA21(1) & AAA22(1) & AAA23(1) & AAA24(1) & AAA25(1) & AAA26(1) & AAA27(1), 0, "線データの座標")
+                MsgBox(AAA(0) & AAA1(1) & AAA2(1) & AAA3(1) & AAA4(1) & AAA5(1) & AAA21(1) & AAA22(1) & AAA23(1) & AAA24(1) & AAA25(1) & AAA26(1) & AAA27(1), MsgBoxStyle.OkOnly, "線データの座標")
             End If
             'Ｘのラインを取得
             StatusBar1.Panels(1).Text = "Xラインを調べ中"
@@ -646,7 +645,7 @@ L0:
         ' The form is dimmed while the error message is shown and restored after it closes.
         Me.Opacity = 0.7
         MsgBox("編集でエラーが発生しました。" _
-                                 & vbCrLf & vbCrLf & "困ったな!", 16, "エラーメッセージ")
+                                 & vbCrLf & vbCrLf & "困ったな!", MsgBoxStyle.Critical, "エラーメッセージ")
         Me.Opacity = 1
     End Sub
 End Class

@@ -46,9 +46,8 @@ Partial Public Class Form9
 
     Private Sub MenuItem63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem63.Click
         Me.Opacity = 0.7
-        ' 36 means Yes/No buttons plus a question icon. The form is dimmed only while the modal
-        ' box is open and is restored on both answers.
-        Dim mbox As MsgBoxResult = MsgBox("メモリーを消去しますか？", 36, "消去確認")
+        ' The form is dimmed only while the modal box is open and is restored on both answers.
+        Dim mbox As MsgBoxResult = MsgBox("メモリーを消去しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "消去確認")
         If mbox = MsgBoxResult.Yes Then
             ' nn is the shared class field, so this loop leaves it at 1000001. Index 0 is never
             ' cleared, and MOJI must already be sized to index 1000000.
@@ -158,7 +157,7 @@ Partial Public Class Form9
     Private Sub MenuItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem42.Click
         MsgBox("操作説明" + ControlChars.CrLf + ControlChars.CrLf + "1.「DXF読込」をクリック後CADのDXFファイルを指定して開く" + ControlChars.CrLf + ControlChars.CrLf + _
             "2.「終了」をクリックしてエクセルを保存する。" + ControlChars.CrLf + ControlChars.CrLf + _
-            "実験用に表形式「サンプル DXF-1.dxf」S=1/100  A0 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-2.dxf」S=1/100  A3 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "図面形式「サンプル DXF-3.dxf」S=1/100  A1 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-4.dxf」S=1/100  A1 サイズを同封してあります。", 64, "取扱い説明書")
+            "実験用に表形式「サンプル DXF-1.dxf」S=1/100  A0 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-2.dxf」S=1/100  A3 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "図面形式「サンプル DXF-3.dxf」S=1/100  A1 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-4.dxf」S=1/100  A1 サイズを同封してあります。", MsgBoxStyle.Information, "取扱い説明書")
 
     End Sub
 
@@ -166,7 +165,7 @@ Partial Public Class Form9
         Me.Opacity = 0.7
 
         MsgBox("DXF to EXCEL" + ControlChars.CrLf + ControlChars.CrLf + "DXFの表形式データをエクセルに変換します。" + ControlChars.CrLf + ControlChars.CrLf + "又は図面内の文字データをエクセルに変換します。" + ControlChars.CrLf + ControlChars.CrLf + "部屋名称だけを選択してエクセルに変換します。" + ControlChars.CrLf + ControlChars.CrLf + _
-               "随時バージョンアップしています" + ControlChars.CrLf + ControlChars.CrLf + "最新版は当社ホームページより" + ControlChars.CrLf + ControlChars.CrLf + "バージョン　Ver-4.0", 64, "バージョン")
+               "随時バージョンアップしています" + ControlChars.CrLf + ControlChars.CrLf + "最新版は当社ホームページより" + ControlChars.CrLf + ControlChars.CrLf + "バージョン　Ver-4.0", MsgBoxStyle.Information, "バージョン")
                 Me.Opacity = 1
 
     End Sub
@@ -174,7 +173,7 @@ Partial Public Class Form9
     Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
         Me.Opacity = 0.7
 
-        MsgBox("本ソフトについての問い合わせは" + ControlChars.CrLf + ControlChars.CrLf + "下記までご連絡ください。" + ControlChars.CrLf + ControlChars.CrLf + "携帯電話 : ０９０－００００－００００" + ControlChars.CrLf + ControlChars.CrLf + "メール : ｓｕｐｐｏｒｔ＠ｍａｋｅｒ．ｅｘａｍｐｌｅ" + ControlChars.CrLf + ControlChars.CrLf + "担当：山　田", 64, "サポート")
+        MsgBox("本ソフトについての問い合わせは" + ControlChars.CrLf + ControlChars.CrLf + "下記までご連絡ください。" + ControlChars.CrLf + ControlChars.CrLf + "携帯電話 : ０９０－００００－００００" + ControlChars.CrLf + ControlChars.CrLf + "メール : ｓｕｐｐｏｒｔ＠ｍａｋｅｒ．ｅｘａｍｐｌｅ" + ControlChars.CrLf + ControlChars.CrLf + "担当：山　田", MsgBoxStyle.Information, "サポート")
         Me.Opacity = 1
 
 
@@ -185,7 +184,7 @@ Partial Public Class Form9
 
         MsgBox("見本設計株式会社" + ControlChars.CrLf + ControlChars.CrLf + "当社は電気設備工事の設計図" + ControlChars.CrLf + ControlChars.CrLf + "施工図作成専門の会社です。" + ControlChars.CrLf + ControlChars.CrLf + _
                 "図面１枚から作成致します。" + ControlChars.CrLf + ControlChars.CrLf + "ホームページ http://www.maker.example" + ControlChars.CrLf + ControlChars.CrLf + _
-                "担当：山　田 03-0000-0000", 64, "会社案内")
+                "担当：山　田 03-0000-0000", MsgBoxStyle.Information, "会社案内")
         Me.Opacity = 1
 
     End Sub
@@ -210,7 +209,7 @@ Partial Public Class Form9
 
     Private Sub Form9_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Me.Opacity = 0.7
-        Dim mbox As MsgBoxResult = MsgBox("お疲れ様でした、終了しますか？", 36, "終了確認")
+        Dim mbox As MsgBoxResult = MsgBox("お疲れ様でした、終了しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "終了確認")
         If mbox = MsgBoxResult.Yes Then
             Me.Opacity = 1
 
@@ -626,7 +625,7 @@ Partial Public Class Form9
         SHOKI()
     End Sub
     Private Sub MenuItem66_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem66.Click
-        MsgBox("例えば、文字列が３行あって、この３行をグループ化" + ControlChars.CrLf + ControlChars.CrLf + "してある場合は、１行ずつに分解してください。", 16, "グループ化の分解")
+        MsgBox("例えば、文字列が３行あって、この３行をグループ化" + ControlChars.CrLf + ControlChars.CrLf + "してある場合は、１行ずつに分解してください。", MsgBoxStyle.Critical, "グループ化の分解")
     End Sub
 
     Private Sub MenuItem67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem67.Click
