@@ -225,8 +225,6 @@ Err1:   '**** エラー処理 ****
     ''' </summary>
     Private Sub HENSYU_KAI()
         n = 1
-        Dim h As Boolean
-        h = True
         ' Only the first 500 lines are searched for the header variables.
         Do
 
@@ -283,8 +281,7 @@ Err1:   '**** エラー処理 ****
         YOUSHIH = LIMMAX / DIMSCALE
 
 
-        ' h is always True, so sizes are detected only when MenuItem38 is checked.
-        If MenuItem38.Checked = h Then
+        If MenuItem38.Checked = True Then
 
             ' A width above 1189 matches no band, so the previous size and limits are kept.
             If YOUSHIH > 841 And YOUSHIH <= 1189 Then

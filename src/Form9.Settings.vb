@@ -224,10 +224,9 @@ Partial Public Class Form9
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         ' Only the check mark flips; no setting is stored and the listing is not refreshed.
-        Dim samp As Boolean = True
         '全範囲設定
 
-        If MenuItem10.Checked = samp Then
+        If MenuItem10.Checked = True Then
             MenuItem10.Checked = False
             Exit Sub
         End If
@@ -239,10 +238,9 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        Dim samp As Boolean = True
         ' Checked means automatic operation, so SOUSA is set to the opposite of the state before
         ' the click.
-        If MenuItem15.Checked = samp Then
+        If MenuItem15.Checked = True Then
             SOUSA = "手動"
             MenuItem15.Checked = False
         Else
@@ -257,8 +255,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         '同じ文字の削除
-        Dim samp As Boolean = True
-        If MenuItem12.Checked = samp Then
+        If MenuItem12.Checked = True Then
             MenuItem12.Checked = False
             JUFUKU = "しない"
             SHOKI()
@@ -275,11 +272,10 @@ Partial Public Class Form9
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         '非結合
-        Dim samp As Boolean = True
         ' The join options are exclusive. Unchecking this one falls back to direct joining, and
         ' unchecking direct joining or line break falls back to not joining. Unchecking the space
         ' or inserted-text option leaves NINI empty with no option checked.
-        If MenuItem16.Checked = samp Then
+        If MenuItem16.Checked = True Then
             MenuItem16.Checked = False
             MenuItem14.Checked = True
 
@@ -304,8 +300,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         '結合
-        Dim samp As Boolean = True
-        If MenuItem14.Checked = samp Then
+        If MenuItem14.Checked = True Then
             MenuItem14.Checked = False
             MenuItem16.Checked = True
             NINI = "結合しない"
@@ -326,8 +321,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
         '半角スペース
-        Dim samp As Boolean = True
-        If MenuItem18.Checked = samp Then
+        If MenuItem18.Checked = True Then
             MenuItem18.Checked = False
             NINI = ""
         Else
@@ -347,8 +341,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         '文字挿入
-        Dim samp As Boolean = True
-        If MenuItem23.Checked = samp Then
+        If MenuItem23.Checked = True Then
             MenuItem23.Checked = False
             NINI = ""
         Else
@@ -377,9 +370,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
-        Dim samp As Boolean = True
         '改行する
-        If MenuItem36.Checked = samp Then
+        If MenuItem36.Checked = True Then
             MenuItem36.Checked = False
             MenuItem16.Checked = True
 
@@ -400,9 +392,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem44.Click
-        Dim samp As Boolean = True
         '二重線削除機能
-        If MenuItem44.Checked = samp Then
+        If MenuItem44.Checked = True Then
             MenuItem44.Checked = False
             KINJI = "削除しない"
             SHOKI()
@@ -448,9 +439,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem47.Click
-        Dim samp As Boolean = True
         '円削除機能
-        If MenuItem47.Checked = samp Then
+        If MenuItem47.Checked = True Then
             MenuItem47.Checked = False
             BIGEN = "しない"
             SHOKI()
@@ -489,10 +479,9 @@ Partial Public Class Form9
 
     End Sub
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
-        Dim samp As Boolean = True
         ' CheckedChanged also fires when a sibling unchecks this button. This test limits the work
         ' to the newly selected button.
-        If RadioButton1.Checked = samp Then
+        If RadioButton1.Checked = True Then
             MOJI_CHECK()
             MOJIHOUHOU = "表内の文字"
             ' In table mode no layout item is checked, and RETSU is set to "表形式", which has no
@@ -513,10 +502,9 @@ Partial Public Class Form9
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
-        Dim samp As Boolean = True
 
         MITENE = 1
-        If RadioButton2.Checked = samp Then
+        If RadioButton2.Checked = True Then
             MOJIHOUHOU = "全ての文字"
             MOJI_CHECK()
             ' This checks the vertical-column item to match RETSU, and sets RETSUSU as the menu
@@ -534,11 +522,10 @@ Partial Public Class Form9
     End Sub
 
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
-        Dim samp As Boolean = True
 
         MITENE = 1
 
-        If RadioButton3.Checked = samp Then
+        If RadioButton3.Checked = True Then
             MOJIHOUHOU = "部屋名称"
             MOJI_CHECK()
             MenuItem81.Checked = True
@@ -555,12 +542,11 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem81.Click
-        Dim samp As Boolean = True
 
 
         ' Clicking the layout item already in force does nothing, so once a layout is picked one
         ' of the three stays checked.
-        If MenuItem81.Checked = samp Then
+        If MenuItem81.Checked = True Then
             Exit Sub
         End If
         If MenuItem81.Checked = False Then
@@ -577,9 +563,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem84.Click
-        Dim samp As Boolean = True
 
-        If MenuItem84.Checked = samp Then
+        If MenuItem84.Checked = True Then
             Exit Sub
         End If
         If MenuItem84.Checked = False Then
@@ -594,8 +579,7 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem64.Click
-        Dim samp As Boolean = True
-        If MenuItem64.Checked = samp Then
+        If MenuItem64.Checked = True Then
             Exit Sub
         End If
         ' The column-count prompt below runs only when switching to this layout; clicking it again
@@ -645,9 +629,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem50.Click
-        Dim samp As Boolean = True
         ' As with MenuItem10, only the check mark changes here.
-        If MenuItem50.Checked = samp Then
+        If MenuItem50.Checked = True Then
             MenuItem50.Checked = False
 
         Else
@@ -660,8 +643,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem77.Click
         '同一座標に文字があった場合は削除する。
-        Dim samp As Boolean = True
-        If MenuItem77.Checked = samp Then
+        If MenuItem77.Checked = True Then
             MenuItem77.Checked = False
             DOJUFUKU = "しない"
             SHOKI()
