@@ -8,13 +8,11 @@ Partial Public Class Form9
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
         '指定部分線除去・・・設定=50（mm単位）
         Dim HNG As Integer = NAGASA
-        Dim str As String
-        str = InputBox("削除する線の長さ(mm単位)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(NAGASA), "削除する線の長さを指定")
         ' Val reads only the leading number, and the Double is rounded into the Integer. "50mm"
         ' gives 50, "12.5" gives 12 and "0.4" gives 0. Cancel, blank or non-numeric text also give
         ' 0, which the next check treats as no change. Negative values pass, and a value too big
         ' for Integer throws here.
-        NAGASA = Val(str)
+        NAGASA = Val(InputBox("削除する線の長さ(mm単位)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(NAGASA), "削除する線の長さを指定"))
         If NAGASA = 0 Then
             NAGASA = HNG
             Exit Sub
@@ -26,11 +24,9 @@ Partial Public Class Form9
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
         '指定部分円除去・・・設定=100（mm単位）
         Dim HNG As Integer = HANKEI
-        Dim str As String
-        str = InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(HANKEI), "削除する円の半径を指定")
         ' Same parsing rules as the line-length prompt: 0, cancel or non-numeric text keeps the
         ' previous radius.
-        HANKEI = Val(str)
+        HANKEI = Val(InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(HANKEI), "削除する円の半径を指定"))
         If HANKEI = 0 Then
             HANKEI = HNG
             Exit Sub
@@ -47,8 +43,7 @@ Partial Public Class Form9
     Private Sub MenuItem63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem63.Click
         Me.Opacity = 0.7
         ' The form is dimmed only while the modal box is open and is restored on both answers.
-        Dim mbox As MsgBoxResult = MsgBox("メモリーを消去しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "消去確認")
-        If mbox = MsgBoxResult.Yes Then
+        If MsgBox("メモリーを消去しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "消去確認") = MsgBoxResult.Yes Then
             ' nn is the shared class field, so this loop leaves it at 1000001. Index 0 is never
             ' cleared, and MOJI must already be sized to index 1000000.
             For nn = 1 To 1000000
@@ -209,8 +204,7 @@ Partial Public Class Form9
 
     Private Sub Form9_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Me.Opacity = 0.7
-        Dim mbox As MsgBoxResult = MsgBox("お疲れ様でした、終了しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "終了確認")
-        If mbox = MsgBoxResult.Yes Then
+        If MsgBox("お疲れ様でした、終了しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "終了確認") = MsgBoxResult.Yes Then
             Me.Opacity = 1
 
         Else
@@ -351,11 +345,9 @@ Partial Public Class Form9
                 MenuItem18.Checked = False
                 MenuItem16.Checked = False
                 MenuItem36.Checked = False
-                Dim str As String
                 ' The prompt shows NINI as the current setting, but at this point it holds the
                 ' name of the previously chosen option, not earlier inserted text.
-                str = InputBox("結合する部分に挿入する文字を入力して下さい。" + ControlChars.CrLf + "現在設定=" + NINI, "文字を任意の文字を入れて結合する")
-                NINI = str
+                NINI = InputBox("結合する部分に挿入する文字を入力して下さい。" + ControlChars.CrLf + "現在設定=" + NINI, "文字を任意の文字を入れて結合する")
                 ' NINI holds the typed text itself as the separator. On cancel or empty input this
                 ' refreshes the listing and returns, leaving this item checked, the others cleared
                 ' and NINI empty.
@@ -409,11 +401,9 @@ Partial Public Class Form9
     Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
         '指定部分線除去・・・設定=50（mm単位）
         Dim HNG As Integer = KINJIA
-        Dim str As String
-        str = InputBox("削除する縦線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIA), "二重線削除縦寸法指定")
         ' A result of 0 keeps the previous vertical spacing, the same as in the other size
         ' prompts.
-        KINJIA = Val(str)
+        KINJIA = Val(InputBox("削除する縦線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIA), "二重線削除縦寸法指定"))
         If KINJIA = 0 Then
             KINJIA = HNG
             Exit Sub
@@ -427,9 +417,7 @@ Partial Public Class Form9
     Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem43.Click
         '指定部分線除去・・・設定=50（mm単位）
         Dim HNG As Integer = KINJIB
-        Dim str As String
-        str = InputBox("削除する横線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIB), "二重線削除横寸法指定")
-        KINJIB = Val(str)
+        KINJIB = Val(InputBox("削除する横線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIB), "二重線削除横寸法指定"))
         If KINJIB = 0 Then
             KINJIB = HNG
             Exit Sub
@@ -457,9 +445,7 @@ Partial Public Class Form9
     Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
         '指定大きい円除去・・・設定=100（mm単位）
         Dim HNG As Integer = BIGHANKEI
-        Dim str As String
-        str = InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(BIGHANKEI), "大きい円の削除寸法指定")
-        BIGHANKEI = Val(str)
+        BIGHANKEI = Val(InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(BIGHANKEI), "大きい円の削除寸法指定"))
         If BIGHANKEI = 0 Then
             BIGHANKEI = HNG
             Exit Sub
@@ -595,9 +581,7 @@ Partial Public Class Form9
         End If
         ' RETSUSU keeps whatever value the previous layout set.
         Dim RTU As Integer = RETSUSUA
-        Dim str As String
-        str = InputBox("出力する列数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(RETSUSUA), "エクセルへの出力列数指定")
-        RETSUSUA = Val(str)
+        RETSUSUA = Val(InputBox("出力する列数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(RETSUSUA), "エクセルへの出力列数指定"))
         ' Cancel, blank or 0 keeps the previous count, but the layout has already switched to
         ' "列数指定" by this point.
         If RETSUSUA = 0 Then
@@ -614,9 +598,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem67.Click
         Dim rty As Integer = ITTEI
-        Dim str As String
-        str = InputBox("部屋名称の最大文字数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(ITTEI) + ControlChars.CrLf + "注意：この機能は「部屋名称」取得時のみ機能します。", "文字数指定")
-        ITTEI = Val(str)
+        ITTEI = Val(InputBox("部屋名称の最大文字数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(ITTEI) + ControlChars.CrLf + "注意：この機能は「部屋名称」取得時のみ機能します。", "文字数指定"))
         ' Cancel or 0 keeps the previous room-name length limit.
         If ITTEI = 0 Then
             ITTEI = rty
