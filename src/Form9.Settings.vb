@@ -8,13 +8,11 @@ Partial Public Class Form9
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
         '指定部分線除去・・・設定=50（mm単位）
         Dim HNG As Integer = NAGASA
-        Dim str As String
-        str = InputBox("削除する線の長さ(mm単位)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(NAGASA), "削除する線の長さを指定")
         ' Val reads only the leading number, and the Double is rounded into the Integer. "50mm"
         ' gives 50, "12.5" gives 12 and "0.4" gives 0. Cancel, blank or non-numeric text also give
         ' 0, which the next check treats as no change. Negative values pass, and a value too big
         ' for Integer throws here.
-        NAGASA = Val(str)
+        NAGASA = Val(InputBox("削除する線の長さ(mm単位)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(NAGASA), "削除する線の長さを指定"))
         If NAGASA = 0 Then
             NAGASA = HNG
             Exit Sub
@@ -26,11 +24,9 @@ Partial Public Class Form9
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
         '指定部分円除去・・・設定=100（mm単位）
         Dim HNG As Integer = HANKEI
-        Dim str As String
-        str = InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(HANKEI), "削除する円の半径を指定")
         ' Same parsing rules as the line-length prompt: 0, cancel or non-numeric text keeps the
         ' previous radius.
-        HANKEI = Val(str)
+        HANKEI = Val(InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(HANKEI), "削除する円の半径を指定"))
         If HANKEI = 0 Then
             HANKEI = HNG
             Exit Sub
@@ -46,10 +42,8 @@ Partial Public Class Form9
 
     Private Sub MenuItem63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem63.Click
         Me.Opacity = 0.7
-        ' 36 means Yes/No buttons plus a question icon. The form is dimmed only while the modal
-        ' box is open and is restored on both answers.
-        Dim mbox As MsgBoxResult = MsgBox("メモリーを消去しますか？", 36, "消去確認")
-        If mbox = MsgBoxResult.Yes Then
+        ' The form is dimmed only while the modal box is open and is restored on both answers.
+        If MsgBox("メモリーを消去しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "消去確認") = MsgBoxResult.Yes Then
             ' nn is the shared class field, so this loop leaves it at 1000001. Index 0 is never
             ' cleared, and MOJI must already be sized to index 1000000.
             For nn = 1 To 1000000
@@ -158,7 +152,7 @@ Partial Public Class Form9
     Private Sub MenuItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem42.Click
         MsgBox("操作説明" + ControlChars.CrLf + ControlChars.CrLf + "1.「DXF読込」をクリック後CADのDXFファイルを指定して開く" + ControlChars.CrLf + ControlChars.CrLf + _
             "2.「終了」をクリックしてエクセルを保存する。" + ControlChars.CrLf + ControlChars.CrLf + _
-            "実験用に表形式「サンプル DXF-1.dxf」S=1/100  A0 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-2.dxf」S=1/100  A3 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "図面形式「サンプル DXF-3.dxf」S=1/100  A1 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-4.dxf」S=1/100  A1 サイズを同封してあります。", 64, "取扱い説明書")
+            "実験用に表形式「サンプル DXF-1.dxf」S=1/100  A0 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-2.dxf」S=1/100  A3 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "図面形式「サンプル DXF-3.dxf」S=1/100  A1 サイズ" + ControlChars.CrLf + ControlChars.CrLf + "表形式「サンプル DXF-4.dxf」S=1/100  A1 サイズを同封してあります。", MsgBoxStyle.Information, "取扱い説明書")
 
     End Sub
 
@@ -166,7 +160,7 @@ Partial Public Class Form9
         Me.Opacity = 0.7
 
         MsgBox("DXF to EXCEL" + ControlChars.CrLf + ControlChars.CrLf + "DXFの表形式データをエクセルに変換します。" + ControlChars.CrLf + ControlChars.CrLf + "又は図面内の文字データをエクセルに変換します。" + ControlChars.CrLf + ControlChars.CrLf + "部屋名称だけを選択してエクセルに変換します。" + ControlChars.CrLf + ControlChars.CrLf + _
-               "随時バージョンアップしています" + ControlChars.CrLf + ControlChars.CrLf + "最新版は当社ホームページより" + ControlChars.CrLf + ControlChars.CrLf + "バージョン　Ver-4.0", 64, "バージョン")
+               "随時バージョンアップしています" + ControlChars.CrLf + ControlChars.CrLf + "最新版は当社ホームページより" + ControlChars.CrLf + ControlChars.CrLf + "バージョン　Ver-4.0", MsgBoxStyle.Information, "バージョン")
                 Me.Opacity = 1
 
     End Sub
@@ -174,7 +168,7 @@ Partial Public Class Form9
     Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
         Me.Opacity = 0.7
 
-        MsgBox("本ソフトについての問い合わせは" + ControlChars.CrLf + ControlChars.CrLf + "下記までご連絡ください。" + ControlChars.CrLf + ControlChars.CrLf + "携帯電話 : ０９０－００００－００００" + ControlChars.CrLf + ControlChars.CrLf + "メール : ｓｕｐｐｏｒｔ＠ｍａｋｅｒ．ｅｘａｍｐｌｅ" + ControlChars.CrLf + ControlChars.CrLf + "担当：山　田", 64, "サポート")
+        MsgBox("本ソフトについての問い合わせは" + ControlChars.CrLf + ControlChars.CrLf + "下記までご連絡ください。" + ControlChars.CrLf + ControlChars.CrLf + "携帯電話 : ０９０－００００－００００" + ControlChars.CrLf + ControlChars.CrLf + "メール : ｓｕｐｐｏｒｔ＠ｍａｋｅｒ．ｅｘａｍｐｌｅ" + ControlChars.CrLf + ControlChars.CrLf + "担当：山　田", MsgBoxStyle.Information, "サポート")
         Me.Opacity = 1
 
 
@@ -185,7 +179,7 @@ Partial Public Class Form9
 
         MsgBox("見本設計株式会社" + ControlChars.CrLf + ControlChars.CrLf + "当社は電気設備工事の設計図" + ControlChars.CrLf + ControlChars.CrLf + "施工図作成専門の会社です。" + ControlChars.CrLf + ControlChars.CrLf + _
                 "図面１枚から作成致します。" + ControlChars.CrLf + ControlChars.CrLf + "ホームページ http://www.maker.example" + ControlChars.CrLf + ControlChars.CrLf + _
-                "担当：山　田 03-0000-0000", 64, "会社案内")
+                "担当：山　田 03-0000-0000", MsgBoxStyle.Information, "会社案内")
         Me.Opacity = 1
 
     End Sub
@@ -210,8 +204,7 @@ Partial Public Class Form9
 
     Private Sub Form9_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Me.Opacity = 0.7
-        Dim mbox As MsgBoxResult = MsgBox("お疲れ様でした、終了しますか？", 36, "終了確認")
-        If mbox = MsgBoxResult.Yes Then
+        If MsgBox("お疲れ様でした、終了しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "終了確認") = MsgBoxResult.Yes Then
             Me.Opacity = 1
 
         Else
@@ -225,10 +218,9 @@ Partial Public Class Form9
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         ' Only the check mark flips; no setting is stored and the listing is not refreshed.
-        Dim samp As Boolean = True
         '全範囲設定
 
-        If MenuItem10.Checked = samp Then
+        If MenuItem10.Checked = True Then
             MenuItem10.Checked = False
             Exit Sub
         End If
@@ -240,10 +232,9 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        Dim samp As Boolean = True
         ' Checked means automatic operation, so SOUSA is set to the opposite of the state before
         ' the click.
-        If MenuItem15.Checked = samp Then
+        If MenuItem15.Checked = True Then
             SOUSA = "手動"
             MenuItem15.Checked = False
         Else
@@ -258,8 +249,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         '同じ文字の削除
-        Dim samp As Boolean = True
-        If MenuItem12.Checked = samp Then
+        If MenuItem12.Checked = True Then
             MenuItem12.Checked = False
             JUFUKU = "しない"
             SHOKI()
@@ -276,11 +266,10 @@ Partial Public Class Form9
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         '非結合
-        Dim samp As Boolean = True
         ' The join options are exclusive. Unchecking this one falls back to direct joining, and
         ' unchecking direct joining or line break falls back to not joining. Unchecking the space
         ' or inserted-text option leaves NINI empty with no option checked.
-        If MenuItem16.Checked = samp Then
+        If MenuItem16.Checked = True Then
             MenuItem16.Checked = False
             MenuItem14.Checked = True
 
@@ -305,8 +294,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         '結合
-        Dim samp As Boolean = True
-        If MenuItem14.Checked = samp Then
+        If MenuItem14.Checked = True Then
             MenuItem14.Checked = False
             MenuItem16.Checked = True
             NINI = "結合しない"
@@ -327,8 +315,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
         '半角スペース
-        Dim samp As Boolean = True
-        If MenuItem18.Checked = samp Then
+        If MenuItem18.Checked = True Then
             MenuItem18.Checked = False
             NINI = ""
         Else
@@ -348,8 +335,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         '文字挿入
-        Dim samp As Boolean = True
-        If MenuItem23.Checked = samp Then
+        If MenuItem23.Checked = True Then
             MenuItem23.Checked = False
             NINI = ""
         Else
@@ -359,11 +345,9 @@ Partial Public Class Form9
                 MenuItem18.Checked = False
                 MenuItem16.Checked = False
                 MenuItem36.Checked = False
-                Dim str As String
                 ' The prompt shows NINI as the current setting, but at this point it holds the
                 ' name of the previously chosen option, not earlier inserted text.
-                str = InputBox("結合する部分に挿入する文字を入力して下さい。" + ControlChars.CrLf + "現在設定=" + NINI, "文字を任意の文字を入れて結合する")
-                NINI = str
+                NINI = InputBox("結合する部分に挿入する文字を入力して下さい。" + ControlChars.CrLf + "現在設定=" + NINI, "文字を任意の文字を入れて結合する")
                 ' NINI holds the typed text itself as the separator. On cancel or empty input this
                 ' refreshes the listing and returns, leaving this item checked, the others cleared
                 ' and NINI empty.
@@ -378,9 +362,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
-        Dim samp As Boolean = True
         '改行する
-        If MenuItem36.Checked = samp Then
+        If MenuItem36.Checked = True Then
             MenuItem36.Checked = False
             MenuItem16.Checked = True
 
@@ -401,9 +384,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem44.Click
-        Dim samp As Boolean = True
         '二重線削除機能
-        If MenuItem44.Checked = samp Then
+        If MenuItem44.Checked = True Then
             MenuItem44.Checked = False
             KINJI = "削除しない"
             SHOKI()
@@ -419,11 +401,9 @@ Partial Public Class Form9
     Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
         '指定部分線除去・・・設定=50（mm単位）
         Dim HNG As Integer = KINJIA
-        Dim str As String
-        str = InputBox("削除する縦線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIA), "二重線削除縦寸法指定")
         ' A result of 0 keeps the previous vertical spacing, the same as in the other size
         ' prompts.
-        KINJIA = Val(str)
+        KINJIA = Val(InputBox("削除する縦線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIA), "二重線削除縦寸法指定"))
         If KINJIA = 0 Then
             KINJIA = HNG
             Exit Sub
@@ -437,9 +417,7 @@ Partial Public Class Form9
     Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem43.Click
         '指定部分線除去・・・設定=50（mm単位）
         Dim HNG As Integer = KINJIB
-        Dim str As String
-        str = InputBox("削除する横線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIB), "二重線削除横寸法指定")
-        KINJIB = Val(str)
+        KINJIB = Val(InputBox("削除する横線の間隔(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(KINJIB), "二重線削除横寸法指定"))
         If KINJIB = 0 Then
             KINJIB = HNG
             Exit Sub
@@ -449,9 +427,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem47.Click
-        Dim samp As Boolean = True
         '円削除機能
-        If MenuItem47.Checked = samp Then
+        If MenuItem47.Checked = True Then
             MenuItem47.Checked = False
             BIGEN = "しない"
             SHOKI()
@@ -468,9 +445,7 @@ Partial Public Class Form9
     Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
         '指定大きい円除去・・・設定=100（mm単位）
         Dim HNG As Integer = BIGHANKEI
-        Dim str As String
-        str = InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(BIGHANKEI), "大きい円の削除寸法指定")
-        BIGHANKEI = Val(str)
+        BIGHANKEI = Val(InputBox("削除する円の半径(mm)を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(BIGHANKEI), "大きい円の削除寸法指定"))
         If BIGHANKEI = 0 Then
             BIGHANKEI = HNG
             Exit Sub
@@ -490,10 +465,9 @@ Partial Public Class Form9
 
     End Sub
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
-        Dim samp As Boolean = True
         ' CheckedChanged also fires when a sibling unchecks this button. This test limits the work
         ' to the newly selected button.
-        If RadioButton1.Checked = samp Then
+        If RadioButton1.Checked = True Then
             MOJI_CHECK()
             MOJIHOUHOU = "表内の文字"
             ' In table mode no layout item is checked, and RETSU is set to "表形式", which has no
@@ -514,10 +488,9 @@ Partial Public Class Form9
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
-        Dim samp As Boolean = True
 
         MITENE = 1
-        If RadioButton2.Checked = samp Then
+        If RadioButton2.Checked = True Then
             MOJIHOUHOU = "全ての文字"
             MOJI_CHECK()
             ' This checks the vertical-column item to match RETSU, and sets RETSUSU as the menu
@@ -535,11 +508,10 @@ Partial Public Class Form9
     End Sub
 
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
-        Dim samp As Boolean = True
 
         MITENE = 1
 
-        If RadioButton3.Checked = samp Then
+        If RadioButton3.Checked = True Then
             MOJIHOUHOU = "部屋名称"
             MOJI_CHECK()
             MenuItem81.Checked = True
@@ -556,12 +528,11 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem81.Click
-        Dim samp As Boolean = True
 
 
         ' Clicking the layout item already in force does nothing, so once a layout is picked one
         ' of the three stays checked.
-        If MenuItem81.Checked = samp Then
+        If MenuItem81.Checked = True Then
             Exit Sub
         End If
         If MenuItem81.Checked = False Then
@@ -578,9 +549,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem84.Click
-        Dim samp As Boolean = True
 
-        If MenuItem84.Checked = samp Then
+        If MenuItem84.Checked = True Then
             Exit Sub
         End If
         If MenuItem84.Checked = False Then
@@ -595,8 +565,7 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem64.Click
-        Dim samp As Boolean = True
-        If MenuItem64.Checked = samp Then
+        If MenuItem64.Checked = True Then
             Exit Sub
         End If
         ' The column-count prompt below runs only when switching to this layout; clicking it again
@@ -612,9 +581,7 @@ Partial Public Class Form9
         End If
         ' RETSUSU keeps whatever value the previous layout set.
         Dim RTU As Integer = RETSUSUA
-        Dim str As String
-        str = InputBox("出力する列数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(RETSUSUA), "エクセルへの出力列数指定")
-        RETSUSUA = Val(str)
+        RETSUSUA = Val(InputBox("出力する列数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(RETSUSUA), "エクセルへの出力列数指定"))
         ' Cancel, blank or 0 keeps the previous count, but the layout has already switched to
         ' "列数指定" by this point.
         If RETSUSUA = 0 Then
@@ -626,14 +593,12 @@ Partial Public Class Form9
         SHOKI()
     End Sub
     Private Sub MenuItem66_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem66.Click
-        MsgBox("例えば、文字列が３行あって、この３行をグループ化" + ControlChars.CrLf + ControlChars.CrLf + "してある場合は、１行ずつに分解してください。", 16, "グループ化の分解")
+        MsgBox("例えば、文字列が３行あって、この３行をグループ化" + ControlChars.CrLf + ControlChars.CrLf + "してある場合は、１行ずつに分解してください。", MsgBoxStyle.Critical, "グループ化の分解")
     End Sub
 
     Private Sub MenuItem67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem67.Click
         Dim rty As Integer = ITTEI
-        Dim str As String
-        str = InputBox("部屋名称の最大文字数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(ITTEI) + ControlChars.CrLf + "注意：この機能は「部屋名称」取得時のみ機能します。", "文字数指定")
-        ITTEI = Val(str)
+        ITTEI = Val(InputBox("部屋名称の最大文字数を指定して下さい。" + ControlChars.CrLf + "現在設定=" + CStr(ITTEI) + ControlChars.CrLf + "注意：この機能は「部屋名称」取得時のみ機能します。", "文字数指定"))
         ' Cancel or 0 keeps the previous room-name length limit.
         If ITTEI = 0 Then
             ITTEI = rty
@@ -646,9 +611,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub MenuItem50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem50.Click
-        Dim samp As Boolean = True
         ' As with MenuItem10, only the check mark changes here.
-        If MenuItem50.Checked = samp Then
+        If MenuItem50.Checked = True Then
             MenuItem50.Checked = False
 
         Else
@@ -661,8 +625,7 @@ Partial Public Class Form9
 
     Private Sub MenuItem77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem77.Click
         '同一座標に文字があった場合は削除する。
-        Dim samp As Boolean = True
-        If MenuItem77.Checked = samp Then
+        If MenuItem77.Checked = True Then
             MenuItem77.Checked = False
             DOJUFUKU = "しない"
             SHOKI()
