@@ -60,7 +60,7 @@ Public Class Form10
     End Sub
 
     Private Sub Form10_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error GoTo Err_Renamed
+        On Error GoTo ERRH
 
         Dim drv As FolderNode
         drv = New FolderNode()
@@ -112,14 +112,14 @@ Public Class Form10
         End With
 
         TreeView1.Nodes.Add(drv)
-        ' Errors other than access denial, e.g. no C: drive, end up in Err_Renamed.
+        ' Errors other than access denial, e.g. no C: drive, end up in ERRH.
         AddNodes(drv, Recursive.Yes)
 
         StatusBar1.Panels(0).Text = ""
 
         Exit Sub
 
-Err_Renamed:
+ERRH:
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Opacity = 0.7
         MsgBox("フォームロードでエラーが発生しました。", MsgBoxStyle.Critical)
@@ -454,7 +454,7 @@ Err_Renamed:
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        On Error GoTo Err_Renamed
+        On Error GoTo ERRH
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -480,7 +480,7 @@ Err_Renamed:
 
         Exit Sub
 
-Err_Renamed:
+ERRH:
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Opacity = 0.7
         MsgBox("編集後・エクセルへ出力でエラーが発生しました。", MsgBoxStyle.Critical)

@@ -97,7 +97,7 @@ Public Class Form7
     End Sub
 
     Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ERRH
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Text = "電気設備豆辞典 by サンプル技研(有)"
         DBKAUNT = 1000
@@ -146,7 +146,7 @@ Public Class Form7
         Me.Cursor = Cursors.Default
         Exit Sub
 
-ERROR_Renamed:
+ERRH:
         Me.Cursor = Cursors.Default
         ' Only the records read before the error are searched and saved, so the save leaves the
         ' rest of the file as it was.
@@ -347,7 +347,7 @@ ERROR_Renamed:
     End Sub
 
     Private Sub JIDOUHOZON()
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ERRH
         Me.StatusBar1.Panels(0).Text = " データ保存中"
         Me.Cursor = Cursors.WaitCursor
         ' The save always writes the text boxes into DD(n) first, with n being whatever the last
@@ -398,7 +398,7 @@ ERROR_Renamed:
         Me.Cursor = Cursors.Default
         Exit Sub
 
-ERROR_Renamed:
+ERRH:
         Me.Cursor = Cursors.Default
 
         FileClose(2)
@@ -408,7 +408,7 @@ ERROR_Renamed:
     End Sub
 
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ERRH
         Me.StatusBar1.Panels(0).Text = "  エクセルを開きます。"
 
         Me.Cursor = Cursors.WaitCursor
@@ -462,7 +462,7 @@ ERROR_Renamed:
         If XlsFileName <> "" Then MsgBox("エクセルＤＢ読込み完了")
         Exit Sub
 
-ERROR_Renamed:
+ERRH:
         Me.Cursor = Cursors.Default
 
         myXls = Nothing
