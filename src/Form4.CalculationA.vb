@@ -23,7 +23,6 @@ Partial Public Class Form4
     Friend WithEvents Label16 As System.Windows.Forms.Label
 
     Private Sub KEISANKAISHIA()
-        Dim f As Boolean = True
         If Val(TextBox1.Text) < 1 Or Val(TextBox1.Text) > 100 Then
             MsgBox("1以上100以下の数値にして下さい。")
             Exit Sub
@@ -162,8 +161,8 @@ Partial Public Class Form4
                 Exit Sub
             End If
         End If
-        If RadioButton5.Checked = f Then TAISHOU = "耐火"
-        If RadioButton6.Checked = f Then TAISHOU = "その他"
+        If RadioButton5.Checked = True Then TAISHOU = "耐火"
+        If RadioButton6.Checked = True Then TAISHOU = "その他"
         ' A routine that stops without a count leaves these empty, so no earlier result is stored.
         Call NYURYOKUCLIAR()
 
@@ -186,19 +185,19 @@ Partial Public Class Form4
         End If
         Label16.Text = "設定を変更して再計算出来ます。次の計算は「次の計算」をクリック"
 
-        If RadioButton1.Checked = f Then
+        If RadioButton1.Checked = True Then
             KANCHI = "特種"
-        ElseIf RadioButton2.Checked = f Then
+        ElseIf RadioButton2.Checked = True Then
             KANCHI = "1種"
-        ElseIf RadioButton3.Checked = f Then
+        ElseIf RadioButton3.Checked = True Then
             KANCHI = "2種"
-        ElseIf RadioButton4.Checked = f Then
+        ElseIf RadioButton4.Checked = True Then
             KANCHI = "3種"
         End If
 
-        If RadioButton5.Checked = f Then
+        If RadioButton5.Checked = True Then
             BOU = "耐火"
-        ElseIf RadioButton6.Checked = f Then
+        ElseIf RadioButton6.Checked = True Then
             BOU = "その他"
         End If
 
@@ -323,19 +322,18 @@ ERR1:
         Me.Opacity = 1
     End Sub
     Private Sub KEMURIKEISANA()
-        Dim f As Boolean = True
         On Error GoTo ERR1
         NAGAI = "間口が3m未満の部屋は細長い部屋にて計算して下さい。"
-        If RadioButton1.Checked = f Then
+        If RadioButton1.Checked = True Then
             MsgBox("煙感知器に特種はありません。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         ' If none of these buttons is checked, SYUBETU keeps its value from the previous run.
-        If RadioButton2.Checked = f Then
+        If RadioButton2.Checked = True Then
             SYUBETU = "ICHI"
-        ElseIf RadioButton3.Checked = f Then
+        ElseIf RadioButton3.Checked = True Then
             SYUBETU = "NI"
-        ElseIf RadioButton4.Checked = f Then
+        ElseIf RadioButton4.Checked = True Then
             SYUBETU = "SAN"
         End If
         If (SYUBETU = "ICHI") Or (SYUBETU = "NI") Then
@@ -408,21 +406,21 @@ ERR1:
         If KANCHIKI = "煙感知器" Then
             ' These repeat the class limits of the bands above. They set SYORI and exit, so no
             ' count is made for a class that band does not allow.
-            If TENJOU >= 4 And RadioButton4.Checked = f Then
+            If TENJOU >= 4 And RadioButton4.Checked = True Then
                 TextBox3.Text = ""
                 TextBox6.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
                 Exit Sub
             End If
-            If TENJOU >= 15 And RadioButton3.Checked = f Then
+            If TENJOU >= 15 And RadioButton3.Checked = True Then
                 TextBox3.Text = ""
                 TextBox6.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
                 Exit Sub
             End If
-            If TENJOU >= 15 And RadioButton4.Checked = f Then
+            If TENJOU >= 15 And RadioButton4.Checked = True Then
                 TextBox3.Text = ""
                 TextBox6.Text = ""
                 TextBox7.Text = ""

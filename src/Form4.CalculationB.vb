@@ -4,8 +4,6 @@ Partial Public Class Form4
     Private Sub ANALOGKEISANA()
         'アナログ感知器の面積計算処理
 
-        Dim U As Boolean = True
-
         On Error GoTo ENN
 
         NAGAI = "間口が3m未満の部屋は細長い部屋にて計算して下さい。"
@@ -17,9 +15,9 @@ Partial Public Class Form4
         RadioButton4.Checked = False
 
         ' If neither button is checked, BOUKA keeps its earlier value.
-        If RadioButton5.Checked = U Then '　　　　「’」以降はメモ　省略可能
+        If RadioButton5.Checked = True Then '　　　　「’」以降はメモ　省略可能
             BOUKA = "TAIKA"
-        ElseIf RadioButton6.Checked = U Then
+        ElseIf RadioButton6.Checked = True Then
             BOUKA = "SONOTA"
         End If
 
@@ -93,7 +91,6 @@ ENN:
     End Sub
     Private Sub KEISANKAISHIB()
         '計算開始
-        Dim U As Boolean = True
 
         On Error GoTo ENN
         If Val(TextBox1.Text) < 1 Or Val(TextBox1.Text) > 100 Then
@@ -195,8 +192,8 @@ ENN:
         End If
 
         'ラジオボタン
-        If RadioButton5.Checked = U Then TAISHOU = "耐火" '　　　　「’」以降はメモ　省略可能
-        If RadioButton6.Checked = U Then TAISHOU = "その他"
+        If RadioButton5.Checked = True Then TAISHOU = "耐火" '　　　　「’」以降はメモ　省略可能
+        If RadioButton6.Checked = True Then TAISHOU = "その他"
         ' A routine that stops without a count leaves these empty, so no earlier result is stored.
         Call NYURYOKUCLIAR()
 
@@ -214,19 +211,19 @@ ENN:
 
         ' If no class button is checked, KANCHI keeps its value from the previous run. BOU follows
         ' the same rule below.
-        If RadioButton1.Checked = U Then
+        If RadioButton1.Checked = True Then
             KANCHI = "特種"
-        ElseIf RadioButton2.Checked = U Then
+        ElseIf RadioButton2.Checked = True Then
             KANCHI = "1種"
-        ElseIf RadioButton3.Checked = U Then
+        ElseIf RadioButton3.Checked = True Then
             KANCHI = "2種"
-        ElseIf RadioButton4.Checked = U Then
+        ElseIf RadioButton4.Checked = True Then
             KANCHI = "3種"
         End If
 
-        If RadioButton5.Checked = U Then
+        If RadioButton5.Checked = True Then
             BOU = "耐火"
-        ElseIf RadioButton6.Checked = U Then
+        ElseIf RadioButton6.Checked = True Then
             BOU = "その他"
         End If
 
@@ -301,16 +298,15 @@ ENN:
 
     End Sub
     Private Sub HANTEIRANB()
-        Dim U As Boolean = True
         'コンボボックス、ラジオボタンの判定等
         On Error GoTo ENN
 
         ' OK is the default, so text matching no case, or 0.6m未満 with a non-smoke detector,
         ' passes.
         HARI = "OK"
-        If RadioButton5.Checked = U Then
+        If RadioButton5.Checked = True Then
             BOUKA = "TAIKA"
-        ElseIf RadioButton6.Checked = U Then
+        ElseIf RadioButton6.Checked = True Then
             BOUKA = "SONOTA"
         End If
 
@@ -366,21 +362,20 @@ ENN:
     End Sub
     Private Sub KEMURIKEISANB()
         '煙感知器の計算
-        Dim U As Boolean = True
         On Error GoTo ENN
 
         NAGAI = "間口が3m未満の部屋は細長い部屋にて計算して下さい。"
 
         ' Smoke detectors have no 特種 class. If no class is checked, SYUBETU keeps its previous
         ' value.
-        If RadioButton1.Checked = U Then
+        If RadioButton1.Checked = True Then
             MsgBox("煙感知器に特種はありません。", MsgBoxStyle.Exclamation)
             Exit Sub
-        ElseIf RadioButton2.Checked = U Then
+        ElseIf RadioButton2.Checked = True Then
             SYUBETU = "ICHI"
-        ElseIf RadioButton3.Checked = U Then
+        ElseIf RadioButton3.Checked = True Then
             SYUBETU = "NI"
-        ElseIf RadioButton4.Checked = U Then
+        ElseIf RadioButton4.Checked = True Then
             SYUBETU = "SAN"
         End If
 
@@ -463,21 +458,21 @@ ENN:
         ' Class 3 at 4 m or more, and classes 2 and 3 at 15 m or more, clear the results and stop
         ' before KEISANSYORIB. Any area set above for them is never used.
         If KANCHIKI = "煙感知器" Then
-            If TENJOU >= 4 And RadioButton4.Checked = U Then
+            If TENJOU >= 4 And RadioButton4.Checked = True Then
                 TextBox3.Text = ""
                 TextBox6.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
                 Exit Sub
             End If
-            If TENJOU >= 15 And RadioButton3.Checked = U Then
+            If TENJOU >= 15 And RadioButton3.Checked = True Then
                 TextBox3.Text = ""
                 TextBox6.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
                 Exit Sub
             End If
-            If TENJOU >= 15 And RadioButton4.Checked = U Then
+            If TENJOU >= 15 And RadioButton4.Checked = True Then
                 TextBox3.Text = ""
                 TextBox6.Text = ""
                 TextBox7.Text = ""

@@ -6,7 +6,6 @@ Partial Public Class Form4
 #End Region
 
     Private Sub KEISANKAISHIC()
-        Dim mg As Boolean = True
 
         On Error GoTo keisan_kaishi_err
         If Val(TextBox1.Text) < 1 Or Val(TextBox1.Text) > 100 Then
@@ -84,11 +83,11 @@ Partial Public Class Form4
             Exit Sub
         End If
 
-        If RadioButton5.Checked = mg Then
+        If RadioButton5.Checked = True Then
             TAISHOU = "耐火"
         End If
 
-        If RadioButton6.Checked = mg Then
+        If RadioButton6.Checked = True Then
             TAISHOU = "その他"
         End If
         ' A routine that stops without a count leaves these empty, so no earlier result is stored.
@@ -119,20 +118,20 @@ Partial Public Class Form4
         Label16.Text = "設定を変更して再計算出来ます。次の計算は「次の計算」をクリック"
 
         'データ抜き出し
-        If RadioButton1.Checked = mg Then
+        If RadioButton1.Checked = True Then
             KANCHI = "特種"
-        ElseIf RadioButton2.Checked = mg Then
+        ElseIf RadioButton2.Checked = True Then
             KANCHI = "1種"
-        ElseIf RadioButton3.Checked = mg Then
+        ElseIf RadioButton3.Checked = True Then
             KANCHI = "2種"
-        ElseIf RadioButton4.Checked = mg Then
+        ElseIf RadioButton4.Checked = True Then
             KANCHI = "3種"
 
         End If
 
-        If RadioButton5.Checked = mg Then
+        If RadioButton5.Checked = True Then
             BOU = "耐火"
-        ElseIf RadioButton6.Checked = mg Then
+        ElseIf RadioButton6.Checked = True Then
             BOU = "その他"
         End If
 
@@ -205,15 +204,14 @@ SYORI_ERR:
         Me.Opacity = 1
     End Sub
     Private Sub HANTEIRANC()
-        Dim mg As Boolean = True
 
         On Error GoTo On_Error
         ' Starts as OK, so text that matches no branch passes the beam check here.
         HARI = "OK"
 
-        If RadioButton5.Checked = mg Then
+        If RadioButton5.Checked = True Then
             BOUKA = "TAIKA"
-        ElseIf RadioButton6.Checked = mg Then
+        ElseIf RadioButton6.Checked = True Then
             BOUKA = "SONOTA"
         End If
 
@@ -273,21 +271,20 @@ On_Error:
     End Sub
 
     Private Sub KEMURIKEISANC()
-        Dim mg As Boolean = True
         On Error GoTo KEMURI_KEISAN_ERR
         NAGAI = "間口が3m以上の部屋は一般居室にて計算して下さい。"
 
-        If RadioButton1.Checked = mg Then
+        If RadioButton1.Checked = True Then
             MsgBox("煙感知器に特種はありません。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
-        If RadioButton2.Checked = mg Then
+        If RadioButton2.Checked = True Then
             SYUBETU = "ICHI"
-        ElseIf RadioButton3.Checked = mg Then
+        ElseIf RadioButton3.Checked = True Then
             SYUBETU = "NI"
 
-        ElseIf RadioButton4.Checked = mg Then
+        ElseIf RadioButton4.Checked = True Then
             SYUBETU = "SAN"
         End If
 
@@ -350,19 +347,19 @@ On_Error:
         ' These cases clear the result but never call KEISANSYORIC, so SYORI stays "ON" until the
         ' next KEISANKAISHIC.
         If KANCHIKI = "煙感知器" Then
-            If TENJOU >= 4 And RadioButton4.Checked = mg Then
+            If TENJOU >= 4 And RadioButton4.Checked = True Then
                 TextBox3.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
                 Exit Sub
             End If
-            If TENJOU >= 15 And RadioButton3.Checked = mg Then
+            If TENJOU >= 15 And RadioButton3.Checked = True Then
                 TextBox3.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
                 Exit Sub
             End If
-            If TENJOU >= 15 And RadioButton4.Checked = mg Then
+            If TENJOU >= 15 And RadioButton4.Checked = True Then
                 TextBox3.Text = ""
                 TextBox7.Text = ""
                 SYORI = "ON"
@@ -385,16 +382,15 @@ KEMURI_KEISAN_ERR:
     End Sub
 
     Private Sub SADOUKEISANC()
-        Dim mg As Boolean = True
 
         On Error GoTo On_Error
         NAGAI = "間口が3m以上の部屋は一般居室にて計算して下さい。"
 
         ' The special class shows a message without exiting. The check below then exits, because
         ' neither class 1 nor class 2 is checked.
-        If RadioButton1.Checked = mg Then
+        If RadioButton1.Checked = True Then
             MsgBox("差動スポット型感知器に特種はありません。", MsgBoxStyle.Exclamation)
-        ElseIf RadioButton4.Checked = mg Then
+        ElseIf RadioButton4.Checked = True Then
             MsgBox("差動スポット型感知器に３種はありません。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -406,17 +402,17 @@ KEMURI_KEISAN_ERR:
         End If
         CH = "MIMAN"
 
-        If RadioButton5.Checked = mg Then
+        If RadioButton5.Checked = True Then
             BOUKA = "TAIKA"
-        ElseIf RadioButton6.Checked = mg Then
+        ElseIf RadioButton6.Checked = True Then
             BOUKA = "SONOTA"
         End If
 
-        If RadioButton1.Checked = mg Then
+        If RadioButton1.Checked = True Then
             SYUBETU = "TOKU"
-        ElseIf RadioButton2.Checked = mg Then
+        ElseIf RadioButton2.Checked = True Then
             SYUBETU = "ICHI"
-        ElseIf RadioButton3.Checked = mg Then
+        ElseIf RadioButton3.Checked = True Then
             SYUBETU = "NI"
         End If
 

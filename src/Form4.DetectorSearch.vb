@@ -237,11 +237,8 @@ Partial Public Class Form4
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim ABC As Boolean
-        ABC = True
-        ' The local ABC hides the field of the same name. The lists are rebuilt only while the
-        ' button is visible.
-        If Button5.Visible = ABC Then
+        ' The lists are rebuilt only while the button is visible.
+        If Button5.Visible = True Then
             With ComboBox2
                 .Items.Clear()
                 .Text = "4m未満"
@@ -321,9 +318,7 @@ Partial Public Class Form4
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim ABC As Boolean
-        ABC = True
-        If Button6.Visible = ABC Then
+        If Button6.Visible = True Then
             Call COMBOHYOUJI()
         End If
         Call ZENBUHYOUJI()
@@ -334,9 +329,7 @@ Partial Public Class Form4
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        Dim ABC As Boolean
-        ABC = True
-        If Button7.Visible = ABC Then
+        If Button7.Visible = True Then
             Call COMBOHYOUJI()
         End If
         Call ZENBUHYOUJI()
@@ -346,9 +339,7 @@ Partial Public Class Form4
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        Dim ABC As Boolean
-        ABC = True
-        If Button8.Visible = ABC Then
+        If Button8.Visible = True Then
             Call COMBOHYOUJI()
         End If
         Call ZENBUHYOUJI()
@@ -358,9 +349,7 @@ Partial Public Class Form4
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        Dim ABC As Boolean
-        ABC = True
-        If Button9.Visible = ABC Then
+        If Button9.Visible = True Then
             Call COMBOHYOUJI()
         End If
         Call ZENBUHYOUJI()
@@ -371,9 +360,7 @@ Partial Public Class Form4
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim ABC As Boolean
-        ABC = True
-        If Button10.Visible = ABC Then
+        If Button10.Visible = True Then
             Call COMBOHYOUJI()
         End If
         Call ZENBUHYOUJI()

@@ -4,7 +4,6 @@ Partial Public Class Form4
     '----------------------- モジュール宣言 -----------------------------------
     '-----------------------------------------------------------------------------------
     Private Sub SADOUKEISANB()
-        Dim ERR As Boolean = True
         ' Any runtime error, including a failed text-to-number conversion, jumps to EXITB and ends
         ' the routine with a message instead of propagating.
         On Error GoTo EXITB
@@ -121,7 +120,6 @@ EXITB:
     ''' limits and areas.
     ''' </summary>
     Private Sub TEIONKEISANB()
-        Dim ERR As Boolean = True
         On Error GoTo EXITB
         NAGAI = "間口が3m未満の部屋は細長い部屋にて計算して下さい。"
         If RadioButton4.Checked = True Then
@@ -260,7 +258,6 @@ EXITB:
     ''' SADOUKEISANB.
     ''' </summary>
     Private Sub HOSHOUKEISANB()
-        Dim ERR As Boolean = True
         On Error GoTo EXITB
         NAGAI = "間口が3m未満の部屋は細長い部屋にて計算して下さい。"
         If RadioButton1.Checked = True Then
@@ -360,7 +357,6 @@ EXITB:
     ''' Analog type: no class is used, so limits and areas depend on fire resistance alone.
     ''' </summary>
     Private Sub ANALOGKEISANB()
-        Dim ERR As Boolean = True
         On Error GoTo EXITB
         NAGAI = "間口が3m未満の部屋は細長い部屋にて計算して下さい。"
         ' Class buttons are cleared since this type takes no class; SYUBETU is not set here and

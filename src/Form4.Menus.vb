@@ -274,14 +274,13 @@ Partial Public Class Form4
     End Sub
 
     Private Sub MenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem27.Click
-        Dim FLG As Boolean = True
         'DIM-ワード系変数宣言
         Dim WdDoc As Word.Document
         Dim WrdApp As Word.Application
 
         ' The C drive copy is used before the D drive copy. If neither exists, nothing opens and
         ' no message is shown.
-        If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = FLG Then
+        If System.IO.File.Exists("C:\Denkiya\MANUAL.doc") = True Then
             StatusBar1.Panels(1).Text = "取扱い説明書を開きます。(C)"
             '新たなインスタンスを作成
             WrdApp = CreateObject("Word.Application")
@@ -290,7 +289,7 @@ Partial Public Class Form4
             ' Word is made visible after the open and left running for the user. Nothing here
             ' closes it.
             WrdApp.Visible = True
-        ElseIf System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = FLG Then
+        ElseIf System.IO.File.Exists("D:\Denkiya\MANUAL.doc") = True Then
             StatusBar1.Panels(1).Text = "取扱い説明書を開きます。(D)"
             '新たなインスタンスを作成
             WrdApp = CreateObject("Word.Application")
@@ -443,14 +442,13 @@ Partial Public Class Form4
     ''' height stays 384 either way.
     ''' </summary>
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
-        Dim FLG As Boolean = True
         '拡大縮小
         If MenuItem24.Checked = False Then
             MenuItem24.Checked = True
             GroupBox4.Visible = True
             Me.Width = 936
             Me.Height = 384
-        ElseIf MenuItem24.Checked = FLG Then
+        ElseIf MenuItem24.Checked = True Then
             MenuItem24.Checked = False
             GroupBox4.Visible = False
             Me.Width = 640
