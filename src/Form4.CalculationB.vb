@@ -110,7 +110,7 @@ ENN:
         ' With Option Strict off, the combo text is converted to a number. Text that is not
         ' numeric raises an error and goes to ENN.
         If ComboBox9.Text > 50 Or ComboBox10.Text > 50 Then
-            MsgBox("注意：一辺が５０ｍを超える場合は警戒区域を分ける必要があります。", 48)
+            MsgBox("注意：一辺が５０ｍを超える場合は警戒区域を分ける必要があります。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 

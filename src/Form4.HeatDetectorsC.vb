@@ -18,11 +18,11 @@ Partial Public Class Form4
         ' There is no Exit Sub after this warning. The run stops below only if none of
         ' RadioButton1 to RadioButton3 is checked.
         If RadioButton4.Checked = True Then
-            MsgBox("定温スポット型感知器に３種はありません。", 48)
+            MsgBox("定温スポット型感知器に３種はありません。", MsgBoxStyle.Exclamation)
         End If
 
         If RadioButton2.Checked = False And RadioButton3.Checked = False And RadioButton1.Checked = False Then
-            MsgBox("感知器の種別を選択して下さい。", 48)
+            MsgBox("感知器の種別を選択して下さい。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         ' If neither RadioButton5 nor RadioButton6 is checked, BOUKA keeps its value from the
@@ -52,12 +52,12 @@ Partial Public Class Form4
             ' run for this room.
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 13 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 13 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -65,12 +65,12 @@ Partial Public Class Form4
         If SYUBETU = "TOKU" And BOUKA = "SONOTA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 8 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 8 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -78,12 +78,12 @@ Partial Public Class Form4
         If SYUBETU = "ICHI" And BOUKA = "TAIKA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 10 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 10 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -91,12 +91,12 @@ Partial Public Class Form4
         If SYUBETU = "ICHI" And BOUKA = "SONOTA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 6 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 6 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -104,12 +104,12 @@ Partial Public Class Form4
         If SYUBETU = "NI" And BOUKA = "TAIKA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 10 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 10 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -117,12 +117,12 @@ Partial Public Class Form4
         If SYUBETU = "NI" And BOUKA = "SONOTA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 6 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 6 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -149,7 +149,7 @@ Partial Public Class Form4
 LABEL1:
         ' The form is dimmed only while the error box is shown.
         Me.Opacity = 0.6
-        MsgBox("エラーが発生しました。TEION_KEISAN", 16)
+        MsgBox("エラーが発生しました。TEION_KEISAN", MsgBoxStyle.Critical)
         Me.Opacity = 1.0
     End Sub
     Private Sub HOSHOUKEISANC()
@@ -158,14 +158,14 @@ LABEL1:
         ' The RadioButton1 warning does not stop the run. The next check ends it unless
         ' RadioButton2 or RadioButton3 is checked.
         If RadioButton1.Checked = True Then
-            MsgBox("補償式スポット型感知器に特種はありません。", 48)
+            MsgBox("補償式スポット型感知器に特種はありません。", MsgBoxStyle.Exclamation)
         ElseIf RadioButton4.Checked = True Then
-            MsgBox("補償式スポット型感知器に３種はありません。", 48)
+            MsgBox("補償式スポット型感知器に３種はありません。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         If RadioButton2.Checked = False And RadioButton3.Checked = False Then
-            MsgBox("感知器の種別を選択して下さい。", 48)
+            MsgBox("感知器の種別を選択して下さい。", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
@@ -191,12 +191,12 @@ LABEL1:
         If SYUBETU = "ICHI" And BOUKA = "TAIKA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 15 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 15 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -204,12 +204,12 @@ LABEL1:
         If SYUBETU = "ICHI" And BOUKA = "SONOTA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 10 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 10 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -217,12 +217,12 @@ LABEL1:
         If SYUBETU = "NI" And BOUKA = "TAIKA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 13 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 13 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -230,12 +230,12 @@ LABEL1:
         If SYUBETU = "NI" And BOUKA = "SONOTA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 8 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 8 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -260,7 +260,7 @@ LABEL1:
         Exit Sub
 LABEL1:
         Me.Opacity = 0.6
-        MsgBox("エラーが発生しました。HOSHOU_KEISANC", 16)
+        MsgBox("エラーが発生しました。HOSHOU_KEISANC", MsgBoxStyle.Critical)
         Me.Opacity = 1.0
     End Sub
     Private Sub ANALOGKEISANC()
@@ -282,12 +282,12 @@ LABEL1:
         If BOUKA = "TAIKA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 13 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 13 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -295,12 +295,12 @@ LABEL1:
         If BOUKA = "SONOTA" Then
             If CDbl(ComboBox9.Text) >= 3 And CDbl(ComboBox10.Text) >= 8 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             ElseIf CDbl(ComboBox9.Text) < 8 And CDbl(ComboBox10.Text) < 3 Then
                 Call NYURYOKUCLIAR()
-                MsgBox(NAGAI, 64)
+                MsgBox(NAGAI, MsgBoxStyle.Information)
                 SYORI = "ON"
                 Exit Sub
             End If
@@ -320,7 +320,7 @@ LABEL1:
         Exit Sub
 LABEL1:
         Me.Opacity = 0.6
-        MsgBox("エラーが発生しました。ANALOG_KEISANC", 16)
+        MsgBox("エラーが発生しました。ANALOG_KEISANC", MsgBoxStyle.Critical)
         Me.Opacity = 1.0
     End Sub
 
@@ -521,7 +521,7 @@ LABEL1: 'エラー処理
         excelファイル = Nothing
         Me.Cursor = Cursors.Default
         Me.Opacity = 0.6
-        MsgBox("エクセルファイル読込みでエラーが発生しました。", 16)
+        MsgBox("エクセルファイル読込みでエラーが発生しました。", MsgBoxStyle.Critical)
         Me.Opacity = 1.0
     End Sub
 

@@ -78,19 +78,16 @@ OpenError:
         objApp = Nothing
         objBook = Nothing
         Cursor = System.Windows.Forms.Cursors.Default
-        ' The form is dimmed while the modal error box is shown and restored once it closes. 16 is
-        ' the critical-stop icon.
+        ' The form is dimmed while the modal error box is shown and restored once it closes.
         Opacity = 0.6
-        MsgBox("エクセルファイル読込みでエラーが発生しました。", 16)
+        MsgBox("エクセルファイル読込みでエラーが発生しました。", MsgBoxStyle.Critical)
         Opacity = 1
 
     End Sub
 
     Private Sub MenuItem49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
         Dim i As Integer
-        ' 292 = 4 (Yes/No) + 32 (question icon) + 256 (second button default), so No is
-        ' preselected.
-        i = MsgBox("計算結果を全てクリアーしますか？", 292, "エクセルに出力")
+        i = MsgBox("計算結果を全てクリアーしますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
         If i = vbYes Then
             ' Only rows 1 to 200 of EE are cleared, each cell to an empty string, not Nothing.
             For n = 1 To 20
