@@ -456,7 +456,6 @@ LABEL1:
         Dim excelファイル
         Dim excelアプリケーション As Excel.Application
         Dim excelRange As Excel.Range
-        Dim TEMP As String
         With OpenFileDialog1
             'ファイルが実在確認
             .CheckFileExists = True
@@ -491,8 +490,7 @@ LABEL1:
                             ' the cursor but does not call BOTAN.
                             excelRange = excelファイル.Worksheets("Sheet1").Cells(nn + 2, n)
                             ' Empty cells are stored as Nothing.
-                            TEMP = CType(excelRange.Value(), String)
-                            EE(nn, n) = TEMP
+                            EE(nn, n) = CType(excelRange.Value(), String)
                         Next
                     Next
                     excelファイル.Close(False)

@@ -29,7 +29,6 @@ Partial Public Class Form4
         Dim objBook As Object
         Dim objApp As Excel.Application
         Dim objCell As Excel.Range
-        Dim st As String
         With OpenFileDialog1
             .CheckFileExists = True
             .RestoreDirectory = True     '起動時のディレクトリを記憶する
@@ -56,8 +55,7 @@ Partial Public Class Form4
                     For nn = 1 To 300
                         For n = 1 To 20
                             objCell = objBook.Worksheets("Sheet1").Cells(nn, n)
-                            st = objCell.Value
-                            DD(nn, n) = Trim(st)
+                            DD(nn, n) = Trim(objCell.Value)
                         Next
                     Next
                     objBook.Close(False)
