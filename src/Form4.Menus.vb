@@ -385,7 +385,7 @@ Partial Public Class Form4
     ''' <summary>
     ''' Loads a .kaz record file into DD rows 1 to 110. Rows above 110 keep their current values.
     ''' </summary>
-    Private Sub MenuItem12_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
+    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         '選択文字列・ディレクトリが無関係・・保存
         With Me.OpenFileDialog1
             .CheckFileExists = True
