@@ -84,9 +84,9 @@ OpenError:
     End Sub
 
     Private Sub MenuItem49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
-        Dim i As Integer
-        i = MsgBox("計算結果を全てクリアーしますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
-        If i = vbYes Then
+        Dim result As Integer
+        result = MsgBox("計算結果を全てクリアーしますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
+        If result = vbYes Then
             ' Only rows 1 to 200 of EE are cleared, each cell to an empty string, not Nothing.
             For n = 1 To 20
                 For nn = 1 To 200
