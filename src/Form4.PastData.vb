@@ -29,7 +29,6 @@ Partial Public Class Form4
         Dim objBook As Object
         Dim objApp As Excel.Application
         Dim objCell As Excel.Range
-        Dim st As String
         With OpenFileDialog1
             .CheckFileExists = True
             .RestoreDirectory = True     '起動時のディレクトリを記憶する
@@ -56,8 +55,7 @@ Partial Public Class Form4
                     For nn = 1 To 300
                         For n = 1 To 20
                             objCell = objBook.Worksheets("Sheet1").Cells(nn, n)
-                            st = objCell.Value
-                            DD(nn, n) = Trim(st)
+                            DD(nn, n) = Trim(objCell.Value)
                         Next
                     Next
                     objBook.Close(False)
@@ -78,20 +76,17 @@ OpenError:
         objApp = Nothing
         objBook = Nothing
         Cursor = System.Windows.Forms.Cursors.Default
-        ' The form is dimmed while the modal error box is shown and restored once it closes. 16 is
-        ' the critical-stop icon.
+        ' The form is dimmed while the modal error box is shown and restored once it closes.
         Opacity = 0.6
-        MsgBox("エクセルファイル読込みでエラーが発生しました。", 16)
+        MsgBox("エクセルファイル読込みでエラーが発生しました。", MsgBoxStyle.Critical)
         Opacity = 1
 
     End Sub
 
     Private Sub MenuItem49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
-        Dim i As Integer
-        ' 292 = 4 (Yes/No) + 32 (question icon) + 256 (second button default), so No is
-        ' preselected.
-        i = MsgBox("計算結果を全てクリアーしますか？", 292, "エクセルに出力")
-        If i = vbYes Then
+        Dim result As Integer
+        result = MsgBox("計算結果を全てクリアーしますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "エクセルに出力")
+        If result = vbYes Then
             ' Only rows 1 to 200 of EE are cleared, each cell to an empty string, not Nothing.
             For n = 1 To 20
                 For nn = 1 To 200
